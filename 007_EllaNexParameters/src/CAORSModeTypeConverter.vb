@@ -1,0 +1,56 @@
+Imports System.ComponentModel
+Imports System.Globalization
+
+Public Class CAORSModeTypeConverter : Inherits CExpandableParameterTypeConverter
+
+
+    Public Overrides Function ConvertFrom( _
+ByVal context As ITypeDescriptorContext, _
+ByVal culture As CultureInfo, _
+ByVal value As Object) As Object
+
+        ' Rewrap generic results as CAORSModeParameter over the same Data.
+        Dim cList As Object = MyBase.ConvertFrom(context, culture, value)
+
+        If TypeOf cList Is CExpandableParameter Then
+            cList = New CAORSModeParameter(CType(cList, CExpandableParameter).Data)
+        End If
+
+        Return cList
+
+    End Function
+
+    ''' <summary>
+    ''' Returning True makes the grid list the fields beneath the parameter.
+    ''' </summary>
+    Public Overrides Function GetPropertiesSupported( _
+ByVal context As ITypeDescriptorContext) As Boolean
+
+        Return True
+
+    End Function
+
+    Public Overrides Function GetProperties( _
+ByVal context As ITypeDescriptorContext, _
+ByVal value As Object, _
+ByVal attributes() As System.Attribute) As PropertyDescriptorCollection
+
+        Dim rPDC As PropertyDescriptorCollection
+
+        ' Override to control the order of the properties
+        rPDC = TypeDescriptor.GetProperties(value, attributes)
+
+        ' This order matches the bit layout from bit 55 down to bit 0. Sort puts these names
+        ' first in this order, and any others follow alphabetically.
+        Dim strorder() As String = { _
+            "MonitorInterval", _
+            "BackoffLimit", "ApplicationClass", "BackoffFactor", "SNRInterval", _
+            "BlockageInterval" _
+            }
+
+        Return rPDC.Sort(strorder)
+
+
+    End Function
+
+End Class

@@ -1,0 +1,57 @@
+namespace EllaNex.Bits
+{
+	public class CBits
+	{
+
+		private ulong mValue;
+
+
+		public CBits(ulong value) {
+			this.mValue = value;
+		}
+		
+		public static Section CreateSection(int high, int low) {
+			Section s;
+			// For high 7 and low 4 the mask is 0xF and signMask 0x8; the shift is in int, so a
+			// field of 32 or more bits wraps.
+			s.mask = (1 << (high - low + 1)) - 1;
+			s.signMask = (1 << (high - low));
+			s.shift = low;
+			return s;
+		}
+		
+		public int this[ Section s ] {
+			get {
+				return (int)((mValue >> s.shift) & (ulong)s.mask);
+			}
+
+			set {
+				// Bits of value above the field width are dropped, leaving the rest of mValue
+				// untouched.
+				mValue = (mValue & ~((ulong)s.mask << s.shift)) | (((ulong)value << s.shift) & ((ulong)s.mask << s.shift));
+			}
+		}
+		
+		public int getSigned( Section s ) {
+			int value = this[ s ];
+			
+			if ((value & s.signMask) != 0)
+				return -((~value & s.mask) + 1);
+			
+			return value;
+		}
+		
+		public ulong Data {
+			get {
+				return mValue;
+			}
+			
+		}
+	
+		public struct Section {
+			public int mask;
+			public int shift;
+			public int signMask;
+		}
+	}
+}

@@ -1,0 +1,61 @@
+Imports System.Net
+Imports System.Net.Sockets
+
+Public Class CSockPort
+    Inherits CPort
+
+    Private mSocket As Socket
+
+    Public Sub Open(ByVal Host As String, ByVal Port As Int32)
+
+        ' Resolve Hostname into IP address
+        Dim lHostEntry As IPHostEntry = Dns.GetHostEntry(Host)
+        Dim lIPAddress As IPAddress = lHostEntry.AddressList(0)
+
+        ' Make an Address for the socket
+        Dim lEndPoint As IPEndPoint = New IPEndPoint(lIPAddress, Port)
+
+        ' Make the socket
+        mSocket = New Socket(AddressFamily.InterNetwork, SocketType.Stream, _
+            ProtocolType.Tcp)
+
+        ' Connect to the device
+        mSocket.Connect(lEndPoint)
+        If mSocket.Connected = False Then
+            Throw New Exception("Connect failed")
+        End If
+
+        ' Change socket to be blocking
+        mSocket.Blocking = True
+
+    End Sub
+
+    Public Overrides Sub Close()
+
+        If mSocket Is Nothing = False Then
+            mSocket.Close()
+        End If
+
+    End Sub
+
+    Public Overrides Function Read() As Byte
+
+        Dim lBytes(0) As Byte
+
+        Try
+            mSocket.Receive(lBytes)
+        Catch ex As Exception
+
+        End Try
+        Return lBytes(0)
+
+    End Function
+
+    Public Overrides Function Write(ByVal Data() As Byte, ByVal Size As Integer) As Boolean
+
+        mSocket.Send(Data, Size, SocketFlags.None)
+        Return True
+
+    End Function
+
+End Class
