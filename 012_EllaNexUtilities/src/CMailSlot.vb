@@ -61,11 +61,17 @@ Partial Public Class CMailSlot
     Private Const FILE_FLAG_SEQUENTIAL_SCAN As Integer = &H8000000
     Private Const FILE_FLAG_WRITE_THROUGH As Integer = &H80000000
 
-    Private INVALID_HANDLE_VALUE As IntPtr 'constant = -1
+    Private INVALID_HANDLE_VALUE As New IntPtr(-1)
     Private mName As String
     Private hReadMailslot As IntPtr
     Private hWriteMailslot As IntPtr
     Private secAttrib As SECURITY_ATTRIBUTES
+
+    Public Sub New(ByVal Name As String)
+        mName = Name
+        hReadMailslot = INVALID_HANDLE_VALUE
+        hWriteMailslot = INVALID_HANDLE_VALUE
+    End Sub
 
     Public Function Create() As Boolean
         ' Size 0 allows messages of any size, and timeout -1 makes reads wait forever.

@@ -11,4 +11,8 @@ Public Module ShellExecute
         Process.Start(Path)
     End Sub
 
+    Public Sub ShellExecute(ByVal Path As String)
+        Run(Path)
+    End Sub
+
 End Module
