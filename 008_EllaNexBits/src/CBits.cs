@@ -41,6 +41,37 @@ namespace EllaNex.Bits
 			return value;
 		}
 		
+		// bits.Value(section) and bits.Unsigned(section), read and written like the indexer above.
+		public Field Value {
+			get {
+				return new Field(this);
+			}
+		}
+
+		public Field Unsigned {
+			get {
+				return new Field(this);
+			}
+		}
+
+		public class Field {
+			private readonly CBits mBits;
+
+			internal Field(CBits bits) {
+				mBits = bits;
+			}
+
+			public int this[ Section s ] {
+				get {
+					return mBits[ s ];
+				}
+
+				set {
+					mBits[ s ] = value;
+				}
+			}
+		}
+
 		public ulong Data {
 			get {
 				return mValue;
