@@ -1612,7 +1612,7 @@ Public Class CStatus
   ''' properties and gives the collapsed text. Stream starts at -1 and selects one of three
   ''' display formats; SetStream changes it after construction.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CSoftwareVersionsTypeConverter))> Public Class CSoftwareVersions
+  <System.ComponentModel.TypeConverter(GetType(CSoftwareVersions.CSoftwareVersionsTypeConverter))> Public Class CSoftwareVersions
 
     Public Class CSoftwareVersionsTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -1754,7 +1754,7 @@ Public Class CStatus
   ''' <summary>
   ''' hardware version shown in the property grid; the collapsed text is the Hardware string.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CHardwareVersionsTypeConverter))> Public Class CHardwareVersions
+  <System.ComponentModel.TypeConverter(GetType(CHardwareVersions.CHardwareVersionsTypeConverter))> Public Class CHardwareVersions
 
     Public Class CHardwareVersionsTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -1877,7 +1877,7 @@ Public Class CStatus
   ''' <summary>
   ''' RF block state; the collapsed text is the RF direction only.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CRFBlockTypeConverter))> Public Class CRFBlock
+  <System.ComponentModel.TypeConverter(GetType(CRFBlock.CRFBlockTypeConverter))> Public Class CRFBlock
 
     Public Class CRFBlockTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -1943,7 +1943,7 @@ Public Class CStatus
   ''' <summary>
   ''' battery state; the collapsed text is the voltage followed by volts.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CBatteryTypeConverter))> Public Class CBattery
+  <System.ComponentModel.TypeConverter(GetType(CBattery.CBatteryTypeConverter))> Public Class CBattery
 
     Public Class CBatteryTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -2016,7 +2016,7 @@ Public Class CStatus
   ''' <summary>
   ''' internal temperature; the collapsed text is whole degrees Celsius.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CTemperatureTypeConverter))> Public Class CTemperature
+  <System.ComponentModel.TypeConverter(GetType(CTemperature.CTemperatureTypeConverter))> Public Class CTemperature
 
     Public Class CTemperatureTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -2089,7 +2089,7 @@ Public Class CStatus
   ''' <summary>
   ''' power map; the collapsed text lists the powered parts in a fixed order.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CPowerMapTypeConverter))> Public Class CPowerMap
+  <System.ComponentModel.TypeConverter(GetType(CPowerMap.CPowerMapTypeConverter))> Public Class CPowerMap
 
     Public Class CPowerMapTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -2196,7 +2196,7 @@ Public Class CStatus
   ''' <summary>
   ''' receiver state; the collapsed text is the channel, then the demodulator.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CReceiverTypeConverter))> Public Class CReceiver
+  <System.ComponentModel.TypeConverter(GetType(CReceiver.CReceiverTypeConverter))> Public Class CReceiver
 
     Public Class CReceiverTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -2287,7 +2287,7 @@ Public Class CStatus
   ''' <summary>
   ''' transmitter state; the collapsed text is the state name.
   ''' </summary>
-  <ComponentModel.TypeConverter(GetType(CTransmitterTypeConverter))> Public Class CTransmitter
+  <ComponentModel.TypeConverter(GetType(CTransmitter.CTransmitterTypeConverter))> Public Class CTransmitter
 
     Public Class CTransmitterTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -2405,7 +2405,7 @@ Public Class CStatus
   ''' <summary>
   ''' configuration database state; the collapsed text is the flash state.
   ''' </summary>
-  <ComponentModel.TypeConverter(GetType(ConfigDatabaseTypeConverter))> Public Class CConfigDatabase
+  <ComponentModel.TypeConverter(GetType(CConfigDatabase.ConfigDatabaseTypeConverter))> Public Class CConfigDatabase
 
     Public Class ConfigDatabaseTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -2479,7 +2479,7 @@ Public Class CStatus
   ''' <summary>
   ''' satellite SNR; the collapsed text shows one decimal, such as 20.0 db.
   ''' </summary>
-  <ComponentModel.TypeConverter(GetType(CSNRTypeConverter))> Public Class CSNR
+  <ComponentModel.TypeConverter(GetType(CSNR.CSNRTypeConverter))> Public Class CSNR
 
     Public Class CSNRTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -2541,7 +2541,7 @@ Public Class CStatus
   ''' active satellite state decoded from the satellite message; the collapsed text is the
   ''' satellite name.
   ''' </summary>
-  <ComponentModel.TypeConverter(GetType(CSatelliteTypeConverter))> Public Class CSatellite
+  <ComponentModel.TypeConverter(GetType(CSatellite.CSatelliteTypeConverter))> Public Class CSatellite
 
     Public Class CSatelliteTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -2717,7 +2717,7 @@ Public Class CStatus
   ''' <summary>
   ''' operational mode; the collapsed text is the mode number.
   ''' </summary>
-  <ComponentModel.TypeConverter(GetType(COperationalModeTypeConverter))> Public Class COperationalMode
+  <ComponentModel.TypeConverter(GetType(COperationalMode.COperationalModeTypeConverter))> Public Class COperationalMode
 
     Public Class COperationalModeTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -2859,7 +2859,7 @@ Public Class CStatus
   ''' <summary>
   ''' terminal time that keeps running between time messages.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CTimeTypeConverter))> Public Class CInmarsatTime
+  <System.ComponentModel.TypeConverter(GetType(CInmarsatTime.CTimeTypeConverter))> Public Class CInmarsatTime
 
     Public Class CTimeTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -3024,7 +3024,7 @@ Public Class CStatus
   ''' traffic control level; hidden from the property grid.
   ''' </summary>
   <ComponentModel.Browsable(False)> _
-  <ComponentModel.TypeConverter(GetType(CTrafficControlConverter))> Public Class CTrafficControl
+  <ComponentModel.TypeConverter(GetType(CTrafficControl.CTrafficControlConverter))> Public Class CTrafficControl
 
     Public Class CTrafficControlConverter
       Inherits System.ComponentModel.TypeConverter
@@ -3106,7 +3106,7 @@ Public Class CStatus
   ''' <summary>
   ''' GTM link state; the collapsed text is the state, followed by the error when it is not none.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CGTMTypeConverter))> Public Class CGTM
+  <System.ComponentModel.TypeConverter(GetType(CGTM.CGTMTypeConverter))> Public Class CGTM
 
     Public Class CGTMTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -3234,7 +3234,7 @@ Public Class CStatus
   ''' <summary>
   ''' cellular modem state; the collapsed text is the signal strength.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CGPRSTypeConverter))> Public Class CGPRS
+  <System.ComponentModel.TypeConverter(GetType(CGPRS.CGPRSTypeConverter))> Public Class CGPRS
 
     Public Class CGPRSTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -3323,7 +3323,7 @@ Public Class CStatus
   ''' <summary>
   ''' cellular signal readings; an RSSI of 255 is shown as unknown in the collapsed text.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CGPRS_SNRTypeConverter))> Public Class CGPRS_SNR
+  <System.ComponentModel.TypeConverter(GetType(CGPRS_SNR.CGPRS_SNRTypeConverter))> Public Class CGPRS_SNR
 
     Public Class CGPRS_SNRTypeConverter
       Inherits System.ComponentModel.TypeConverter
@@ -3380,7 +3380,7 @@ Public Class CStatus
   ''' <summary>
   ''' IsatM2M return slot capacity. The collapsed text lists the usable slot lengths, or none.
   ''' </summary>
-  <System.ComponentModel.TypeConverter(GetType(CD2ReturnCapacityTypeConverter))> Public Class CD2ReturnCapacity
+  <System.ComponentModel.TypeConverter(GetType(CD2ReturnCapacity.CD2ReturnCapacityTypeConverter))> Public Class CD2ReturnCapacity
 
     Public Class CD2ReturnCapacityTypeConverter
       Inherits System.ComponentModel.TypeConverter
