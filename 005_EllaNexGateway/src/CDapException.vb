@@ -7,6 +7,12 @@ Public Class CDapException
 	Private mReturnCode As EReturnCode
 	Private mResponseCode As EResponseCode
 
+	Public Sub New(ByVal ReturnCode As EReturnCode, ByVal ResponseCode As EResponseCode)
+		MyBase.New(CDapSession.DescribeReturnCode(ReturnCode))
+		mReturnCode = ReturnCode
+		mResponseCode = ResponseCode
+	End Sub
+
 	Public ReadOnly Property ReturnCode() As EReturnCode
 		Get
 			Return mReturnCode
