@@ -99,12 +99,12 @@ Public Class CDecodePoll
         ' add the destination address & message descriptor
         '
         Select Case PollMessage.DestinationType
-            Case EDestinationType.Unaddressed
+            Case EDestinationType.UsePayload
                 bBytes.Set(DestinationAddress, bits, 8)
                 bits = bits + 8
                 bBytes.Set(bytes, bits, bytes.Length * 8)
                 bits = bits + (bytes.Length * 8)
-            Case EDestinationType.Dynamic
+            Case EDestinationType.Unrestricted
                 bBytes.Set(ControlWord, bits, 4)
                 bits = bits + 4
                 bBytes.Set(DestinationAddress, bits, 8)
