@@ -10,8 +10,10 @@ Public Class SqlCeConnection
     Public Property ConnectionString() As String
 
     Public Sub Open()
-        ' "data source='file'" is read by both engines alike.
-        Connection = New SqliteConnection(ConnectionString)
+        ' SQLite's own parser keeps the quotes of "data source='file'", so they are taken off here.
+        Dim Builder As New System.Data.Common.DbConnectionStringBuilder()
+        Builder.ConnectionString = ConnectionString
+        Connection = New SqliteConnection("Data Source=" & CStr(Builder("data source")))
         Connection.Open()
     End Sub
 
