@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Codes and field values of the gateway client library. Values that cross to dapc2 follow its
-''' header (stubs/dapc2/dapc2.h); combo boxes in the New Message dialog map index to value.
+''' stand-in (stubs/dapc2/dapc2.c); combo boxes in the New Message dialog map index to value.
 ''' </summary>
 Public Enum EReturnCode
     DAP_SUCCESS = 0
@@ -38,6 +38,12 @@ Public Enum EMessageCategory
     UserAlphanumeric = 2
     UserTransparent = 3
     Terminal = 4
+    ' Names the New Message dialog (006 CSendMessageForm) uses for the same values.
+    CannedText = 1
+    Numeric = 2
+    AlphaNumeric = 3
+    Transparent = 4
+    SATELLITE_TEXT = 5
 End Enum
 
 Public Enum EInformationType
@@ -50,18 +56,23 @@ End Enum
 
 Public Enum EPriority
     None = -1
+    NA = -1
 End Enum
 
 Public Enum ETransport
     None = -1
+    NA = -1
+    DplusOnly = 0
 End Enum
 
 Public Enum ESyncInterval
     None = -1
+    NA = -1
 End Enum
 
 Public Enum EProtocol
     DAP = 0
     DAP_XML = 1
     ZGP = 2
+    OrbComCsd = 3
 End Enum

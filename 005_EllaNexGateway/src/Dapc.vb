@@ -484,7 +484,7 @@ Public Module Dapc
 
     Public Declare Function DAP_set_connect_type Lib "dapc2.dll" (ByVal Session As System.IntPtr, ByVal DapConnect As EDapConnect) As EReturnCode
     Public Declare Function DAP_set_version Lib "dapc2.dll" (ByVal Session As System.IntPtr, ByVal DapConnect As EDapVersion) As EReturnCode
-    Public Declare Function DAP_set_server Lib "dapc2.dll" (ByVal Session As System.IntPtr, ByRef Server As String) As EReturnCode
+    Public Declare Function DAP_set_server Lib "dapc2.dll" (ByVal Session As System.IntPtr, ByVal Server As String) As EReturnCode
     Public Declare Function DAP_set_monitors Lib "dapc2.dll" (ByVal Session As System.IntPtr, ByVal TxCallback As DAP_monitor_callback, ByVal RxCallback As DAP_monitor_callback) As EReturnCode
 
     ''' <summary>
