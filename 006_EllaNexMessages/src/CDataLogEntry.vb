@@ -12,7 +12,7 @@ Public Class CDataLogEntry
 
     ''' <summary>
     ''' The constructor casts the type byte straight to this enum, so the member order is the wire
-    ''' numbering and must not change. Poll is 21 and Last is 22.
+    ''' numbering and must not change. Poll is 21, TimeSequence 22, StateSaveRecall 23 and Last 24.
     ''' </summary>
     Public Enum EEntryType
         Invalid
@@ -37,6 +37,8 @@ Public Class CDataLogEntry
         Low_Power_Exit
         Terminal_Error
         Poll    '21 Polls NOT from standard groups.
+        TimeSequence
+        StateSaveRecall
         Last
     End Enum
 

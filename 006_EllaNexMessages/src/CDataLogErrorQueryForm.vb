@@ -56,7 +56,7 @@ Public Class CDataLogErrorQueryForm
     Public ReadOnly Property Skip() As Integer
         Get
             Dim value As Integer
-            If SendIntervalRadioButton.Enabled Then
+            If SendIntervalRadioButton.Checked Then
                 value = SkipComboBox.SelectedIndex
             End If
             Return value

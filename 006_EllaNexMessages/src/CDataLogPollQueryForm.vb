@@ -81,7 +81,7 @@ Public Class CDataLogPollQueryForm
 
     Public ReadOnly Property Skip() As Integer
         Get
-            If SendIntervalRadioButton.Enabled Then
+            If SendIntervalRadioButton.Checked Then
                 Skip = SkipComboBox.SelectedIndex
             End If
         End Get

@@ -117,7 +117,7 @@ Public Class CDataLogStatusQueryForm
 
             ' leave at default value when interval is not configured.
 
-            If Me.SendIntervalRadioButton.Enabled Then
+            If Me.SendIntervalRadioButton.Checked Then
                 ' Index n sends every (n+1)th interval.
                 Return Me.SkipComboBox.SelectedIndex
             End If

@@ -32,10 +32,10 @@ Partial Public Class CSendMessageForm
                 Me.IntervalNumericUpDown.Value = Value.RepeatInterval
             End If
             ' Date.MinValue means no deferral.
-            If Value.DeferredTime <> Date.MinValue Then
+            If Value.DeferredDeliveryTime <> Date.MinValue Then
                 Me.DeferCheckBox.Checked = True
-                Me.DeferDateDateTimePicker.Value = Value.DeferredTime
-                Me.DeferTimeDateTimePicker.Value = Value.DeferredTime
+                Me.DeferDateDateTimePicker.Value = Value.DeferredDeliveryTime
+                Me.DeferTimeDateTimePicker.Value = Value.DeferredDeliveryTime
             End If
             Me.TerminalAckCheckBox.Checked = Value.TerminalAcknowledgementRequested
             Me.SyncCheckBox.Checked = (Value.SyncInterval <> ESyncInterval.NA)
@@ -386,7 +386,7 @@ Partial Public Class CSendMessageForm
             If Not Me.SyncCheckBox.Checked Then DapSubmit.RepeatInterval = CShort(Me.IntervalNumericUpDown.Value)
         End If
         ' The date comes from one picker and the time of day from the other.
-        If Me.DeferCheckBox.Checked Then DapSubmit.DeferredTime = Me.DeferDateDateTimePicker.Value.Date.Add(Me.DeferTimeDateTimePicker.Value.TimeOfDay)
+        If Me.DeferCheckBox.Checked Then DapSubmit.DeferredDeliveryTime = Me.DeferDateDateTimePicker.Value.Date.Add(Me.DeferTimeDateTimePicker.Value.TimeOfDay)
         DapSubmit.TerminalAcknowledgementRequested = Me.TerminalAckCheckBox.Checked
         If Me.SyncCheckBox.Checked Then
             DapSubmit.SyncInterval = CType(Me.SyncComboBox.SelectedIndex, ESyncInterval)

@@ -79,6 +79,7 @@ Partial Public Class CSendMessageForm
   Private mUserAsciiTextBoxUpdate As Boolean
   Private mUserHexTextBoxUpdate As Boolean
   Private mDisableWarning As Boolean
+  Private mDisableTabCheck As Boolean
 
   Public Sub New()
 

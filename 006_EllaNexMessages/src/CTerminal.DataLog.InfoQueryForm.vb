@@ -70,7 +70,7 @@ Public Class CDataLogInfoQueryForm
 
     Public ReadOnly Property Skip() As Integer
         Get
-            If SendIntervalRadioButton.Enabled Then
+            If SendIntervalRadioButton.Checked Then
                 Return SkipComboBox.SelectedIndex
             End If
         End Get
@@ -187,7 +187,7 @@ Public Class CDataLogInfoQueryForm
         ' 8191 is 5 * 1440 + 991 minutes, the 5 days + 16:31 in the message; None keeps the dialog
         ' open.
         If Interval > 8191 Then
-            MessageBox.Show("The maximum interval is 5 days + 16:31.", "logstatquery Command", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            MessageBox.Show("The maximum interval is 5 days + 16:31.", "loginfoquery Command", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             Me.DialogResult = Windows.Forms.DialogResult.None
         End If
     End Sub

@@ -1633,9 +1633,9 @@ Public Class CTerminalCommand
 
         Try
             For Each q As String In HexString.Split(","c)
-                'how many bytes in the message?
+                'how many bytes in the message? An odd trailing digit rounds up and fails below.
                 HexString = q
-                c = HexString.Length \ 2
+                c = (HexString.Length + 1) \ 2
                 ReDim B(c - 1)
 
                 For i = 0 To c - 1
@@ -1646,7 +1646,7 @@ Public Class CTerminalCommand
         Catch x As ArgumentOutOfRangeException
             Throw (New CTerminalCommandException("odd number of hex digits"))
         Catch x As FormatException
-            Throw New CTerminalCommandException(String.Format("non-hexadecimal characters ""{1:s}""", (ByteList.Count + 1), HexString.Substring(s, 2)))
+            Throw New CTerminalCommandException(String.Format("non-hexadecimal characters ""{1:s}""", (ByteList.Count + 1), HexString.Substring(i * 2, 2)))
         End Try
 
         Return ByteList

@@ -547,7 +547,7 @@ Partial Public Class CSendMessageForm
         Dim DapSubmit As New CDapSubmit
 
         DapSubmit.MessageCategory = EMessageCategory.SATELLITE_TEXT
-        DapSubmit.InformationType = 13
+        DapSubmit.InformationType = CType(13, EInformationType)
         DapSubmit.Payload = CUtilities.BytesToHex(GetTextPayload, 0, -1)
         SendMessage(DapSubmit)
     End Sub
