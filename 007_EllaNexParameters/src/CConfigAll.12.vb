@@ -3,12 +3,6 @@
 Partial Public Class CConfigAll
     Inherits EllaNex.Utilities.CFriendlyTypeDescriptor
 
-    ''' <summary>
-    ''' Every property in this file reads and writes through this store. None of them checks it
-    ''' first, so it must be assigned before the grid touches any property here, or a
-    ''' NullReferenceException results.
-    ''' </summary>
-    Private mParameters As EllaNex.Configuration.CParameters
 
 #Region "07 - Alarms"
     ''' <summary>

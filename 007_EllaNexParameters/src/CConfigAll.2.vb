@@ -568,12 +568,12 @@ Partial Public Class CConfigAll
         Get
             ' The value is read from mParameters on every access and never cached here. The
             ' grid therefore always shows what mParameters currently holds.
-            Return mParameters.Parameter(CParameters.Parameters.AlarmsNotify)
+            Return mParameters.Parameter(CParameters.EParm.AlarmNotify)
         End Get
         Set(ByVal Value As ULong)
             ' The value is written straight into mParameters with no range check in this
             ' property. Any 64-bit value entered through the grid is passed on.
-            mParameters.Parameter(CParameters.Parameters.AlarmsNotify) = Value
+            mParameters.Parameter(CParameters.EParm.AlarmNotify) = Value
         End Set
     End Property
 
@@ -581,13 +581,13 @@ Partial Public Class CConfigAll
         ' An entry counts as changed only when mParameters reports a value that differs from
         ' its default for this key. Only then does the grid show it in bold and include it
         ' when saving.
-        Return Not mParameters.IsDefault(CParameters.Parameters.AlarmsNotify)
+        Return Not mParameters.IsDefault(CParameters.EParm.AlarmNotify)
     End Function
 
     Public Sub Resetx003d_AlarmNotify()
         ' The default value is kept in mParameters rather than here. Resetting therefore uses
         ' the same source that IsDefault compares against.
-        mParameters.Reset(CParameters.Parameters.AlarmsNotify)
+        mParameters.Reset(CParameters.EParm.AlarmNotify)
     End Sub
 
     ''' <summary>
@@ -598,19 +598,19 @@ Partial Public Class CConfigAll
     <System.ComponentModel.Editor(GetType(x003e_TimerNotifyBitEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.Category("08 - Timers"), System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Status notification enable bitmap for Timers 0-63. Timers must be enabled in 0x45. This parameter overrides 0x4e.")> _
     Public Property x003e_TimerNotify() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.TimersNotify)
+            Return mParameters.Parameter(CParameters.EParm.TimerNotify)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.TimersNotify) = Value
+            mParameters.Parameter(CParameters.EParm.TimerNotify) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex003e_TimerNotify() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.TimersNotify)
+        Return Not mParameters.IsDefault(CParameters.EParm.TimerNotify)
     End Function
 
     Public Sub Resetx003e_TimerNotify()
-        mParameters.Reset(CParameters.Parameters.TimersNotify)
+        mParameters.Reset(CParameters.EParm.TimerNotify)
     End Sub
 
     ''' <summary>
@@ -623,19 +623,19 @@ Partial Public Class CConfigAll
     <System.ComponentModel.Editor(GetType(x003f_ActionNotify2BitEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.Category("06 - Actions"), System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Status notification enable bitmap for Actions 64-127. Actions must be enabled in 0x45. This parameter overrides 0x4e.")> _
     Public Property x003f_ActionNotify2() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.ActionsNotify2)
+            Return mParameters.Parameter(CParameters.EParm.ActionNotify2)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.ActionsNotify2) = Value
+            mParameters.Parameter(CParameters.EParm.ActionNotify2) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex003f_ActionNotify2() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.ActionsNotify2)
+        Return Not mParameters.IsDefault(CParameters.EParm.ActionNotify2)
     End Function
 
     Public Sub Resetx003f_ActionNotify2()
-        mParameters.Reset(CParameters.Parameters.ActionsNotify2)
+        mParameters.Reset(CParameters.EParm.ActionNotify2)
     End Sub
 
     ''' <summary>
@@ -646,19 +646,19 @@ Partial Public Class CConfigAll
     <System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Password for user access (0 means no password required)"), System.ComponentModel.Category("03 - Host Interface")> _
     Public Property x0040_UserPassword() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.UserPassword)
+            Return mParameters.Parameter(CParameters.EParm.UserPassword)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.UserPassword) = Value
+            mParameters.Parameter(CParameters.EParm.UserPassword) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex0040_UserPassword() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.UserPassword)
+        Return Not mParameters.IsDefault(CParameters.EParm.UserPassword)
     End Function
 
     Public Sub Resetx0040_UserPassword()
-        mParameters.Reset(CParameters.Parameters.UserPassword)
+        mParameters.Reset(CParameters.EParm.UserPassword)
     End Sub
 
     ''' <summary>
@@ -668,19 +668,19 @@ Partial Public Class CConfigAll
     <System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Password for service provider access"), System.ComponentModel.Category("03 - Host Interface")> _
     Public Property x0041_ProviderPassword() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.ProviderPassword)
+            Return mParameters.Parameter(CParameters.EParm.ServiceProviderPassword)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.ProviderPassword) = Value
+            mParameters.Parameter(CParameters.EParm.ServiceProviderPassword) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex0041_ProviderPassword() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.ProviderPassword)
+        Return Not mParameters.IsDefault(CParameters.EParm.ServiceProviderPassword)
     End Function
 
     Public Sub Resetx0041_ProviderPassword()
-        mParameters.Reset(CParameters.Parameters.ProviderPassword)
+        mParameters.Reset(CParameters.EParm.ServiceProviderPassword)
     End Sub
 
     ''' <summary>
@@ -730,19 +730,19 @@ Partial Public Class CConfigAll
     <System.ComponentModel.Editor(GetType(x0045_AutoNotification0BitEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.Category("03 - Host Interface"), System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Enables unsolicited status reports to serial port")> _
     Public Property x0045_AutoNotification0() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.AutoNotification0)
+            Return mParameters.Parameter(CParameters.EParm.AutoNotification0)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.AutoNotification0) = Value
+            mParameters.Parameter(CParameters.EParm.AutoNotification0) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex0045_AutoNotification0() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.AutoNotification0)
+        Return Not mParameters.IsDefault(CParameters.EParm.AutoNotification0)
     End Function
 
     Public Sub Resetx0045_AutoNotification0()
-        mParameters.Reset(CParameters.Parameters.AutoNotification0)
+        mParameters.Reset(CParameters.EParm.AutoNotification0)
     End Sub
 
     ''' <summary>
@@ -753,19 +753,19 @@ Partial Public Class CConfigAll
     <System.ComponentModel.Editor(GetType(x0046_AutoNotification1BitEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.Description("Enables unsolicited status reports to serial port"), System.ComponentModel.Category("03 - Host Interface"), System.ComponentModel.TypeConverter(GetType(CHexTypeConverter))> _
     Public Property x0046_AutoNotification1() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.AutoNotification1)
+            Return mParameters.Parameter(CParameters.EParm.AutoNotification1)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.AutoNotification1) = Value
+            mParameters.Parameter(CParameters.EParm.AutoNotification1) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex0046_AutoNotification1() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.AutoNotification1)
+        Return Not mParameters.IsDefault(CParameters.EParm.AutoNotification1)
     End Function
 
     Public Sub Resetx0046_AutoNotification1()
-        mParameters.Reset(CParameters.Parameters.AutoNotification1)
+        mParameters.Reset(CParameters.EParm.AutoNotification1)
     End Sub
 
     ''' <summary>
@@ -924,19 +924,19 @@ Partial Public Class CConfigAll
     <System.ComponentModel.Editor(GetType(x004e_TimerAlarmNotifyBitEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Status notification for timers and alarms. Timers and alarms must be enabled in 0x45."), System.ComponentModel.Category("03 - Host Interface")> _
     Public Property x004e_TimerAlarmNotify() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.TimerAlarmNotify)
+            Return mParameters.Parameter(CParameters.EParm.TimerAlarmNotification)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.TimerAlarmNotify) = Value
+            mParameters.Parameter(CParameters.EParm.TimerAlarmNotification) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex004e_TimerAlarmNotify() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.TimerAlarmNotify)
+        Return Not mParameters.IsDefault(CParameters.EParm.TimerAlarmNotification)
     End Function
 
     Public Sub Resetx004e_TimerAlarmNotify()
-        mParameters.Reset(CParameters.Parameters.TimerAlarmNotify)
+        mParameters.Reset(CParameters.EParm.TimerAlarmNotification)
     End Sub
 
     ''' <summary>
@@ -947,97 +947,97 @@ Partial Public Class CConfigAll
     <System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Category("06 - Actions"), System.ComponentModel.Editor(GetType(x004f_ActionNotify1BitEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.Description("Status notification enable bitmap for Actions 0-63. Actions must be enabled in 0x45. This parameter overrides 0x4e.")> _
     Public Property x004f_ActionNotify1() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.ActionsNotify1)
+            Return mParameters.Parameter(CParameters.EParm.ActionNotify1)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.ActionsNotify1) = Value
+            mParameters.Parameter(CParameters.EParm.ActionNotify1) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex004f_ActionNotify1() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.ActionsNotify1)
+        Return Not mParameters.IsDefault(CParameters.EParm.ActionNotify1)
     End Function
 
     Public Sub Resetx004f_ActionNotify1()
-        mParameters.Reset(CParameters.Parameters.ActionsNotify1)
+        mParameters.Reset(CParameters.EParm.ActionNotify1)
     End Sub
 
     ''' <summary>
     ''' The four low-power schedules share CScheduleEditor and differ only in their
-    ''' CParameters.Parameters key. Schedule n is parameter 0x50+n, so schedule 2 is x0052. The
+    ''' CParameters.EParm key. Schedule n is parameter 0x50+n, so schedule 2 is x0052. The
     ''' description makes each schedule depend on the active operation mode, which this class
     ''' does not check.
     ''' </summary>
     <System.ComponentModel.Editor(GetType(CScheduleEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.Category("04 - Schedule"), System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Low Power schedule 0 (must be enabled by active operation mode)")> _
     Public Property x0050_Schedule0() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.Schedule0)
+            Return mParameters.Parameter(CParameters.EParm.Schedule0)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.Schedule0) = Value
+            mParameters.Parameter(CParameters.EParm.Schedule0) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex0050_Schedule0() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.Schedule0)
+        Return Not mParameters.IsDefault(CParameters.EParm.Schedule0)
     End Function
 
     Public Sub Resetx0050_Schedule0()
-        mParameters.Reset(CParameters.Parameters.Schedule0)
+        mParameters.Reset(CParameters.EParm.Schedule0)
     End Sub
 
     <System.ComponentModel.Editor(GetType(CScheduleEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.Category("04 - Schedule"), System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Low Power schedule 1 (must be enabled by active operation mode)")> _
     Public Property x0051_Schedule1() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.Schedule1)
+            Return mParameters.Parameter(CParameters.EParm.Schedule1)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.Schedule1) = Value
+            mParameters.Parameter(CParameters.EParm.Schedule1) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex0051_Schedule1() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.Schedule1)
+        Return Not mParameters.IsDefault(CParameters.EParm.Schedule1)
     End Function
 
     Public Sub Resetx0051_Schedule1()
-        mParameters.Reset(CParameters.Parameters.Schedule1)
+        mParameters.Reset(CParameters.EParm.Schedule1)
     End Sub
 
     <System.ComponentModel.Editor(GetType(CScheduleEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.Category("04 - Schedule"), System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Low Power schedule 2 (must be enabled by active operation mode)")> _
     Public Property x0052_Schedule2() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.Schedule2)
+            Return mParameters.Parameter(CParameters.EParm.Schedule2)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.Schedule2) = Value
+            mParameters.Parameter(CParameters.EParm.Schedule2) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex0052_Schedule2() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.Schedule2)
+        Return Not mParameters.IsDefault(CParameters.EParm.Schedule2)
     End Function
 
     Public Sub Resetx0052_Schedule2()
-        mParameters.Reset(CParameters.Parameters.Schedule2)
+        mParameters.Reset(CParameters.EParm.Schedule2)
     End Sub
 
     <System.ComponentModel.Editor(GetType(CScheduleEditor), GetType(System.Drawing.Design.UITypeEditor)), System.ComponentModel.Category("04 - Schedule"), System.ComponentModel.TypeConverter(GetType(CHexTypeConverter)), System.ComponentModel.Description("Low Power schedule 3 (must be enabled by active operation mode)")> _
     Public Property x0053_Schedule3() As ULong
         Get
-            Return mParameters.Parameter(CParameters.Parameters.Schedule3)
+            Return mParameters.Parameter(CParameters.EParm.Schedule3)
         End Get
         Set(ByVal Value As ULong)
-            mParameters.Parameter(CParameters.Parameters.Schedule3) = Value
+            mParameters.Parameter(CParameters.EParm.Schedule3) = Value
         End Set
     End Property
 
     Public Function ShouldSerializex0053_Schedule3() As Boolean
-        Return Not mParameters.IsDefault(CParameters.Parameters.Schedule3)
+        Return Not mParameters.IsDefault(CParameters.EParm.Schedule3)
     End Function
 
     Public Sub Resetx0053_Schedule3()
-        mParameters.Reset(CParameters.Parameters.Schedule3)
+        mParameters.Reset(CParameters.EParm.Schedule3)
     End Sub
 
 End Class

@@ -7,9 +7,9 @@ Public Class CIOEditorForm
         IOWakeupListRefresh()
         ' Setting Value raises ValueChanged, which syncs the check box and writes the value back
         ' to the copy. Values outside 0..65535 make NumericUpDown throw.
-        PollNumericUpDown.Value = mTemporaryParameters.Parameter(EParameter.IO_PeriodicWakeupPoll)
+        PollNumericUpDown.Value = mTemporaryParameters.Parameter(CParameters.EParm.IOLPPolling)
 
-        Dim aCIOLinesSetup2Parameter As New CIOLinesSetup2Parameter(mTemporaryParameters.Parameter(EParameter.IO_Setup2))
+        Dim aCIOLinesSetup2Parameter As New CIOLinesSetup2Parameter(mTemporaryParameters.Parameter(CParameters.EParm.IOLinesSetup2))
         ' Only FallingEdge shows as checked. Checking raises CheckedChanged, which rewrites
         ' IO_Setup2 from the same value.
         SerialLatchCheckBox.Checked = (aCIOLinesSetup2Parameter.RS232Latch = CIOLinesSetup2Parameter.ERS232LatchType.FallingEdge)
@@ -47,11 +47,11 @@ Public Class CIOEditorForm
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' Only these five parameters are written back, so any other change made to the copy is
         ' dropped. Nothing is written on Cancel.
-        mOriginalParameters.Parameter(EParameter.IO_Setup1) = mTemporaryParameters.Parameter(EParameter.IO_Setup1)
-        mOriginalParameters.Parameter(EParameter.IO_Setup2) = mTemporaryParameters.Parameter(EParameter.IO_Setup2)
-        mOriginalParameters.Parameter(EParameter.IO_LowPowerWakeup1And2) = mTemporaryParameters.Parameter(EParameter.IO_LowPowerWakeup1And2)
-        mOriginalParameters.Parameter(EParameter.IO_LowPowerWakeup3And4) = mTemporaryParameters.Parameter(EParameter.IO_LowPowerWakeup3And4)
-        mOriginalParameters.Parameter(EParameter.IO_PeriodicWakeupPoll) = mTemporaryParameters.Parameter(EParameter.IO_PeriodicWakeupPoll)
+        mOriginalParameters.Parameter(CParameters.EParm.IOLinesSetup1) = mTemporaryParameters.Parameter(CParameters.EParm.IOLinesSetup1)
+        mOriginalParameters.Parameter(CParameters.EParm.IOLinesSetup2) = mTemporaryParameters.Parameter(CParameters.EParm.IOLinesSetup2)
+        mOriginalParameters.Parameter(CParameters.EParm.IOLPWakeup1) = mTemporaryParameters.Parameter(CParameters.EParm.IOLPWakeup1)
+        mOriginalParameters.Parameter(CParameters.EParm.IOLPWakeup2) = mTemporaryParameters.Parameter(CParameters.EParm.IOLPWakeup2)
+        mOriginalParameters.Parameter(CParameters.EParm.IOLPPolling) = mTemporaryParameters.Parameter(CParameters.EParm.IOLPPolling)
 
         DialogResult = System.Windows.Forms.DialogResult.OK
         Close()
@@ -74,21 +74,21 @@ Public Class CIOEditorForm
         IOLinesListView.Items.Clear()
 
         Dim TmpList As System.Windows.Forms.ListViewItem
-        Dim TmpValue As UInt64 = mTemporaryParameters.Parameter(EParameter.IO_Setup1)
+        Dim TmpValue As UInt64 = mTemporaryParameters.Parameter(CParameters.EParm.IOLinesSetup1)
         For TmpIndex As Integer = 0 To 3
-            Dim TmpCIOLinesSetup1Parameter As New EllaNex.Configuration.CIOLinesSetup1Parameter(TmpValue >> (8 * TmpIndex))
+            Dim TmpCIOLinesSetup1Parameter As New CIOLinesSetup1Parameter(TmpValue >> (8 * TmpIndex))
             ' The 1-based line number is converted to the item's text.
             TmpList = New System.Windows.Forms.ListViewItem(TmpIndex + 1)
             Select Case TmpCIOLinesSetup1Parameter.Line1Type
-                Case EllaNex.Configuration.CIOLinesSetup1Parameter.EIOType.DigitalIn
+                Case CIOLinesSetup1Parameter.EIOType.DigitalIn
                     TmpList.SubItems.Add("Digital input")
-                Case EllaNex.Configuration.CIOLinesSetup1Parameter.EIOType.DigitalOut
+                Case CIOLinesSetup1Parameter.EIOType.DigitalOut
                     TmpList.SubItems.Add("Digital output")
-                Case EllaNex.Configuration.CIOLinesSetup1Parameter.EIOType.AnalogInVoltage
+                Case CIOLinesSetup1Parameter.EIOType.AnalogInVoltage
                     TmpList.SubItems.Add("Analog voltage input")
-                Case EllaNex.Configuration.CIOLinesSetup1Parameter.EIOType.AnalogInCurrent
+                Case CIOLinesSetup1Parameter.EIOType.AnalogInCurrent
                     TmpList.SubItems.Add("Analog current input")
-                Case EllaNex.Configuration.CIOLinesSetup1Parameter.EIOType.HighImpedance
+                Case CIOLinesSetup1Parameter.EIOType.HighImpedance
                     TmpList.SubItems.Add("High-Z")
                 Case Else
                     TmpList.SubItems.Add("Unknown")
@@ -96,7 +96,7 @@ Public Class CIOEditorForm
 
             'Line level
             Select Case TmpCIOLinesSetup1Parameter.Line1Type
-                Case EllaNex.Configuration.CIOLinesSetup1Parameter.EIOType.DigitalIn, EllaNex.Configuration.CIOLinesSetup1Parameter.EIOType.DigitalOut
+                Case CIOLinesSetup1Parameter.EIOType.DigitalIn, CIOLinesSetup1Parameter.EIOType.DigitalOut
                     If TmpCIOLinesSetup1Parameter.Line1Invert = True Then
                         TmpList.SubItems.Add("Inverted")
                     Else
@@ -134,9 +134,9 @@ Public Class CIOEditorForm
         For TmpIndex As Integer = 0 To 3
             Select Case TmpIndex
                 Case 0
-                    TmpValue = mTemporaryParameters.Parameter(EParameter.IO_LowPowerWakeup1And2)
+                    TmpValue = mTemporaryParameters.Parameter(CParameters.EParm.IOLPWakeup1)
                 Case 2
-                    TmpValue = mTemporaryParameters.Parameter(EParameter.IO_LowPowerWakeup3And4)
+                    TmpValue = mTemporaryParameters.Parameter(CParameters.EParm.IOLPWakeup2)
                 Case 1, 3
                     ' Odd entries reuse the value loaded on the previous pass, so the cases must
                     ' run in index order. Each parameter packs two 16-bit entries, e.g. wake-up 4
@@ -195,12 +195,12 @@ Public Class CIOEditorForm
             Dim TmpSelectedLine As Integer = IOLinesListView.SelectedIndices.Item(0)
             ' The editor gets the whole IO_Setup1 value and returns all four lines. Only the
             ' selected line is shown.
-            TmpCIOLinesEditorForm.Value = mTemporaryParameters.Parameter(EParameter.IO_Setup1)
+            TmpCIOLinesEditorForm.Value = mTemporaryParameters.Parameter(CParameters.EParm.IOLinesSetup1)
             TmpCIOLinesEditorForm.ShowLine(TmpSelectedLine)
 
             If TmpCIOLinesEditorForm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 ' The list is rebuilt only on OK, so a cancelled edit leaves the copy unchanged.
-                mTemporaryParameters.Parameter(EParameter.IO_Setup1) = TmpCIOLinesEditorForm.Value
+                mTemporaryParameters.Parameter(CParameters.EParm.IOLinesSetup1) = TmpCIOLinesEditorForm.Value
                 IOLinesListRefresh()
             End If
 
@@ -229,9 +229,9 @@ Public Class CIOEditorForm
             ' boxes are relabelled for 3 and 4.
             Select Case TmpSelectedWakeup
                 Case 0, 1
-                    TmpCIOWakeupEditorForm.Value = mTemporaryParameters.Parameter(EParameter.IO_LowPowerWakeup1And2)
+                    TmpCIOWakeupEditorForm.Value = mTemporaryParameters.Parameter(CParameters.EParm.IOLPWakeup1)
                 Case 2, 3
-                    TmpCIOWakeupEditorForm.Value = mTemporaryParameters.Parameter(EParameter.IO_LowPowerWakeup3And4)
+                    TmpCIOWakeupEditorForm.Value = mTemporaryParameters.Parameter(CParameters.EParm.IOLPWakeup2)
                     TmpCIOWakeupEditorForm.Wakeup1GroupBox.Text = "Wake-up 3"
                     TmpCIOWakeupEditorForm.Wakeup2GroupBox.Text = "Wake-up 4"
             End Select
@@ -249,9 +249,9 @@ Public Class CIOEditorForm
                 ' The whole pair is written back, including the half that was hidden.
                 Select Case TmpSelectedWakeup
                     Case 0, 1
-                        mTemporaryParameters.Parameter(EParameter.IO_LowPowerWakeup1And2) = TmpCIOWakeupEditorForm.Value
+                        mTemporaryParameters.Parameter(CParameters.EParm.IOLPWakeup1) = TmpCIOWakeupEditorForm.Value
                     Case 2, 3
-                        mTemporaryParameters.Parameter(EParameter.IO_LowPowerWakeup3And4) = TmpCIOWakeupEditorForm.Value
+                        mTemporaryParameters.Parameter(CParameters.EParm.IOLPWakeup2) = TmpCIOWakeupEditorForm.Value
                 End Select
                 IOWakeupListRefresh()
             End If
@@ -269,7 +269,7 @@ Public Class CIOEditorForm
         If mTemporaryParameters IsNot Nothing Then
             ' DecimalPlaces is 0 and Minimum is 0, so the conversion gets a whole number from 0 to
             ' 65535.
-            mTemporaryParameters.Parameter(EParameter.IO_PeriodicWakeupPoll) = System.Convert.ToUInt64(PollNumericUpDown.Value)
+            mTemporaryParameters.Parameter(CParameters.EParm.IOLPPolling) = System.Convert.ToUInt64(PollNumericUpDown.Value)
         End If
     End Sub
 
@@ -289,13 +289,13 @@ Public Class CIOEditorForm
 
     Private Sub SerialLatchCheckBox_CheckedChanged(sender As Object, e As EventArgs) Handles SerialLatchCheckBox.CheckedChanged
         ' Starts from the current IO_Setup2 rather than zero and changes only RS232Latch.
-        Dim aCIOLinesSetup2Parameter As New CIOLinesSetup2Parameter(mTemporaryParameters.Parameter(EParameter.IO_Setup2))
+        Dim aCIOLinesSetup2Parameter As New CIOLinesSetup2Parameter(mTemporaryParameters.Parameter(CParameters.EParm.IOLinesSetup2))
         If SerialLatchCheckBox.Checked Then
             aCIOLinesSetup2Parameter.RS232Latch = CIOLinesSetup2Parameter.ERS232LatchType.FallingEdge
         Else
             aCIOLinesSetup2Parameter.RS232Latch = CIOLinesSetup2Parameter.ERS232LatchType.None
         End If
 
-        mTemporaryParameters.Parameter(EParameter.IO_Setup2) = aCIOLinesSetup2Parameter.Data
+        mTemporaryParameters.Parameter(CParameters.EParm.IOLinesSetup2) = aCIOLinesSetup2Parameter.Data
     End Sub
 End Class

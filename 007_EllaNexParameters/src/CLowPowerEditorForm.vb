@@ -84,10 +84,10 @@ Public Class CLowPowerEditorForm
         mOriginalParameters.Parameter(CParameters.EParm.Schedule0Period + 6) = mTemporaryParameters.Parameter(CParameters.EParm.Schedule0Period + 6)
         mOriginalParameters.Parameter(CParameters.EParm.Schedule0Period + 7) = mTemporaryParameters.Parameter(CParameters.EParm.Schedule0Period + 7)
         mOriginalParameters.Parameter(CParameters.EParm.ScheduleOffsetSecs) = mTemporaryParameters.Parameter(CParameters.EParm.ScheduleOffsetSecs)
+        mOriginalParameters.Parameter(CParameters.EParm.PowerMode0) = mTemporaryParameters.Parameter(CParameters.EParm.PowerMode0)
         mOriginalParameters.Parameter(CParameters.EParm.PowerMode1) = mTemporaryParameters.Parameter(CParameters.EParm.PowerMode1)
         mOriginalParameters.Parameter(CParameters.EParm.PowerMode2) = mTemporaryParameters.Parameter(CParameters.EParm.PowerMode2)
         mOriginalParameters.Parameter(CParameters.EParm.PowerMode3) = mTemporaryParameters.Parameter(CParameters.EParm.PowerMode3)
-        mOriginalParameters.Parameter(CParameters.EParm.PowerMode4) = mTemporaryParameters.Parameter(CParameters.EParm.PowerMode4)
         ' The sync schedule is copied back only when the original reports it as writable.
         ' Otherwise its edited value is discarded.
         If mOriginalParameters.IsWritable(CParameters.EParm.SyncSchedule) Then
@@ -415,8 +415,8 @@ Public Class CLowPowerEditorForm
         PowerModeListView.Items.Clear()
         For index = 0 To 3
             ' The four power modes are taken to be consecutive EParm values starting at
-            ' PowerMode1.
-            eParm = CParameters.EParm.PowerMode1 + index
+            ' PowerMode0.
+            eParm = CParameters.EParm.PowerMode0 + index
             mode = New CPowerModeParameter(mTemporaryParameters, eParm)
             itm = New ListViewItem(index.ToString)
             ' Object.Equals compares through Equals and treats two Nothing values as equal.
@@ -454,10 +454,10 @@ Public Class CLowPowerEditorForm
 
         If PowerModeListView.SelectedIndices.Count = 1 Then
             powerModeIndex = PowerModeListView.SelectedIndices(0)
-            frmPowerModeEditor.Value = mTemporaryParameters.Parameter(CParameters.EParm.PowerMode1 + powerModeIndex)
+            frmPowerModeEditor.Value = mTemporaryParameters.Parameter(CParameters.EParm.PowerMode0 + powerModeIndex)
             frmPowerModeEditor.Number = powerModeIndex
             If frmPowerModeEditor.ShowDialog = DialogResult.OK Then
-                mTemporaryParameters.Parameter(CParameters.EParm.PowerMode1 + powerModeIndex) = frmPowerModeEditor.Value()
+                mTemporaryParameters.Parameter(CParameters.EParm.PowerMode0 + powerModeIndex) = frmPowerModeEditor.Value()
                 PowerModeListRefresh()
             End If
             PowerModeListView.Focus()

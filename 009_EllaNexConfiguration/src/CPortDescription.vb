@@ -404,6 +404,13 @@ Public Class CPortDescription
                                                    "F0", "F1", "F2", "F3", "F4", "F5", "F6", "F7", "F8", "F9", "FA", "FB", "FC", "FD", "FE", "FF - clear counters"}
 
     ''' <summary>
+    ''' Port lists by use, each the module number of its PortDescription table. The wake-up ports
+    ''' of the IO lines are the IO module's (6), as CIOWakeupEditorForm lists them.
+    ''' </summary>
+    Public Enum EPortListType
+        SerialTx = 6
+    End Enum
+    ''' <summary>
     ''' Indexed by module number 0x00 to 0x0F. Entry i must line up with ModuleDescription(i), so
     ''' reordering one array without the other shows the wrong port list under a module name. For
     ''' example, index 5 is GPSModule and ModuleDescription(5) is "05 - GPS". Index 8 holds

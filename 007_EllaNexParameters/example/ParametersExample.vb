@@ -1,0 +1,45 @@
+Imports EllaNex.Configuration
+Imports EllaNex.Parameters
+
+''' <summary>
+''' Shows the parameter sheet CConfigAll in a property grid over a CParameters of the highest
+''' build, with one button per parameter dialog; each dialog edits the same CParameters.
+''' </summary>
+Module ParametersExample
+
+    Private mParameters As New CParameters(True)
+    Private mGrid As New PropertyGrid
+
+    Sub Main()
+        Dim f As New Form
+        f.Text = "Parameters"
+        f.ClientSize = New Size(720, 560)
+        mGrid.Dock = DockStyle.Fill
+        mGrid.SelectedObject = New CConfigAll(mParameters)
+        Dim buttons As New FlowLayoutPanel
+        buttons.Dock = DockStyle.Bottom
+        buttons.Height = 64
+        Dim dialogs As Type() = {GetType(CDataLogConfigForm), GetType(CGPSControlForm), GetType(CSatelliteControlForm), _
+            GetType(CLowPowerEditorForm), GetType(CMessageHandelingForm), GetType(CIOEditorForm), GetType(CTransformersEditorForm)}
+        For Each d As Type In dialogs
+            Dim b As New Button
+            b.Text = d.Name.Substring(1).Replace("Form", "")
+            b.AutoSize = True
+            b.Tag = d
+            AddHandler b.Click, AddressOf OpenDialog
+            buttons.Controls.Add(b)
+        Next
+        f.Controls.Add(mGrid)
+        f.Controls.Add(buttons)
+        Application.Run(f)
+    End Sub
+
+    Private Sub OpenDialog(ByVal sender As Object, ByVal e As EventArgs)
+        ' Every dialog has a Parameters property; a new instance is opened each time.
+        Dim d As Form = CType(Activator.CreateInstance(CType(CType(sender, Button).Tag, Type)), Form)
+        CallByName(d, "Parameters", CallType.Set, mParameters)
+        d.ShowDialog()
+        mGrid.Refresh()
+    End Sub
+
+End Module
