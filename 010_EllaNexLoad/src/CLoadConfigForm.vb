@@ -140,19 +140,19 @@ Public Class CLoadConfigForm
         ' Load DAT Firmware firmware name
         mDATFilePath = registryApp.GetValue("ConfigDATFile", String.Empty).ToString
         mDATEnabled = CType(registryApp.GetValue("ConfigDATEnable", False), Boolean) AndAlso _
-            File.Exists(mDATFilePath)
+            Array.TrueForAll(mDATFilePath.Split("|"c), AddressOf File.Exists)
         ShowFilePath(mDATFilePath, DATTextBox, mDATEnabled)
 
         ' Load MBC firmware name
         mMBCFilePath = registryApp.GetValue("ConfigMBCFile", String.Empty).ToString
         mMBCEnabled = CType(registryApp.GetValue("ConfigMBCEnable", False), Boolean) AndAlso _
-            File.Exists(mMBCFilePath)
+            Array.TrueForAll(mMBCFilePath.Split("|"c), AddressOf File.Exists)
         ShowFilePath(mMBCFilePath, MBCTextBox, mMBCEnabled)
 
         ' Load MDC firmware name
         mMDCFilePath = registryApp.GetValue("ConfigMDCFile", String.Empty).ToString
         mMDCEnabled = CType(registryApp.GetValue("ConfigMDCEnable", False), Boolean) AndAlso _
-            File.Exists(mMDCFilePath)
+            Array.TrueForAll(mMDCFilePath.Split("|"c), AddressOf File.Exists)
         ShowFilePath(mMDCFilePath, MDCTextBox, mMDCEnabled)
 
         registryApp.Close()

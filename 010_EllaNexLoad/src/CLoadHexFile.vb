@@ -76,7 +76,7 @@ Public Class CLoadHexFile
 
         Try
             hexStream = New System.IO.FileStream(HexFileName, IO.FileMode.Open, IO.FileAccess.Read)
-            binStream = New System.IO.FileStream(BinFileName, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            binStream = New System.IO.FileStream(BinFileName, IO.FileMode.Create, IO.FileAccess.Write)
 
             ConvertHexFile(hexStream, binStream)
 
@@ -423,6 +423,9 @@ Public Class CLoadHexFile
         End If
 
         recordData = CUtilities.HexToBytes(Record.Substring(1))
+        If recordData Is Nothing Then
+            Return (False)
+        End If
 
         ' Colon, count, address, type and checksum take 11 characters, so 16 data bytes make a
         ' 43-character line.

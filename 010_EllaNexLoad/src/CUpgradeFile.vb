@@ -63,7 +63,7 @@ Public Class CUpgradeFile
         Dim hexVersion As Integer
         Dim myFile As New CUpgradeFile
 
-        fileExt = System.IO.Path.GetExtension(Filename)
+        fileExt = System.IO.Path.GetExtension(Filename).ToLower
         fileDescription = Nothing
         ' Throws when the name does not fit the expected pattern, before any data is read.
         Call GetMetaData(Filename, fileDescription, fileVersion, fileIndex)
@@ -208,7 +208,7 @@ Public Class CUpgradeFile
         ' "Main-v2.13.4-i3.hex" gives description "Main", version 2134 and index 3. The
         ' description is the shortest prefix that lets the rest match. The index is a single digit
         ' 0 to 7.
-        reFilename = New Text.RegularExpressions.Regex("^(?<description>.+?)(-v(?<major>([0-9])?[0-9])(\.(?<minor>([0-9])?[0-9])(\.(?<patch>[0-9]))?)?)?(-i(?<index>[0-7]))?\.(dat|datx|hex|hexx|bin|binx)$", Text.RegularExpressions.RegexOptions.IgnoreCase)
+        reFilename = New Text.RegularExpressions.Regex("^(?<description>.+?)(-v(?<major>([0-9])?[0-9])(\.(?<minor>([0-9])?[0-9])(\.(?<patch>[0-9]))?)?)?(-i(?<index>[0-7]))?\.(dat|datz|hex|hexz|bin|binz)$", Text.RegularExpressions.RegexOptions.IgnoreCase)
         fnameMatch = reFilename.Match(filename)
 
         If Not fnameMatch.Success Then
