@@ -55,7 +55,12 @@ Public Class CCommPort
     End Sub
 
     Public Overrides Function Read() As Byte
-        Return CByte(mPort.ReadByte())
+        Dim lByte As Int32 = mPort.ReadByte()
+        If lByte = -1 Then
+            ' The device hung up.
+            Throw New ObjectDisposedException(mPort.PortName)
+        End If
+        Return CByte(lByte)
     End Function
 
     Public Overrides Function Write(ByVal Data() As Byte, ByVal Size As Integer) As Boolean

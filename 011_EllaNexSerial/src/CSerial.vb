@@ -174,6 +174,12 @@ Public Class CSerial
                 lByte = mPort.Read()
             Catch ex As TimeoutException
                 Continue While
+            Catch ex As ObjectDisposedException
+                ' The far end closed the port.
+                If mClosing = False Then
+                    RaiseEvent ForcedClosed()
+                End If
+                Exit While
             End Try
 
             Select Case lByte
@@ -594,6 +600,8 @@ Public Class CSerial
             lStringBuilder.Append(Data(lCount).ToString("x2"))
             lStringBuilder.Append(" "c)
         Next
+
+        Debug.Print(lStringBuilder.ToString())
 
     End Sub
 

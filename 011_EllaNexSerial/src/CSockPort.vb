@@ -41,12 +41,17 @@ Public Class CSockPort
     Public Overrides Function Read() As Byte
 
         Dim lBytes(0) As Byte
+        Dim lCount As Int32
 
         Try
-            mSocket.Receive(lBytes)
+            lCount = mSocket.Receive(lBytes)
         Catch ex As Exception
 
         End Try
+        If lCount = 0 Then
+            ' The far end closed the connection, or Close did.
+            Throw New ObjectDisposedException("CSockPort")
+        End If
         Return lBytes(0)
 
     End Function
