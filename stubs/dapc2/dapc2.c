@@ -174,7 +174,6 @@ void DAP_submit_message_init(submit_message *sm)
     sm->rq.command_code = sm->rq.information_type = sm->rq.priority = DAP_NONE;
     sm->rq.transport = sm->rq.sync_interval = DAP_NONE;
     sm->rq.notification = sm->rq.terminal_acknowledgement = DAP_NONE;
-    sm->rq.number_of_repeats = -1;
     sm->rq.message_number = sm->rq.submessage_counter = -1;
     sm->rs.response_code = RESP_NONE;
     sm->rc = DAP_ERR_NOT_PROCESSED;

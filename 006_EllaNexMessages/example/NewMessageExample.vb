@@ -1,0 +1,28 @@
+Imports EllaNex.Messages
+
+''' <summary>
+''' Example of the New Message dialog: opens it for terminal 42 and sends the message it returns
+''' through a gateway session to the gateway named on the command line (default 127.0.0.1).
+''' </summary>
+Module NewMessageExample
+
+    Sub Main(ByVal Args() As String)
+        Dim Dialog As New CSendMessageForm
+        Dialog.Terminal = "42"
+        Dialog.ControlStation = "1001"
+        Dialog.Password = "secret"
+        Dialog.Protocol = EProtocol.DAP
+        If Dialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            Console.WriteLine("cancelled")
+            Return
+        End If
+
+        Dim Session As New CDapSession
+        AddHandler Session.OnProtocolMonitor, Sub(Transmit, Text) Console.WriteLine(If(Transmit, "  Tx ", "  Rx ") & Text)
+        Session.Open(EProtocol.DAP, If(Args.Length > 0, Args(0), "127.0.0.1"))
+        Dim Result As CDapSubmitResult = Dialog.DapSubmit.Send(Session)
+        Console.WriteLine("sent: id {0} to {1}, {2}", Result.MessageIdentifier, Result.TerminalSubscriptionID, Result.ResponseCodeDescription)
+        Session.Close()
+        Session.Destroy()
+    End Sub
+End Module

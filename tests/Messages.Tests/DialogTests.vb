@@ -1,0 +1,82 @@
+Imports System.Windows.Forms
+Imports EllaNex.Messages
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class DialogTests
+    ''' <summary>
+    ''' Runs BuildCommandWithDialog while a timer fills the dialog it opens and presses OK.
+    ''' </summary>
+    Private Shared Function Build(Of T As Form)(ByVal Command As String, ByVal Fill As Action(Of T)) As String
+        Dim Timer As New Timer With {.Interval = 50}
+        AddHandler Timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If TypeOf f Is T AndAlso f.Visible Then
+                                           Timer.Stop()
+                                           Fill(CType(f, T))
+                                           CType(f.AcceptButton, Button).PerformClick()
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        Timer.Start()
+        Try
+            Return CTerminalCommand.BuildCommandWithDialog(Nothing, Command)
+        Finally
+            Timer.Dispose()
+        End Try
+    End Function
+
+    ''' <summary>A control of a dialog, found by name.</summary>
+    Friend Shared Function C(Of T As Control)(ByVal f As Control, ByVal Name As String) As T
+        Return CType(f.Controls.Find(Name, True)(0), T)
+    End Function
+
+    <Fact>
+    Public Sub EachQueryDialogReturnsALineTheEncoderTakes()
+        Dim Lines As New List(Of String)
+        Lines.Add(Build(Of CDataLogQueryForm)("logquery", Sub(f) Return))
+        Lines.Add(Build(Of CDataLogQueryForm)("logstatus 1 2 3", Sub(f) Return))
+        Lines.Add(Build(Of CDataLogPollQueryForm)("logpollquery", Sub(f) C(Of NumericUpDown)(f, "RequestIDNumericUpDown").Value = 7))
+        Lines.Add(Build(Of CDataLogStatusQueryForm)("logstatquery", Sub(f) C(Of NumericUpDown)(f, "RequestIDNumericUpDown").Value = 7))
+        Lines.Add(Build(Of CDataLogInfoQueryForm)("loginfoquery", Sub(f) C(Of NumericUpDown)(f, "RequestIDNumericUpDown").Value = 7))
+        Lines.Add(Build(Of CDataLogErrorQueryForm)("logerrquery", Sub(f) C(Of NumericUpDown)(f, "RequestIDNumericUpDown").Value = 7))
+        Dim Names() As String = {"logquery", "logstatus", "logpollquery", "logstatquery", "loginfoquery", "logerrquery"}
+        For i As Integer = 0 To Names.Length - 1
+            Assert.StartsWith(Names(i) & " ", Lines(i))
+            Assert.NotNull(CTerminalCommand.CommandToBytes(Lines(i)))
+            If i >= 2 Then Assert.Equal("7", Lines(i).Split(" "c)(1))
+        Next
+        Assert.Null(CTerminalCommand.BuildCommandWithDialog(Nothing, "getstat 5"))
+    End Sub
+
+    <Fact>
+    Public Sub SkipIsSentOnlyWithAnInterval()
+        Dim SkipWord As Func(Of String, String) = Function(Line) Line.Split(" "c)(5)
+        Assert.Equal("2", SkipWord(Build(Of CDataLogPollQueryForm)("logpollquery", Sub(f)
+                                                                                        C(Of RadioButton)(f, "SendIntervalRadioButton").Checked = True
+                                                                                        C(Of ComboBox)(f, "SkipComboBox").SelectedIndex = 2
+                                                                                    End Sub)))
+        Assert.Equal("0", SkipWord(Build(Of CDataLogErrorQueryForm)("logerrquery", Sub(f)
+                                                                                      C(Of RadioButton)(f, "SendAllRadioButton").Checked = True
+                                                                                      C(Of ComboBox)(f, "SkipComboBox").SelectedIndex = 2
+                                                                                  End Sub)))
+    End Sub
+
+    <Fact>
+    Public Sub HolidayDialogsReturnQuarterMonthsAndDays()
+        Assert.Equal("getholiday oct 9", Build(Of CCurfewGetHolidayForm)("getholiday", Sub(f)
+                                                                                        C(Of CheckedListBox)(f, "MonthCheckedListBox").SetItemChecked(9, True)
+                                                                                        C(Of CheckedListBox)(f, "MonthCheckedListBox").SetItemChecked(0, True)
+                                                                                    End Sub))
+        Dim Line As String = Build(Of CCurfewSetHolidayForm)("setholiday", Sub(f)
+                                                                               C(Of CheckedListBox)(f, "MonthCheckedListBox").SetItemChecked(0, True)
+                                                                               C(Of CheckedListBox)(f, "MonthCheckedListBox").SetItemChecked(1, True)
+                                                                               C(Of MonthCalendar)(f, "HolidayMonthCalendar").SetSelectionRange(New Date(2020, 1, 1), New Date(2020, 1, 2))
+                                                                               C(Of Button)(f, "AddButton").PerformClick()
+                                                                           End Sub)
+        Assert.Equal("setholiday jan 3 3 0", Line)
+        Assert.Equal(12, CTerminalCommand.CommandToBytes(Line).Length)
+    End Sub
+End Class

@@ -1,0 +1,91 @@
+Imports System.Windows.Forms
+Imports EllaNex.Configuration
+Imports EllaNex.Messages
+Imports Xunit
+
+Public Class SendMessageFormTests
+    ''' <summary>Shows the dialog, lets Setup fill it, presses the named send button and returns the submit.</summary>
+    Private Shared Function Send(ByVal Tab As String, ByVal Button As String, ByVal Setup As Action(Of CSendMessageForm)) As CDapSubmit
+        Using f As New CSendMessageForm
+            f.Terminal = "42"
+            f.ControlStation = "1001"
+            f.Password = "secret"
+            If Setup IsNot Nothing Then Setup(f)
+            f.Show()
+            Application.DoEvents()
+            Dim Tabs As TabControl = DialogTests.C(Of TabControl)(f, "SendTabControl")
+            Tabs.SelectedTab = CType(DialogTests.C(Of TabPage)(f, Tab), TabPage)
+            Application.DoEvents()
+            DialogTests.C(Of Button)(f, Button).PerformClick()
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+            Assert.Equal("42", f.DapSubmit.TerminalID)
+            Return f.DapSubmit
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub PollTabSendsThePollAndItsFlags()
+        Dim Submit As CDapSubmit = Send("PollTabPage", "SendPollButton", Sub(f) AddHandler f.Load, Sub() DialogTests.C(Of CheckBox)(f, "PollAckCheckBox").Checked = True)
+        Assert.Equal("F0702", Submit.Payload)
+        Assert.Equal(EMessageCategory.Transparent, Submit.MessageCategory)
+        Assert.Equal(2, CInt(Submit.CommandCode))
+        Assert.Equal("1001", Submit.ControlStationID)
+    End Sub
+
+    <Fact>
+    Public Sub TerminalTabSendsCommandsAsHexAndShowsThemAgain()
+        Dim Submit As CDapSubmit = Send("TerminalTabPage", "TerminalSendButton", Sub(f) DialogTests.C(Of TextBox)(f, "TerminalCommandTextBox").Lines = New String() {"getprm 5"})
+        Assert.Equal("04048600056C", Submit.Payload)
+        Assert.Equal(15, CInt(Submit.InformationType))
+        Assert.Equal(3, CInt(Submit.CommandCode))
+        Using f As New CSendMessageForm
+            f.DapSubmit = Submit
+            Assert.Equal(New String() {"getprm 5"}, DialogTests.C(Of TextBox)(f, "TerminalCommandTextBox").Lines)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UserTabSendsNumericText()
+        Dim Submit As CDapSubmit = Send("UserTabPage", "UserSendButton", Sub(f) AddHandler f.Load, Sub()
+                                                                                                      DialogTests.C(Of ComboBox)(f, "UserCategoryComboBox").SelectedIndex = 1
+                                                                                                      DialogTests.C(Of TextBox)(f, "UserAsciiTextBox").Text = "123"
+                                                                                                  End Sub)
+        Assert.Equal(EMessageCategory.Numeric, Submit.MessageCategory)
+        Assert.Equal("123", Submit.Payload)
+    End Sub
+
+    <Fact>
+    Public Sub SpikeTabSendsTheChosenForwardMessageOfTheCsvSection()
+        Dim Csv As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(Csv, "code,en,fr,de,es" & vbCrLf & "1,Stop,Arret,Halt,Alto" & vbCrLf & "2,Go,Va,Los,Va" & vbCrLf & "1,Other,x,y,z" & vbCrLf)
+        Dim Messages As New CSpikeMessages
+        Messages.Load(Csv, 1, 1)
+        IO.File.Delete(Csv)
+        Assert.Equal(2, Messages.Count)
+        Dim Submit As CDapSubmit = Send("SpikeTabPage", "SpikeSendButton", Sub(f)
+                                                                              f.SpikeForwardMessages = Messages
+                                                                              AddHandler f.Load, Sub() DialogTests.C(Of ListBox)(f, "SpikeCannedListBox").SelectedIndex = 1
+                                                                          End Sub)
+        Assert.Equal("Va", Messages(2).ToString)
+        Assert.Equal("1", Submit.Payload)
+        Assert.Equal(2, CInt(Submit.CommandCode))
+    End Sub
+
+    <Fact>
+    Public Sub TextTabSendsThePhraseNumberOfTheDictionary()
+        Dim Poll As New CCustomPoll
+        For Each Text As String In New String() {"Return to base", "Hold position", "Proceed"}
+            Dim Phrase As New CForwardPhrase
+            Phrase.PhraseFields.Add(New CTextPhraseField With {.Text = Text})
+            Poll.TextDictionary.ForwardPhrases.Add(Phrase)
+        Next
+        Poll = CCustomPoll.LoadString(Poll.SaveString())
+        Dim Submit As CDapSubmit = Send("TextTabPage", "SendTextButton", Sub(f)
+                                                                            f.CustomPoll = Poll
+                                                                            AddHandler f.Load, Sub() DialogTests.C(Of ListBox)(f, "PhraseListBox").SelectedIndex = 1
+                                                                        End Sub)
+        Assert.Equal(EMessageCategory.SATELLITE_TEXT, Submit.MessageCategory)
+        ' Phrase 2 of 3 in two bits.
+        Assert.Equal("80", Submit.Payload)
+    End Sub
+End Class
