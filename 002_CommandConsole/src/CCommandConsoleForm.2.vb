@@ -368,6 +368,7 @@ Partial Public Class CCommandConsoleForm
                 mLogWriter = Nothing
             End If
             mLogWriter = New StreamWriter(mLogStream)
+            mLogWriter.AutoFlush = True
 
             mLogFilename = Start.LogFilename
             LogToolStripStatusLabel.Text = String.Format("Logging to {0}", Path.GetFileName(mLogFilename))

@@ -62,7 +62,19 @@ Partial Public Class CCommandConsoleForm
 
 #Region "Initialisation - Form1_Load, Form1_FormClosing"
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub New()
+        ' The command box, GPS form and lists exist before InitializeComponent, whose layout of
+        ' the command toolstrip already sizes the command box.
+        mCommandToolStripTextBox = New CommandToolStripTextBoxControl
+        mSimulateGpsForm = New CSimulateGpsForm
+        mPauseBuffer = New List(Of CLogText)
+        mSearchIndices = New List(Of Integer)
+        InitializeComponent()
+        ' The console program lies beside this program, whatever the working directory.
+        ConsoleProcess.StartInfo.FileName = Path.Combine(Path.GetDirectoryName(GetType(CCommandConsoleForm).Assembly.Location), ConsoleProcess.StartInfo.FileName)
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Initialise some of the controls
         mSimulateGpsForm.Owner = Me
         mSimulateGpsForm.Location = New Point(Location.X + 50, Location.Y + 50)
@@ -159,11 +171,12 @@ Partial Public Class CCommandConsoleForm
         Return Nothing
     End Function
 
-    Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' A failure at any step skips all the later ones, including saving the registry settings.
         Try
             mSuppressExitWarning = True
+            StopLog()
 
             ' shutdown the mailslots
             CloseMailSlots()

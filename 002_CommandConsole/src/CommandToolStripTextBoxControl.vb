@@ -130,6 +130,13 @@ Public Class CommandToolStripTextBoxControl
         Return MyBase.ProcessCmdKey(m, keyData)
     End Function
 
+    ''' <summary>
+    ''' Lets the form pass on the keys that Mono's ToolStrip never offers to ProcessCmdKey.
+    ''' </summary>
+    Friend Function ProcessKey(ByRef m As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
+        Return ProcessCmdKey(m, keyData)
+    End Function
+
     Private Sub GetCommandFromHistory(ByVal HistoryIndex As Integer)
         If HistoryIndex = -1 Then
             mHistoryIndex = -1
