@@ -336,7 +336,7 @@ Partial Public Class CConfigAll
     End Function
 
     '''' Rest to default value
-    Public Sub Resetx0061_PowerMode0()
+    Public Sub Resetx0061_PowerMode1()
         Me.mParameters.Reset(&H61)
     End Sub
 
@@ -361,7 +361,7 @@ Partial Public Class CConfigAll
     End Function
 
     '''' Rest to default value
-    Public Sub Resetx0062_PowerMode0()
+    Public Sub Resetx0062_PowerMode2()
         Me.mParameters.Reset(&H62)
     End Sub
 
@@ -888,7 +888,7 @@ Partial Public Class CConfigAll
     End Function
 
     '''' Rest to default value
-    Public Sub Resetx00a5_GPSPowerTime()
+    Public Sub Resetx00a5_GPSConfig()
         Me.x00a5.Reset()
     End Sub
 

@@ -698,11 +698,11 @@ Partial Public Class CConfigAll
     End Property
     Private x0014 As CNetworkBarredParameter
 
-    Public Function ShouldSerializex0014_MobileApplication() As Boolean
+    Public Function ShouldSerializex0014_NetworkBarred() As Boolean
         Return x0014.ShouldSerialize
     End Function
 
-    Public Sub Resetx0014_MobileApplication()
+    Public Sub Resetx0014_NetworkBarred()
         x0014.Reset()
     End Sub
 

@@ -208,10 +208,11 @@ Public Class CExpandableParameter
             If mParameters Is Nothing Then
                 Return mBv
             Else
-                ' Each bound read builds a new CBits from the store, so changing the returned
-                ' object alone changes nothing. Callers must assign it back through bv, as the
-                ' property setters do.
-                Return New CBits(mParameters.Parameter(mConfigElement))
+                ' Each bound read builds a new CBits from the store; a field written through it
+                ' is stored back, so setters may write bv(Section) directly.
+                Dim r As New CBits(mParameters.Parameter(mConfigElement))
+                r.Written = Sub(Data As ULong) mParameters.Parameter(mConfigElement) = Data
+                Return r
             End If
         End Get
         Set(ByVal Value As CBits)

@@ -25,6 +25,7 @@ Public Class CMessageControlEditorForm
         Cancel_Button.SetBounds(279, 386, 75, 25)
         Cancel_Button.Anchor = AnchorStyles.Bottom Or AnchorStyles.Right
         Cancel_Button.DialogResult = Windows.Forms.DialogResult.Cancel
+        ControlPropertyGrid.SelectedObject = mParameter
         Controls.AddRange(New Control() {ControlPropertyGrid, OK_Button, Cancel_Button})
         AcceptButton = OK_Button
         CancelButton = Cancel_Button

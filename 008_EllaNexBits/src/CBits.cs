@@ -29,6 +29,8 @@ namespace EllaNex.Bits
 				// Bits of value above the field width are dropped, leaving the rest of mValue
 				// untouched.
 				mValue = (mValue & ~((ulong)s.mask << s.shift)) | (((ulong)value << s.shift) & ((ulong)s.mask << s.shift));
+				if (Written != null)
+					Written(mValue);
 			}
 		}
 		
@@ -41,6 +43,10 @@ namespace EllaNex.Bits
 			return value;
 		}
 		
+		// Called with the new data after each write through the indexer, by an owner that keeps
+		// the bits elsewhere (a parameter bound to its store).
+		public System.Action<ulong> Written;
+
 		// bits.Value(section) and bits.Unsigned(section), read and written like the indexer above.
 		public Field Value {
 			get {
