@@ -1030,6 +1030,7 @@ Public Class TerminalInstallerForm
         Dim MySelectedVariant As DataRowView = VariantComboBox.SelectedValue
         If MySelectedProduct IsNot Nothing Then
             mProduct = MySelectedProduct.Item("Product")
+            mVariant = Nothing
             If MySelectedVariant IsNot Nothing Then
                 mVariant = MySelectedVariant.Item("Variant")
             End If
@@ -1154,7 +1155,9 @@ Public Class TerminalInstallerForm
         Dim MySelectedProduct As DataRowView = ProductComboBox.SelectedValue
         ' Setting the product reloads the variant list, so LoadRegistry must select the product
         ' before the variant.
-        GetVariants(MySelectedProduct.Item("Product"))
+        If MySelectedProduct IsNot Nothing Then
+            GetVariants(MySelectedProduct.Item("Product"))
+        End If
 
     End Sub
 
@@ -1251,6 +1254,48 @@ Public Class TerminalInstallerForm
 
     End Sub
 
+    Private Sub StartInstall()
+
+        ' clear the previous install
+        LogListView.Items.Clear()
+        TestListView.Items.Clear()
+        For i As Integer = 0 To MAXINSTALLFILE
+            mInstallFile(i) = New CInstallFile
+        Next
+        For Each MyTest As ETest In GetType(ETest).GetEnumValues
+            mTestEnable(MyTest) = ETestEnable.Disabled
+            mTestState(MyTest) = ETestState.Idle
+        Next
+        mInstallWarn = False
+        mTestFail = False
+        mTestName = Nothing
+        mTestTimeoutSeconds = 0
+        mTestStartTime = Nothing
+        mISN = Nothing
+        mConfigVersion = GetOption("ConfigVersion")
+        ISNToolStripStatusLabel.Text = Translate("ISN:")
+
+        ' open the port, Retry/Cancel until it opens
+        If Not OpenPort(CommPort) Then
+            Exit Sub
+        End If
+
+        ' the loader reads the terminal and raises OnHardwareDetect, where the files are added
+        mLoadConfigFiles = New CLoadConfigFiles(mSerial, GetServiceProviderPasswords(), GetIntegerOption("AccessLevel", 2))
+        mInstalling = True
+        mInstallStartTime = Now
+        InstallButton.Enabled = False
+        StopButton.Enabled = True
+        PortComboBox.Enabled = False
+        ProductComboBox.Enabled = False
+        VariantComboBox.Enabled = False
+        AppendTextBold(String.Format("{0} {1:yyyy-MM-dd HH:mm:ss} {2}", Translate("Install started"), mInstallStartTime, CommPort) + vbCr, Color.Black)
+        SetInstallState(EInstallState.Installing, "Installing...")
+        UpdateTimer.Enabled = True
+        mLoadConfigFiles.Start()
+
+    End Sub
+
     Private Sub StopButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StopButton.Click
 
         ' A user stop returns running tests to Idle instead of failing them.
@@ -1285,8 +1330,8 @@ Public Class TerminalInstallerForm
 
             TranslatedText = Translate(Text)
 
-            ' add text to the window
-            LogTextBox.AppendText(TranslatedText)
+            ' add text to the window; Mono's RichTextBox breaks lines only at line feeds
+            LogTextBox.AppendText(TranslatedText.Replace(vbCr, vbLf))
 
             ' scroll to the end
             If mEventLog IsNot Nothing Then
@@ -1419,7 +1464,8 @@ Public Class TerminalInstallerForm
         For i As Integer = 0 To MAXINSTALLFILE
             Dim MyFile As CInstallFile
             MyFile = mInstallFile(i)
-            If MyFile.Filename Is Nothing Then
+            ' Slot 0 has no file name and always writes its two columns.
+            If i <> 0 AndAlso MyFile.Filename Is Nothing Then
                 MyText.Append(",,,")
             Else
                 MyText.Append(",")
@@ -1772,7 +1818,7 @@ Public Class TerminalInstallerForm
                     UpdateTestState(Test, ETestState.Passed, String.Format("{0:f1}V", MyVoltage))
                 End If
 
-            Case ETest.Gps_Fix
+            Case ETest.Gps_Time
 
                 Dim GpsSatelliteCount As Integer
                 GpsSatelliteCount = mLoadConfigFiles.TestGpsSatellites
@@ -1786,7 +1832,7 @@ Public Class TerminalInstallerForm
                     End If
                 End If
 
-            Case ETest.Gps_Time
+            Case ETest.Gps_Fix
 
                 Dim MyGpsFix As Boolean
                 MyGpsFix = mLoadConfigFiles.TestGpsFix

@@ -45,7 +45,7 @@ public class Entry
     }
 }
 
-public class Terminal
+public partial class Terminal
 {
     const byte SOH = 1, EOT = 4, DLE = 0x10, XON = 0x11, XOF = 0x13;
     public static readonly DateTime Epoch = new DateTime(1980, 1, 1);

@@ -3,4 +3,4 @@
 set -e
 cd "$(dirname "$0")"
 mkdir -p bin
-mcs -nologo -out:bin/terminal.exe -r:System.Core.dll Terminal.cs
+mcs -nologo -out:bin/terminal.exe -r:System.Core.dll *.cs

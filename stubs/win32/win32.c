@@ -12,6 +12,8 @@
  * no native windows, so these do nothing (SendMessage returns 0, GetScrollInfo reports failure and
  * leaves the structure as is). A <dllmap> takes a whole DLL name, so every user32 function that
  * a mapped assembly declares must be here.
+ * winmm PlaySound plays nothing: it prints the sound's name on stderr and returns TRUE when that
+ * file exists.
  * To add another function: write it below and add a <dllentry> for it in the config of the
  * assembly that declares it. */
 #include <errno.h>
@@ -183,3 +185,9 @@ intptr_t SendMessage(intptr_t hwnd, int msg, intptr_t wparam, intptr_t lparam) {
 int LockWindowUpdate(intptr_t hwnd) { return 1; }
 int ReleaseCapture(void) { return 1; }
 int GetScrollInfo(intptr_t hwnd, int bar, void *info) { return 0; }
+
+int PlaySound(const char *name, intptr_t hmod, int flags)
+{
+    fprintf(stderr, "PlaySound: %s\n", name ? name : "(none)");
+    return name != NULL && access(name, R_OK) == 0;
+}
