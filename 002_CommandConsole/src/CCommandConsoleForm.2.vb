@@ -469,11 +469,12 @@ Partial Public Class CCommandConsoleForm
     End Sub
 
     Private Sub SelectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
-        LogTextBox.SelectAll()
+        ' Not SelectAll: under Mono it selects nothing while the caret stands at the end.
+        LogTextBox.Select(0, LogTextBox.TextLength)
     End Sub
 
     Private Sub DeleteAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteAllToolStripMenuItem.Click
-        LogTextBox.SelectAll()
+        LogTextBox.Select(0, LogTextBox.TextLength)
         LogTextBox.ReadOnly = False
         LogTextBox.SelectedText = String.Empty
         LogTextBox.ReadOnly = True
