@@ -160,6 +160,19 @@ Public Class InstallerTests
         Assert.Equal("input:3.30V", TestRow("Line 4 Input").SubItems(2).Text)
         Assert.Equal("InProgress", Field("mTestState")(CInt(EllaNex.Load.CLoadConfigFiles.ETest.Gps_Time)).ToString())
 
+        ' closing mid-install asks first; Cancel keeps the install going
+        Dim Answer As New Timer With {.Interval = 200}
+        AddHandler Answer.Tick, Sub()
+                                    For Each Asking As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot mForm).ToArray()
+                                        Asking.DialogResult = DialogResult.Cancel
+                                        Answer.Stop()
+                                    Next
+                                End Sub
+        Answer.Start()
+        mForm.Close()
+        Assert.True(Installing())
+        Assert.False(mForm.IsDisposed)
+
         Prop(Of Button)("StopButton").PerformClick()
         Assert.False(Installing())
         Assert.Equal("Stopped", Prop(Of Label)("StatusTextLabel").Text)
