@@ -118,7 +118,7 @@ Public Class CommandConsoleFormTests
         Assert.True(Path.IsPathRooted(Console.StartInfo.FileName))
         Assert.False(Console.HasExited)
         Form.Size = New Size(640, 480)
-        Form.Close()
+        Click("ExitToolStripMenuItem")
         Assert.True(Console.HasExited)
         Assert.Equal(640, CInt(Setting("Width")))
     End Sub
@@ -310,6 +310,8 @@ Public Class CommandConsoleFormTests
         Assert.Equal(2, CInt(Setting("Timestamp")))
         Click("WordWrapToolStripMenuItem")
         Assert.Equal(M(Of RichTextBox)("LogTextBox").WordWrap, CBool(Setting("WordWrap")))
+        WithDialog(Sub() Click("FontToolStripMenuItem"), AddressOf Accept)
+        Assert.Equal(M(Of RichTextBox)("LogTextBox").Font.Name, CStr(Setting("Font")).Split(","c)(0))
 
         ' Simulate GPS: enabling sets the GPS source, and the timer sends a sentence every tick at rate 3.
         Click("GpsRate2ToolStripMenuItem")
@@ -375,6 +377,14 @@ Public Class CommandConsoleFormTests
         Assert.Equal("getstat 3", Box.Text)
         Assert.True(Press(Keys.Escape))
         Assert.Equal("", Box.Text)
+
+        ' Without Auto Complete a command root brings no template.
+        Click("AutoCompleteToolStripMenuItem")
+        Assert.False(CBool(Setting("AutoComplete")))
+        Box.Text = "getstat"
+        Assert.False(Press(Keys.Space))
+        Assert.Equal("getstat", Box.Text)
+        Click("AutoCompleteToolStripMenuItem")
 
         ' A data log query template opens its dialog, which builds the command.
         Box.Text = "logquery"
