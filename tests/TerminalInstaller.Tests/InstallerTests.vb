@@ -86,6 +86,20 @@ Public Class InstallerTests
         End While
     End Sub
 
+    ''' <summary>
+    ''' Answers the next message box the form shows.
+    ''' </summary>
+    Private Sub AnswerMessageBox(ByVal Answer As DialogResult)
+        Dim Watch As New Timer With {.Interval = 200}
+        AddHandler Watch.Tick, Sub()
+                                   For Each Asking As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot mForm).ToArray()
+                                       Asking.DialogResult = Answer
+                                       Watch.Stop()
+                                   Next
+                               End Sub
+        Watch.Start()
+    End Sub
+
     Private Function Installing() As Boolean
         Return CBool(Field("mInstalling"))
     End Function
@@ -161,14 +175,7 @@ Public Class InstallerTests
         Assert.Equal("InProgress", Field("mTestState")(CInt(EllaNex.Load.CLoadConfigFiles.ETest.Gps_Time)).ToString())
 
         ' closing mid-install asks first; Cancel keeps the install going
-        Dim Answer As New Timer With {.Interval = 200}
-        AddHandler Answer.Tick, Sub()
-                                    For Each Asking As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot mForm).ToArray()
-                                        Asking.DialogResult = DialogResult.Cancel
-                                        Answer.Stop()
-                                    Next
-                                End Sub
-        Answer.Start()
+        AnswerMessageBox(DialogResult.Cancel)
         mForm.Close()
         Assert.True(Installing())
         Assert.False(mForm.IsDisposed)
@@ -200,6 +207,29 @@ Public Class InstallerTests
         Assert.Equal("Passed", TestRow("Gps Fix").SubItems(1).Text)
         Assert.Equal("Completed with warnings", Prop(Of Label)("StatusTextLabel").Text)
         Assert.Contains(",Standard Test,True,", SummaryRows()(1))
+    End Sub
+
+    <Fact>
+    Public Sub PortThatWillNotOpenOrTerminalWithoutProductRowStopsTheInstall()
+        ' a model code the workbook has no row for
+        OpenInstaller("--isn DCC031000001")
+        Dim Ports As ComboBox = Prop(Of ComboBox)("PortComboBox")
+        Ports.SelectedIndex = Ports.Items.Add(Path.Combine(mFolder, "ttyNone"))
+        AnswerMessageBox(DialogResult.Cancel)
+        Prop(Of Button)("InstallButton").PerformClick()
+        Assert.False(Installing())
+        Assert.Null(Prop(Of Object)("mSerial"))
+        Assert.Equal(0, Prop(Of ListView)("LogListView").Items.Count)
+
+        Ports.SelectedItem = mPty
+        AnswerMessageBox(DialogResult.OK)
+        Prop(Of Button)("InstallButton").PerformClick()
+        WaitFor(Function() Not Installing())
+        Assert.Equal("Failed", Prop(Of Label)("StatusTextLabel").Text)
+        Assert.Equal("ISN: DCC031000001", Prop(Of ToolStripStatusLabel)("ISNToolStripStatusLabel").Text)
+        Assert.Contains("The configuration file has no entry for this type of terminal.", Prop(Of RichTextBox)("LogTextBox").Text)
+        Assert.True(Prop(Of Button)("InstallButton").Enabled)
+        Assert.False(File.Exists(Path.Combine(mFolder, "TerminalInstaller.csv")))
     End Sub
 
     <Fact>
