@@ -3,8 +3,9 @@
  * with a <dllmap> in its .dll.config / .exe.config.
  *
  * kernel32 mailslots: a mailslot "\\.\mailslot\NAME" is a Unix datagram socket at
- * $TMPDIR/mailslot/name (default /tmp). CreateMailslotA binds it (one reader), CreateFileA
- * connects a writer to it (fails when no reader is there), WriteFile sends one message,
+ * /tmp/mailslot/name, the same for every process, as mailslot names are machine-wide.
+ * CreateMailslotA binds it (one reader), CreateFileA connects a writer to it (fails when no
+ * reader is there), WriteFile sends one message,
  * GetMailslotInfo tells the next message's size (-1 when none) and the message count, ReadFile
  * takes the next message whole, CloseHandle closes (and removes the reader's socket).
  * GetShortPathName returns the path itself when it exists.
@@ -39,14 +40,12 @@ typedef struct msg { struct msg *next; int len; char data[]; } msg;
 typedef struct { int reader; int timeout; char path[108]; msg *head, *tail; int count; } slot;
 static slot *slots[MAX_HANDLES];
 
-/* "\\.\mailslot\Dmr\In" -> "$TMPDIR/mailslot/dmr_in"; 0 when the name is no mailslot name. */
+/* "\\.\mailslot\Dmr\In" -> "/tmp/mailslot/dmr_in"; 0 when the name is no mailslot name. */
 static int slot_path(const char *name, struct sockaddr_un *addr)
 {
-    const char *prefix = "\\\\.\\mailslot\\", *tmp = getenv("TMPDIR");
-    char dir[80];
+    const char *prefix = "\\\\.\\mailslot\\", *dir = "/tmp/mailslot";
     size_t n = strlen(prefix), i;
     if (name == NULL || strncasecmp(name, prefix, n) != 0) return 0;
-    snprintf(dir, sizeof dir, "%s/mailslot", tmp && *tmp ? tmp : "/tmp");
     mkdir(dir, 0777);
     memset(addr, 0, sizeof *addr);
     addr->sun_family = AF_UNIX;
