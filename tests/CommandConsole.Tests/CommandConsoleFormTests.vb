@@ -113,14 +113,31 @@ Public Class CommandConsoleFormTests
     End Sub
 
     <Fact>
-    Public Sub StartRunsTheConsoleBesideItAndClosingSavesTheSizeAndEndsTheConsole()
+    Public Sub StartRunsTheConsoleBesideItAndExitEndsIt()
         Dim Console As Process = M(Of Process)("ConsoleProcess")
         Assert.True(Path.IsPathRooted(Console.StartInfo.FileName))
         Assert.False(Console.HasExited)
-        Form.Size = New Size(640, 480)
         Click("ExitToolStripMenuItem")
+        Assert.True(Form.IsDisposed)
         Assert.True(Console.HasExited)
-        Assert.Equal(640, CInt(Setting("Width")))
+    End Sub
+
+    <Fact>
+    Public Sub SettingsComeBackOnTheNextStart()
+        Form.Size = New Size(700, 450)
+        Click("WordWrapToolStripMenuItem")
+        Click("Delete2ToolStripMenuItem")
+        Click("GpsRate10ToolStripMenuItem")
+        Form.Close()
+        Using Again As New CCommandConsoleForm
+            Again.Show()
+            Assert.Equal(New Size(700, 450), Again.Size)
+            Assert.True(M(Of ToolStripMenuItem)("WordWrapToolStripMenuItem", Again).Checked)
+            Assert.True(M(Of ToolStripMenuItem)("Delete2ToolStripMenuItem", Again).Checked)
+            Assert.True(M(Of ToolStripMenuItem)("GpsRate10ToolStripMenuItem", Again).Checked)
+            Assert.True(M(Of RichTextBox)("LogTextBox", Again).WordWrap)
+            Again.Close()
+        End Using
     End Sub
 
     <Fact>
