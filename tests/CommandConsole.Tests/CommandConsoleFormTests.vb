@@ -257,14 +257,17 @@ Public Class CommandConsoleFormTests
         Next
         WaitFor(Function() Log.Contains(">>ok gettxm prev"))
         Dim Box As RichTextBox = M(Of RichTextBox)("LogTextBox")
-        Box.Select(0, 0)
         Dim Count As ToolStripLabel = M(Of ToolStripLabel)("SearchCountToolStripLabel")
 
-        M(Of ToolStripComboBox)("SearchToolStripComboBox").Text = "gettxm"
+        ' Find takes the selected text; the search starts at the first match after the caret.
+        Box.Select(Log.IndexOf("gettxm"), 6)
+        Click("FindToolStripMenuItem")
+        Assert.Equal("gettxm", M(Of ToolStripComboBox)("SearchToolStripComboBox").Text)
         Run("SearchToolStripComboBox_KeyPress", Nothing, New KeyPressEventArgs(ChrW(13)))
         Assert.True(M(Of ToolStrip)("SearchToolStrip").Visible)
-        Assert.Equal("1 of 4", Count.Text)
+        Assert.Equal("2 of 4", Count.Text)
         Assert.Equal("gettxm", Box.SelectedText)
+        Click("FindPreviousToolStripMenuItem")
         Click("FindPreviousToolStripMenuItem")
         Assert.Equal("4 of 4", Count.Text)
         Click("FindNextToolStripMenuItem")
