@@ -171,7 +171,7 @@ Public Class InstallerTests
         TestRow("Line 2 Input").Selected = True
         Prop(Of ToolStripMenuItem)("TestOutputTo1ToolStripMenuItem").PerformClick()
         WaitFor(Function() TestRow("Line 2 Input").SubItems(2).Text = "output:1 input:1")
-        Assert.Equal("input:3.30V", TestRow("Line 4 Input").SubItems(2).Text)
+        WaitFor(Function() TestRow("Line 4 Input").SubItems(2).Text = "input:3.30V")
         Assert.Equal("InProgress", Field("mTestState")(CInt(EllaNex.Load.CLoadConfigFiles.ETest.Gps_Time)).ToString())
 
         ' closing mid-install asks first; Cancel keeps the install going
@@ -195,10 +195,10 @@ Public Class InstallerTests
         OpenInstaller("--port 5.07=2", "--port 9.04=9000")
         Prop(Of Button)("InstallButton").PerformClick()
         WaitFor(Function() Prop(Of Label)("StatusTextLabel").Text = "Testing...")
-        WaitFor(Function() TestRow("Voltage").SubItems(1).Text = "Failed")
-        Assert.Equal("9.0V", TestRow("Voltage").SubItems(2).Text)
+        WaitFor(Function() TestRow("Gps Time").SubItems(2).Text = "2")
         Assert.Equal("Pending", TestRow("Gps Time").SubItems(1).Text)
-        Assert.Equal("2", TestRow("Gps Time").SubItems(2).Text)
+        Assert.Equal("Failed", TestRow("Voltage").SubItems(1).Text)
+        Assert.Equal("9.0V", TestRow("Voltage").SubItems(2).Text)
 
         ' the workbook allows 120 s; a shorter timeout takes the same path
         GetType(TerminalInstallerForm).GetField("mTestTimeoutSeconds", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(mForm, 1)
