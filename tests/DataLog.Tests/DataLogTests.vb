@@ -27,6 +27,7 @@ Public Class DataLogTests
     Private mSerial As CSerial
     Private mForm As CDataLogForm
     Private mAnswer As Action(Of Form)
+    Private mUnanswered As New List(Of String)
     Private WithEvents mTimer As New System.Windows.Forms.Timer With {.Interval = 100}
 
     Private Shared Function FindRoot() As String
@@ -82,11 +83,20 @@ Public Class DataLogTests
         mTimer.Start()
         GetType(CDataLogForm).GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(mForm, Args)
         mTimer.Stop()
+        Assert.Empty(mUnanswered)
     End Sub
 
     Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
         For Each dialog As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-            If dialog IsNot mForm AndAlso dialog.Visible AndAlso Not TypeOf dialog Is CProgressForm Then mAnswer(dialog)
+            If dialog IsNot mForm AndAlso dialog.Visible AndAlso Not TypeOf dialog Is CProgressForm Then
+                ' A dialog the answer does not fit is closed rather than left to hang the run.
+                Try
+                    mAnswer(dialog)
+                Catch ex As Exception
+                    mUnanswered.Add(dialog.Text)
+                    dialog.Close()
+                End Try
+            End If
         Next
     End Sub
 
@@ -183,6 +193,8 @@ Public Class DataLogTests
         Dim dialog As SaveFileDialog = DirectCast(GetType(CDataLogForm).GetProperty("ExportFileDialog", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(mForm), SaveFileDialog)
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "datalog-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
+        ' Mono's dialog would start in the folder it last saw, gone once an earlier run ended.
+        dialog.InitialDirectory = folder
 
         For Each kind As String In {"csv", "gpx", "kml"}
             Dim path As String = IO.Path.Combine(folder, "log." & kind)
