@@ -18,9 +18,9 @@ Module GatewayExample
         Session.Open(EProtocol.DAP, If(Args.Length > 0, Args(0), "127.0.0.1"))
 
         Dim Poll As CDapSubmit = NewSubmit("42", "7")
-        Poll.MessageCategory = EMessageCategory.Terminal
-        Poll.InformationType = EInformationType.Terminal
-        Poll.CommandCode = ECommandCode.Poll
+        Poll.MessageCategory = EMessageCategory.Transparent
+        Poll.InformationType = EInformationType.Fifteen
+        Poll.CommandCode = ECommandCode.Two
         Poll.NotificationRequested = True
         Show("poll", Poll.Send(Session))
 
@@ -50,7 +50,7 @@ Module GatewayExample
         Submit.TerminalID = Terminal
         Submit.ControlStationID = ControlStation
         Submit.ControlStationAuthenticationCode = Password
-        Submit.MessageCategory = EMessageCategory.UserAlphanumeric
+        Submit.MessageCategory = EMessageCategory.AlphaNumeric
         Submit.Payload = Payload
         Return Submit
     End Function

@@ -34,11 +34,6 @@ Public Enum EMessageType
 End Enum
 
 Public Enum EMessageCategory
-    UserNumeric = 1
-    UserAlphanumeric = 2
-    UserTransparent = 3
-    Terminal = 4
-    ' Names the New Message dialog (006 CSendMessageForm) uses for the same values.
     CannedText = 1
     Numeric = 2
     AlphaNumeric = 3
@@ -49,30 +44,24 @@ End Enum
 Public Enum EInformationType
     None = -1
     [Default] = 0
-    UserTransparent = 0
     Fifteen = 15
-    Terminal = 15
 End Enum
 
 Public Enum EPriority
-    None = -1
     NA = -1
 End Enum
 
 Public Enum ETransport
-    None = -1
     NA = -1
     DplusOnly = 0
 End Enum
 
 Public Enum ESyncInterval
-    None = -1
     NA = -1
 End Enum
 
 Public Enum EProtocol
     DAP = 0
     DAP_XML = 1
-    ZGP = 2
-    OrbComCsd = 3
+    OrbComCsd = 2
 End Enum

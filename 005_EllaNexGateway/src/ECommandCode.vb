@@ -7,7 +7,5 @@ Public Enum ECommandCode
     Zero = 0
     One = 1
     Two = 2
-    Poll = 2
     Three = 3
-    Transparent = 3
 End Enum

@@ -12,16 +12,16 @@ Public Class GatewayTests
         Submit.TerminalID = Terminal
         Submit.ControlStationID = Station
         Submit.ControlStationAuthenticationCode = "pw"
-        Submit.MessageCategory = EMessageCategory.UserAlphanumeric
+        Submit.MessageCategory = EMessageCategory.AlphaNumeric
         Submit.Payload = Payload
         Return Submit
     End Function
 
     Private Shared Function NewPoll(ByVal Terminal As String) As CDapSubmit
         Dim Poll As CDapSubmit = NewSubmit(Terminal, "7")
-        Poll.MessageCategory = EMessageCategory.Terminal
-        Poll.InformationType = EInformationType.Terminal
-        Poll.CommandCode = ECommandCode.Poll
+        Poll.MessageCategory = EMessageCategory.Transparent
+        Poll.InformationType = EInformationType.Fifteen
+        Poll.CommandCode = ECommandCode.Two
         Poll.NotificationRequested = True
         Return Poll
     End Function
@@ -207,7 +207,7 @@ Public Class GatewayTests
         Submit.Payload = "31234"
         Assert.Equal(3, Submit.PollNumber)
         Assert.Equal(&H1234, Submit.PollOptions)
-        Submit.CommandCode = ECommandCode.Transparent
+        Submit.CommandCode = ECommandCode.Three
         Assert.Equal(EMessageType.Terminal, Submit.MessageType)
         Submit.CommandCode = ECommandCode.One
         Assert.Equal(EMessageType.Unknown, Submit.MessageType)
