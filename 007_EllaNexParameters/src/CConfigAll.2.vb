@@ -520,7 +520,7 @@ Partial Public Class CConfigAll
     ''' The service ID and service mode are held in their own field types, x003b and x003c. The
     ''' setter copies the value into the held field in the same way as the satellite entries.
     ''' </summary>
-    <System.ComponentModel.TypeConverter(GetType(CSatelliteLimitTypeConverter)), System.ComponentModel.Description("Selects which satellite network is used"), System.ComponentModel.Category("02 - Satellite")> _
+    <System.ComponentModel.TypeConverter(GetType(CServiceIDParameterTypeConverter)), System.ComponentModel.Description("Selects which satellite network is used"), System.ComponentModel.Category("02 - Satellite")> _
     Public Property x003B_ServiceID() As CServiceIDParameter
         Get
             Return x003b
@@ -538,7 +538,7 @@ Partial Public Class CConfigAll
         x003b.Reset()
     End Sub
 
-    <System.ComponentModel.TypeConverter(GetType(CSatelliteLimitTypeConverter)), System.ComponentModel.Description("Selects which satellite service is used"), System.ComponentModel.Category("02 - Satellite")> _
+    <System.ComponentModel.TypeConverter(GetType(CServiceModeParameterTypeConverter)), System.ComponentModel.Description("Selects which satellite service is used"), System.ComponentModel.Category("02 - Satellite")> _
     Public Property x003C_ServiceMode() As CServiceModeParameter
         Get
             Return x003c

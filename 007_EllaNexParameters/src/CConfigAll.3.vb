@@ -1174,14 +1174,10 @@ Partial Public Class CConfigAll
 
     '''' (00e9) ApplicationController
     <Category("13 - Enhanced Feature")> _
-    <TypeConverter(GetType(CTimeIntervalTypeConverter))> _
+    <TypeConverter(GetType(CApplicationControllerTypeConverter))> _
     <Description("Threshold for elapsed time since last communication from application controller before deemed non-functional")> _
     Public Property x00e9_ApplicationController() As CApplicationController
         Get
-            ' The field type is CApplicationController, but the grid converts it with
-            ' CTimeIntervalTypeConverter, matching its description as an elapsed-time
-            ' threshold. Changing either the type or the converter has to keep the two
-            ' compatible.
             Return (Me.x00e9)
         End Get
         Set(ByVal Value As CApplicationController)

@@ -46,6 +46,14 @@ Public Class SheetTests
         Assert.Equal(0UL, Parameters(&H19))
         Assert.Equal(0UL, Parameters(&H61))
         Assert.False(Group1.ShouldSerializeValue(Sheet))
+
+        ' Every writable row takes hex text through its own converter into its own index.
+        For Each Row As PropertyDescriptor In Props
+            If Not Row.IsReadOnly Then
+                Row.SetValue(Sheet, Row.Converter.ConvertFromString("1"))
+                Assert.Equal(1UL, Parameters(Convert.ToInt32(Row.Name.Substring(1, 4), 16)))
+            End If
+        Next
     End Sub
 
     <Fact>
