@@ -66,6 +66,8 @@ Public Class DialogTests
 
     <Fact>
     Public Sub HolidayDialogsReturnQuarterMonthsAndDays()
+        ' OK waits for a month, as no quarter can be sent without one.
+        Assert.False(CType(New CCurfewGetHolidayForm().AcceptButton, Button).Enabled)
         Assert.Equal("getholiday oct 9", Build(Of CCurfewGetHolidayForm)("getholiday", Sub(f)
                                                                                         C(Of CheckedListBox)(f, "MonthCheckedListBox").SetItemChecked(9, True)
                                                                                         C(Of CheckedListBox)(f, "MonthCheckedListBox").SetItemChecked(0, True)
