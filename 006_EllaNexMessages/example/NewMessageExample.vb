@@ -3,6 +3,8 @@ Imports EllaNex.Messages
 ''' <summary>
 ''' Example of the New Message dialog: opens it for terminal 42 and sends the message it returns
 ''' through a gateway session to the gateway named on the command line (default 127.0.0.1).
+''' A SPIKE CSV file (section 1, first language) and a message designer file with a text
+''' dictionary, given next, add the SPIKE and MDT text tabs.
 ''' </summary>
 Module NewMessageExample
 
@@ -12,6 +14,11 @@ Module NewMessageExample
         Dialog.ControlStation = "1001"
         Dialog.Password = "secret"
         Dialog.Protocol = EProtocol.DAP
+        If Args.Length > 1 Then
+            Dialog.SpikeForwardMessages = New CSpikeMessages
+            Dialog.SpikeForwardMessages.Load(Args(1), 0, 1)
+        End If
+        If Args.Length > 2 Then Dialog.CustomPoll = EllaNex.Configuration.CCustomPoll.Load(Args(2))
         If Dialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
             Console.WriteLine("cancelled")
             Return
