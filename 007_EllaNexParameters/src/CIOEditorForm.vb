@@ -178,7 +178,7 @@ Public Class CIOEditorForm
     End Sub
 
     Private Sub IOLinesListView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles IOLinesListView.GotFocus
-        IOLineEditButton.Enabled = (IOLinesListView.Focused Or IOLineEditButton.Focused)
+        IOLineEditButton.Enabled = (IOLinesListView.Focused Or IOLineEditButton.Focused Or ActiveControl Is IOLineEditButton)
     End Sub
 
     Private Sub IOLinesListView_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles IOLinesListView.MouseDoubleClick
@@ -209,7 +209,7 @@ Public Class CIOEditorForm
     End Sub
 
     Private Sub IOWakeupListView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles IOWakeupListView.GotFocus
-        IOWakeupEditButton.Enabled = (IOWakeupListView.Focused Or IOWakeupEditButton.Focused)
+        IOWakeupEditButton.Enabled = (IOWakeupListView.Focused Or IOWakeupEditButton.Focused Or ActiveControl Is IOWakeupEditButton)
     End Sub
 
     Private Sub IOWakeupListView_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles IOWakeupListView.MouseDoubleClick

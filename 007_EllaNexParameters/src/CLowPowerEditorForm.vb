@@ -147,7 +147,7 @@ Public Class CLowPowerEditorForm
     Private Sub OperationModeListView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles OperationModeListView.GotFocus, OperationModeListView.LostFocus, OperationModeEditButton.LostFocus
         ' The Edit button is enabled only while the list or the button itself holds focus. The
         ' button's LostFocus is handled so it disables again when focus moves elsewhere.
-        OperationModeEditButton.Enabled = OperationModeListView.Focused() OrElse OperationModeEditButton.Focused
+        OperationModeEditButton.Enabled = OperationModeListView.Focused() OrElse OperationModeEditButton.Focused OrElse ActiveControl Is OperationModeEditButton
     End Sub
 
     Private Sub OperationModeListView_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OperationModeListView.MouseDoubleClick
@@ -308,7 +308,7 @@ Public Class CLowPowerEditorForm
     End Function
 
     Private Sub ScheduleListView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScheduleEditButton.LostFocus, ScheduleListView.GotFocus, ScheduleListView.LostFocus
-        ScheduleEditButton.Enabled = ScheduleListView.Focused OrElse ScheduleEditButton.Focused
+        ScheduleEditButton.Enabled = ScheduleListView.Focused OrElse ScheduleEditButton.Focused OrElse ActiveControl Is ScheduleEditButton
     End Sub
 
     Private Sub ScheduleListView_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ScheduleListView.MouseDoubleClick
@@ -437,7 +437,7 @@ Public Class CLowPowerEditorForm
     End Sub
 
     Private Sub PowerModeListView_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PowerModeListView.GotFocus, PowerModeListView.LostFocus, PowerModeEditButton.LostFocus
-        PowerModeEditButton.Enabled = PowerModeListView.Focused() OrElse PowerModeEditButton.Focused
+        PowerModeEditButton.Enabled = PowerModeListView.Focused() OrElse PowerModeEditButton.Focused OrElse ActiveControl Is PowerModeEditButton
     End Sub
 
     Private Sub PowerModeListView_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PowerModeListView.MouseDoubleClick

@@ -166,7 +166,7 @@ Public Class CTransformersEditorForm
     Private Sub TransformerListView_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransformerListView.LostFocus
 
         ' Stays enabled when focus moved to the button itself, so its click still runs.
-        TransformerEditButton.Enabled = TransformerEditButton.Focused
+        TransformerEditButton.Enabled = TransformerEditButton.Focused OrElse ActiveControl Is TransformerEditButton
 
     End Sub
 

@@ -143,9 +143,10 @@ Public Class FormTests
         ' Power mode 0 is parameter 96, the first of the list.
         RunModal(Function() New CLowPowerEditorForm With {.Parameters = p}.ShowDialog(), _
             Sub(f)
-                ' The edit button is enabled while the list has the focus.
+                ' The edit button is enabled while the list, then the button itself, has the focus.
                 Ctl(Of ListView)(f, "PowerModeListView").Focus()
                 Ctl(Of ListView)(f, "PowerModeListView").Items(0).Selected = True
+                Ctl(Of Button)(f, "PowerModeEditButton").Focus()
                 Ctl(Of Button)(f, "PowerModeEditButton").PerformClick()
                 Ctl(Of Button)(f, "OK_Button").PerformClick()
             End Sub, _
