@@ -301,11 +301,9 @@ Partial Public Class CLoadConfigFiles
     Private Function LoadFiles() As Boolean
         Dim Success As Boolean = True
         Dim Upgrades As New List(Of CUpgradeFile)
-        Dim TotalSize, SentSize As Long
         For Each Filename As String In mFiles
             Try
                 Upgrades.Add(CUpgradeFile.Load(Filename))
-                TotalSize += Upgrades(Upgrades.Count - 1).Size
             Catch ex As Exception
                 Upgrades.Add(Nothing)
                 RaiseEvent OnError(String.Format("{0}: {1}", Path.GetFileName(Filename), ex.Message))
@@ -328,8 +326,8 @@ Partial Public Class CLoadConfigFiles
                 Block(1) = CByte(Count)
                 Array.Copy(Upgrade.Data, Offset, Block, 2, Count)
                 Request(&HA, &H45, Block)
-                SentSize += Count
-                RaiseEvent OnProgress(CInt(SentSize * 100 \ Math.Max(TotalSize, 1)))
+                ' each file's progress runs to 100%, where the installer ends the progress line
+                RaiseEvent OnProgress(CInt((Offset + Count) * 100L \ Upgrade.Size))
             Next
             Request(&HA, &H41, CByte(FileNumber))
             Dim Reply() As Byte = Request(&HA, &H49, CByte(FileNumber), 6, 5, 0, 0)
