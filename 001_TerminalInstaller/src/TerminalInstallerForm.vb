@@ -898,16 +898,16 @@ Public Class TerminalInstallerForm
             ' A checksum mismatch or a failed test downgrades a successful load to a warning,
             ' which also plays the failure sound.
             If mInstallWarn OrElse mTestFail Then
-                AppendTextBold("Completed with warnings", Color.Red)
+                AppendTextBold("Completed with warnings" + vbCr + vbCr, Color.Red)
                 SetInstallState(EInstallState.Warning, "Completed with warnings")
                 PlaySoundFile(GetOption("FailureSoundFile"))
             Else
-                AppendTextBold("Completed successfully", Color.Green)
+                AppendTextBold("Completed successfully" + vbCr + vbCr, Color.Green)
                 SetInstallState(EInstallState.Success, "Completed successfully")
                 PlaySoundFile(GetOption("SuccessSoundFile"))
             End If
         Else
-            AppendTextBold("Completed with errors", Color.Red)
+            AppendTextBold("Completed with errors" + vbCr + vbCr, Color.Red)
             SetInstallState(EInstallState.Failed, "Completed with errors")
             PlaySoundFile(GetOption("FailureSoundFile"))
         End If
