@@ -1275,8 +1275,9 @@ Public Class TerminalInstallerForm
         mConfigVersion = GetOption("ConfigVersion")
         ISNToolStripStatusLabel.Text = Translate("ISN:")
 
-        ' open the port, Retry/Cancel until it opens
-        If Not OpenPort(CommPort) Then
+        ' open the port, Retry/Cancel until it opens; with no port in the list chosen (the saved
+        ' port and COM1 both missing) it will not open
+        If Not OpenPort(CStr(PortComboBox.SelectedItem)) Then
             Exit Sub
         End If
 
