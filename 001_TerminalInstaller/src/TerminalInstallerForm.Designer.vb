@@ -143,7 +143,6 @@ Partial Class TerminalInstallerForm
         'PortComboBox
         '
         Me.PortComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.PortComboBox.ItemHeight = 13
         Me.PortComboBox.Location = New System.Drawing.Point(92, 12)
         Me.PortComboBox.Name = "PortComboBox"
         Me.PortComboBox.Size = New System.Drawing.Size(64, 21)
@@ -174,7 +173,6 @@ Partial Class TerminalInstallerForm
         Me.ProductComboBox.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ProductComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.ProductComboBox.ItemHeight = 13
         Me.ProductComboBox.Location = New System.Drawing.Point(92, 40)
         Me.ProductComboBox.Name = "ProductComboBox"
         Me.ProductComboBox.Size = New System.Drawing.Size(160, 21)
@@ -185,7 +183,6 @@ Partial Class TerminalInstallerForm
         Me.VariantComboBox.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.VariantComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.VariantComboBox.ItemHeight = 13
         Me.VariantComboBox.Location = New System.Drawing.Point(92, 68)
         Me.VariantComboBox.Name = "VariantComboBox"
         Me.VariantComboBox.Size = New System.Drawing.Size(160, 21)
