@@ -4,18 +4,28 @@
 //   0C D1 logquery     attr start types [polls statuses errors] -> 0C 11 00 count(4): matching entries
 //   0C 93 lognextblock                                          -> 0C 13 00 n, n entries (n = 0: end)
 //   06 42 .. 0B 01 10 A5 5A  erase the data log                 -> no reply, the log is emptied
+//   03 8R 00           status register R query (011 CStatus)    -> 13 R 00 bytes (see --status)
 // A reply is a framed user data message (prefix 3); its byte 1 is the request's byte 1 without the top
 // two (set/get) bits. Entries are sent in the v2 layout CDataLogEntry reads: sequence(4) time(4)
 // length(1) type(1) data attributes(1), numbers big-endian, time in seconds from 1980-01-01.
 // Further requests are answered by adding a handler to Handlers (key: byte 0 << 8 | byte 1).
 //
 //   mono terminal.exe [--listen 127.0.0.1:4100] [--pty /tmp/ellanex-terminal] [--entries FILE]
+//                     [--status RR=HEX ...]
 //
 // --listen is the address it listens on (port 0 picks a free one); it prints "listening HOST:PORT".
 // --pty links the pseudo-terminal's slave to that path and prints "pty PATH".
 // --entries FILE: one entry a line, "sequence time type attributes data", e.g.
 //   12 2024-05-01T10:00:00 9 FF 0142AB   (type: CDataLogEntry.EEntryType number, attributes and
 //   data in hex, "-" for no data; attributes bit 0 set: not uploaded yet; # starts a comment).
+// --status RR=HEX sets status register RR (hex) to the bytes after 13 RR 00, in hex, laid out as
+//   011 CStatus.GetStatusDescriptions reads them, e.g. --status 0A=003264 (battery: flags, 12900 mV)
+//   or --status 0B=00FB (temperature: flags, -5 degrees C). Defaults: hardware boot 0011 version 21
+//   revision 2, software API 1 version 04.12 signature 012C, synthesizer locked, battery 12.6 V, 25
+//   degrees C, power to main, transceiver and GPS, receiver demodulating the bulletin, transmitter
+//   monitoring the bulletin with empty buffers, SNR good 20.0 dB, AORE with 3 satellites visible,
+//   operational mode 1, the stand-in's clock (seconds from 1980-01-01), GTM open, GPRS good and
+//   IsatM2M 2.5, 5 and 10 s slots usable.
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -73,8 +83,10 @@ public partial class Terminal
                 case "--listen": listen = args[i + 1]; break;
                 case "--pty": pty = args[i + 1]; break;
                 case "--entries": Log = ReadEntries(args[i + 1]); break;
+                case "--status": var kv = args[i + 1].Split('='); Registers[int.Parse(kv[0], NumberStyles.HexNumber)] = Hex(kv[1]); break;
             }
         }
+        foreach (var r in Registers.Keys) Handlers[0x0380 | r] = Status;
         if (pty != null) OpenPty(pty);
         var parts = listen.Split(':');
         var listener = new TcpListener(IPAddress.Parse(parts[0]), int.Parse(parts[1]));
@@ -107,6 +119,11 @@ public partial class Terminal
             });
         }
         return list;
+    }
+
+    static byte[] Hex(string s)
+    {
+        return Enumerable.Range(0, s.Length / 2).Select(i => byte.Parse(s.Substring(i * 2, 2), NumberStyles.HexNumber)).ToArray();
     }
 
     // Reads frames until the link ends; Receive returns the count read into the buffer (0: end).
@@ -236,6 +253,24 @@ public partial class Terminal
             Console.Out.Flush();
         }
         return null;
+    }
+
+    // Status registers (the ones CStatus.Initialize queries) and their bytes after 13 RR 00; the time
+    // (20) is the stand-in's clock unless --status sets it.
+    static Dictionary<int, byte[]> Registers = new Dictionary<int, byte[]>
+    {
+        { 0x02, Hex("0011210002") }, { 0x00, Hex("010412012C") }, { 0x09, Hex("01") }, { 0x0A, Hex("003138") },
+        { 0x0B, Hex("0019") }, { 0x0C, Hex("0013") }, { 0x10, Hex("040000") }, { 0x11, Hex("0117") },
+        { 0x13, Hex("000000") }, { 0x14, Hex("020140") }, { 0x15, Hex("0107600305") }, { 0x16, Hex("0100000000") },
+        { 0x20, null }, { 0x22, Hex("00") }, { 0x35, Hex("000100") }, { 0x3A, Hex("090000000100") },
+        { 0x3B, Hex("03030101") }, { 0x3C, Hex("1400") }, { 0x3D, Hex("0000282D838281") },
+    };
+
+    static byte[][] Status(byte[] m)
+    {
+        int r = m[1] & 0x7F;
+        var value = Registers[r] ?? BigEndian((uint)(DateTime.UtcNow - Epoch).TotalSeconds);
+        return new[] { new byte[] { 0x13, (byte)r, 0 }.Concat(value).ToArray() };
     }
 
     [DllImport("libc")] static extern int posix_openpt(int flags);
