@@ -4,18 +4,24 @@ Imports EllaNex.Parameters
 ''' <summary>
 ''' Shows the parameter sheet CConfigAll in a property grid over a CParameters of the highest
 ''' build, with one button per parameter dialog; each dialog edits the same CParameters.
+''' Open and Save read and write a .gtm file (CGtmConfiguration), shown in a second property grid.
 ''' </summary>
 Module ParametersExample
 
     Private mParameters As New CParameters(True)
     Private mGrid As New PropertyGrid
+    Private mGtmGrid As New PropertyGrid
+    Private Const GTM_FILTER As String = "GTM Configuration files (*.gtm)|*.gtm"
 
     Sub Main()
         Dim f As New Form
         f.Text = "Parameters"
-        f.ClientSize = New Size(720, 560)
+        f.ClientSize = New Size(1040, 560)
         mGrid.Dock = DockStyle.Fill
         mGrid.SelectedObject = New CConfigAll(mParameters)
+        mGtmGrid.Dock = DockStyle.Right
+        mGtmGrid.Width = 320
+        mGtmGrid.SelectedObject = New CGtmConfiguration
         Dim buttons As New FlowLayoutPanel
         buttons.Dock = DockStyle.Bottom
         buttons.Height = 64
@@ -29,7 +35,15 @@ Module ParametersExample
             AddHandler b.Click, AddressOf OpenDialog
             buttons.Controls.Add(b)
         Next
+        For Each Handler As EventHandler In New EventHandler() {AddressOf OpenGtm, AddressOf SaveGtm}
+            Dim b As New Button
+            b.Text = Handler.Method.Name.Replace("Gtm", " .gtm")
+            b.AutoSize = True
+            AddHandler b.Click, Handler
+            buttons.Controls.Add(b)
+        Next
         f.Controls.Add(mGrid)
+        f.Controls.Add(mGtmGrid)
         f.Controls.Add(buttons)
         Application.Run(f)
     End Sub
@@ -40,6 +54,18 @@ Module ParametersExample
         CallByName(d, "Parameters", CallType.Set, mParameters)
         d.ShowDialog()
         mGrid.Refresh()
+    End Sub
+
+    Private Sub OpenGtm(ByVal sender As Object, ByVal e As EventArgs)
+        Dim d As New OpenFileDialog
+        d.Filter = GTM_FILTER
+        If d.ShowDialog() = DialogResult.OK Then mGtmGrid.SelectedObject = CGtmConfiguration.Load(d.FileName)
+    End Sub
+
+    Private Sub SaveGtm(ByVal sender As Object, ByVal e As EventArgs)
+        Dim d As New SaveFileDialog
+        d.Filter = GTM_FILTER
+        If d.ShowDialog() = DialogResult.OK Then CType(mGtmGrid.SelectedObject, CGtmConfiguration).Save(d.FileName)
     End Sub
 
 End Module
