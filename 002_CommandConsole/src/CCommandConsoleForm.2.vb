@@ -652,11 +652,12 @@ Partial Public Class CCommandConsoleForm
                 Exit Do
             End If
 
-            ' Every line is copied to the mailslot client before it is logged. If a send fails,
-            ' the slot is closed and dropped, and CheckMailSlot opens a new one when the next
-            ' mailslot message arrives.
+            ' Every line is copied to the mailslot client before it is logged. A send that fails
+            ' is tried once more on the slot reopened, which reaches a client that has taken the
+            ' slot over since; if that fails too, the slot is dropped, and CheckMailSlot opens a
+            ' new one when the next mailslot message arrives.
             If Not mOutMailSlot Is Nothing Then
-                If Not mOutMailSlot.SendMessage(Line) Then
+                If Not mOutMailSlot.SendMessageWithRetry(Line) Then
                     mOutMailSlot.Close()
                     mOutMailSlot = Nothing
                 End If

@@ -430,6 +430,17 @@ Public Class CommandConsoleFormTests
                         Return Lines.Contains(">>ok getrxm next")
                     End Function)
             Assert.Equal({vbCr, ">getrxm next", ">>ok getrxm next"}, Lines)
+            ' A client that comes after another gets the output of its first command too.
+            Reply.Close()
+            Assert.True(Reply.Create())
+            Assert.True(Sender.SendMessage("ver"))
+            Lines.Clear()
+            WaitFor(Function()
+                        Dim Line As String = Reply.GetMessage()
+                        If Line IsNot Nothing Then Lines.Add(Line)
+                        Return Lines.Contains(">>ok ver")
+                    End Function)
+            Assert.Equal({">ver", ">>ok ver"}, Lines)
         Finally
             Sender.Close()
             Reply.Close()
