@@ -3,10 +3,18 @@ Imports EllaNex.Load
 ''' <summary>
 ''' Opens the Load Files dialog and prints the chosen paths. The choices are kept under
 ''' HKCU\Software\EllaNex\LoadFilesExample; an optional argument is the firmware folder to start in.
+''' Given an Intel HEX file and a bin file instead, it converts the one into the other and prints
+''' the bin file's size and version.
 ''' </summary>
 Module LoadFilesExample
 
     Sub Main(ByVal Args As String())
+        If Args.Length = 2 Then
+            CLoadHexFile.ConvertHexFile(Args(0), Args(1))
+            Dim Data As Byte() = IO.File.ReadAllBytes(Args(1))
+            Console.WriteLine("{0}: {1} bytes, version {2}", Args(1), Data.Length, CLoadHexFile.GetBinFileVersion(Data))
+            Return
+        End If
         Dim dialog As New CLoadConfigForm
         dialog.RegistryKeyName = "Software\EllaNex\LoadFilesExample"
         If Args.Length > 0 Then dialog.FirmwareDirectory = Args(0)
