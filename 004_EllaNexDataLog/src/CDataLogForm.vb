@@ -160,8 +160,6 @@ Public Class CDataLogForm
     ''' </summary>
     Private Sub LoadDMDFile()
 
-        If Not mDMDEnabled Then Return
-
         Try
             mCustomDecodePoll = New CDecodePoll(EllaNex.Configuration.CCustomPoll.Load(mDMDFilePath))
         Catch er As Exception
@@ -321,15 +319,13 @@ Public Class CDataLogForm
     End Function
 
     ''' <summary>
-    ''' Acts only when a custom poll is loaded. The stored path is kept; the enable flag is cleared,
-    ''' so the file is not loaded again next time.
+    ''' Acts only when a custom poll is loaded. The stored path and enable flag are left unchanged.
     ''' </summary>
     Private Sub DMDClearButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMDClearButton.Click
 
         If mCustomDecodePoll IsNot Nothing Then
             DMDTextBox.Text = String.Empty
             mCustomDecodePoll = Nothing
-            mDMDEnabled = False
             FillLogDataGrid()
         End If
 

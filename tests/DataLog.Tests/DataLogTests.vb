@@ -63,14 +63,12 @@ Public Class DataLogTests
         mSerial.OpenSocket("127.0.0.1", port)
     End Sub
 
-    ''' <summary>Shows the window, with Example.dmd chosen as its message designer file unless Keep.</summary>
-    Private Sub OpenForm(Optional ByVal Keep As Boolean = False)
-        If Not Keep Then
-            Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(mKey)
-                key.SetValue("ConfigDMDEnable", True)
-                key.SetValue("ConfigDMDFile", IO.Path.Combine(Example, "Example.dmd"))
-            End Using
-        End If
+    ''' <summary>Shows the window, with Example.dmd chosen as its message designer file.</summary>
+    Private Sub OpenForm()
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(mKey)
+            key.SetValue("ConfigDMDEnable", True)
+            key.SetValue("ConfigDMDFile", IO.Path.Combine(Example, "Example.dmd"))
+        End Using
         mForm = New CDataLogForm
         mForm.RegistryKeyName = mKey
         mForm.Serial = mSerial
@@ -352,25 +350,6 @@ Public Class DataLogTests
         Assert.Empty(afterAbort)
         terminal.Close()
         listener.Stop()
-    End Sub
-
-    <Fact>
-    Public Sub ClearedMessageDesignerFileStaysCleared()
-        Connect()
-        OpenForm()
-        Run("Retrieve", Press("OK"))
-        Assert.True(Table().Columns.Contains("Latitude"))
-        Assert.Equal("Example.dmd", Named(Of TextBox)(mForm, "DMDTextBox").Text)
-
-        Named(Of Button)(mForm, "DMDClearButton").PerformClick()
-        Assert.False(Table().Columns.Contains("Latitude"))
-        mForm.Close()
-        mForm.Dispose()
-
-        OpenForm(Keep:=True)
-        Assert.Equal("", Named(Of TextBox)(mForm, "DMDTextBox").Text)
-        Run("Retrieve", Press("OK"))
-        Assert.False(Table().Columns.Contains("Latitude"))
     End Sub
 
 #End Region
