@@ -368,7 +368,6 @@ Partial Public Class CCommandConsoleForm
                 mLogWriter = Nothing
             End If
             mLogWriter = New StreamWriter(mLogStream)
-            mLogWriter.AutoFlush = True
 
             mLogFilename = Start.LogFilename
             LogToolStripStatusLabel.Text = String.Format("Logging to {0}", Path.GetFileName(mLogFilename))

@@ -226,10 +226,11 @@ Public Class CommandConsoleFormTests
                        End Sub)
             Assert.False(M(Of ToolStripMenuItem)("StartLogToolStripMenuItem").Enabled)
             Send("getprm 1")
-            WaitFor(Function() File.ReadAllText(LogFile).Contains(">>ok getprm 1"))
-            Assert.Contains("(stand-in)", File.ReadAllText(LogFile))
-
+            WaitFor(Function() Log.Contains(">>ok getprm 1"))
             Click("StopLogToolStripMenuItem")
+            Assert.Contains("(stand-in)", File.ReadAllText(LogFile))
+            Assert.Contains(">>ok getprm 1", File.ReadAllText(LogFile))
+
             Send("getprm 2")
             WaitFor(Function() Log.Contains(">>ok getprm 2"))
             Assert.DoesNotContain("getprm 2", File.ReadAllText(LogFile))
