@@ -24,18 +24,117 @@ Public Class CDataLogRetrieve
     Private mReplies As New Queue(Of Byte())
     Private mReplyEvent As New AutoResetEvent(False)
 
-    Public Property TypeMask As Integer
-    Public Property Attributes As Integer
-    Public Property UseSequence As Boolean
-    Public Property StartSequence As UInt32
-    Public Property EndSequence As UInt32 = UInt32.MaxValue
-    Public Property StartTime As Date
-    Public Property EndTime As Date = Date.MaxValue
+    Private mTypeMask As Integer
+    Private mAttributes As Integer
+    Private mUseSequence As Boolean
+    Private mStartSequence As UInt32
+    Private mEndSequence As UInt32 = UInt32.MaxValue
+    Private mStartTime As Date
+    Private mEndTime As Date = Date.MaxValue
+    Private mTimeOffset As TimeSpan
+    Private mPollMask As Int64
+    Private mStatusMask As Int64
+    Private mErrorMask As Int64
+
+    Public Property TypeMask() As Integer
+        Get
+            Return mTypeMask
+        End Get
+        Set(ByVal Value As Integer)
+            mTypeMask = Value
+        End Set
+    End Property
+
+    Public Property Attributes() As Integer
+        Get
+            Return mAttributes
+        End Get
+        Set(ByVal Value As Integer)
+            mAttributes = Value
+        End Set
+    End Property
+
+    Public Property UseSequence() As Boolean
+        Get
+            Return mUseSequence
+        End Get
+        Set(ByVal Value As Boolean)
+            mUseSequence = Value
+        End Set
+    End Property
+
+    Public Property StartSequence() As UInt32
+        Get
+            Return mStartSequence
+        End Get
+        Set(ByVal Value As UInt32)
+            mStartSequence = Value
+        End Set
+    End Property
+
+    Public Property EndSequence() As UInt32
+        Get
+            Return mEndSequence
+        End Get
+        Set(ByVal Value As UInt32)
+            mEndSequence = Value
+        End Set
+    End Property
+
+    Public Property StartTime() As Date
+        Get
+            Return mStartTime
+        End Get
+        Set(ByVal Value As Date)
+            mStartTime = Value
+        End Set
+    End Property
+
+    Public Property EndTime() As Date
+        Get
+            Return mEndTime
+        End Get
+        Set(ByVal Value As Date)
+            mEndTime = Value
+        End Set
+    End Property
+
     ''' <summary>Added to the entries' timestamps, to show them in the chosen time zone.</summary>
-    Public Property TimeOffset As TimeSpan
-    Public Property PollMask As Int64
-    Public Property StatusMask As Int64
-    Public Property ErrorMask As Int64
+    Public Property TimeOffset() As TimeSpan
+        Get
+            Return mTimeOffset
+        End Get
+        Set(ByVal Value As TimeSpan)
+            mTimeOffset = Value
+        End Set
+    End Property
+
+    Public Property PollMask() As Int64
+        Get
+            Return mPollMask
+        End Get
+        Set(ByVal Value As Int64)
+            mPollMask = Value
+        End Set
+    End Property
+
+    Public Property StatusMask() As Int64
+        Get
+            Return mStatusMask
+        End Get
+        Set(ByVal Value As Int64)
+            mStatusMask = Value
+        End Set
+    End Property
+
+    Public Property ErrorMask() As Int64
+        Get
+            Return mErrorMask
+        End Get
+        Set(ByVal Value As Int64)
+            mErrorMask = Value
+        End Set
+    End Property
 
     Public Sub New(ByVal Serial As CSerial)
         mSerial = Serial
