@@ -3,7 +3,6 @@
 Partial Public Class CConfigAll
     Inherits EllaNex.Utilities.CFriendlyTypeDescriptor
 
-
 #Region "07 - Alarms"
     ''' <summary>
     ''' The grid finds Reset methods by reflection, matching "Reset" plus the exact property
