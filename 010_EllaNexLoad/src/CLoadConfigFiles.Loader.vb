@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Threading
 Imports EllaNex.Serial
+Imports EllaNex.Utilities
 
 ''' <summary>
 ''' The loader: on its own thread it reads the terminal's ISN and hardware over the CSerial it is
@@ -253,7 +254,7 @@ Partial Public Class CLoadConfigFiles
                 For Each Password As UInteger In mPasswords
                     Dim Access(4) As Byte
                     Access(0) = CByte(mAccessLevel)
-                    PutBigEndian(Access, 1, Password, 4)
+                    CUtilities.IntToBytes(Password, Access, 1)
                     If Request(&H4, &H40, Access)(3) = 0 Then
                         Granted = True
                         Exit For
@@ -351,11 +352,11 @@ Partial Public Class CLoadConfigFiles
         RaiseEvent OnTestBegin()
         If mTestEnable(ETest.Satellite_Message) AndAlso mTestMessageDescriptor >= 0 Then
             Dim Message(14) As Byte
-            PutBigEndian(Message, 0, CUInt(mTestMessageDestinationAddress And &HFFFFFFFFL), 4)
-            PutBigEndian(Message, 4, CUInt(mTestMessageDescriptor And &HFFFF), 2)
+            CUtilities.IntToBytes(CUInt(mTestMessageDestinationAddress And &HFFFFFFFFL), Message, 0)
+            CUtilities.ShortToBytes(CUShort(mTestMessageDescriptor And &HFFFF), Message, 4)
             Message(6) = If(mTestMessageAck, CByte(1), CByte(0))
-            PutBigEndian(Message, 7, CUInt(mTestMessagePayload >> 32), 4)
-            PutBigEndian(Message, 11, CUInt(mTestMessagePayload And &HFFFFFFFFUL), 4)
+            CUtilities.IntToBytes(CUInt(mTestMessagePayload >> 32), Message, 7)
+            CUtilities.IntToBytes(CUInt(mTestMessagePayload And &HFFFFFFFFUL), Message, 11)
             Request(&H5, &H41, Message)
             mTestMessageSent = True
         End If
@@ -383,7 +384,7 @@ Partial Public Class CLoadConfigFiles
         Select Case Test
             Case ETest.Self_Test
                 Dim Reply() As Byte = Request(&H3, &H88)
-                mTestSelfTestCode = GetBigEndian(Reply, 3)
+                mTestSelfTestCode = CUtilities.BytesToInt(Reply, 3)
             Case ETest.Voltage
                 mTestVoltage = ReadPort(9, 4) / 1000.0
             Case ETest.Gps_Fix
@@ -413,11 +414,11 @@ Partial Public Class CLoadConfigFiles
 #Region " Terminal Messages "
 
     Private Function GetParameter(ByVal Parameter As Byte) As UInteger
-        Return GetBigEndian(Request(&H4, &H86, Parameter), 4)
+        Return CUtilities.BytesToInt(Request(&H4, &H86, Parameter), 4)
     End Function
 
     Private Function ReadPort(ByVal PortModule As Byte, ByVal Port As Byte) As UInteger
-        Return GetBigEndian(Request(&H6, &H82, PortModule, Port, &H20), 5)
+        Return CUtilities.BytesToInt(Request(&H6, &H82, PortModule, Port, &H20), 5)
     End Function
 
     ''' <summary>
@@ -452,21 +453,6 @@ Partial Public Class CLoadConfigFiles
                 mReplyEvent.Set()
             End If
         End SyncLock
-    End Sub
-
-    Private Shared Function GetBigEndian(ByVal Data() As Byte, ByVal Offset As Integer) As UInteger
-        Dim Value As UInteger
-        For i As Integer = Offset To Math.Min(Offset + 3, Data.Length - 1)
-            Value = (Value << 8) Or Data(i)
-        Next
-        Return Value
-    End Function
-
-    Private Shared Sub PutBigEndian(ByVal Data() As Byte, ByVal Offset As Integer, ByVal Value As UInteger, ByVal Size As Integer)
-        For i As Integer = Size - 1 To 0 Step -1
-            Data(Offset + i) = CByte(Value And &HFFUI)
-            Value >>= 8
-        Next
     End Sub
 
 #End Region
