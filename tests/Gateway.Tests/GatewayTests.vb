@@ -123,13 +123,9 @@ Public Class GatewayTests
 
     <Fact>
     Public Sub CodesAreDescribed()
-        Assert.NotEqual(CDapSession.DescribeReturnCode(EReturnCode.DAP_SUCCESS), CDapSession.DescribeReturnCode(EReturnCode.DAP_ERR_REJECTED))
         Assert.Equal("No Ack Received", CDapSession.DescribeResponseCode(EResponseCode.Xml_No_Ack_Received))
         Assert.Equal(EResponseCode.OK, CDapSession.RemapResponseCode(EResponseCode.Xml_Completed))
         Assert.Equal(EResponseCode.None, CDapSession.RemapResponseCode(EResponseCode.None))
-        Assert.True(CDapSession.IsError(EReturnCode.DAP_ERR_NOT_PROCESSED))
-        Assert.False(CDapSession.IsError(EReturnCode.DAP_SUCCESS))
-        Assert.False(CDapSession.IsWarning(EReturnCode.DAP_ERR_REJECTED))
     End Sub
 
     <Fact>

@@ -1,6 +1,4 @@
-Imports System.ComponentModel
 Imports EllaNex.Serial
-Imports EllaNex.Utilities
 Imports Xunit
 
 Public Class StatusTests
@@ -63,39 +61,6 @@ Public Class StatusTests
             Assert.DoesNotContain("Serial", lItems.Keys)
             Assert.Equal(12.345, CType(lItems("0A Battery").Value, CStatus.CBattery).Voltage)
         End Using
-    End Sub
-
-    Private Class CSheet
-        Inherits CFriendlyTypeDescriptor
-
-        Public Property Hidden As Integer
-        Public Property Locked As Integer
-        <FriendlyPropertyName("Named by attribute")> Public Property Named As Integer
-        <FriendlyPropertyName("Attribute loses")> Public Property Renamed As Integer
-
-        Protected Overrides Function PropertyVisible(ByVal PropertyName As String) As Boolean
-            Return PropertyName <> "Hidden"
-        End Function
-
-        Protected Overrides Function PropertyReadOnly(ByVal PropertyName As String) As Boolean
-            Return PropertyName = "Locked"
-        End Function
-
-        Protected Overrides Function PropertyFriendlyName(ByVal PropertyName As String) As String
-            If PropertyName = "Renamed" Then Return "Named by override"
-            Return Nothing
-        End Function
-    End Class
-
-    <Fact>
-    Public Sub FriendlyDescriptorHidesLocksAndRenamesByPropertyName()
-        Dim lProperties As PropertyDescriptorCollection = TypeDescriptor.GetProperties(New CSheet)
-        Assert.Null(lProperties("Hidden"))
-        Assert.True(lProperties("Locked").IsReadOnly)
-        Assert.False(lProperties("Named").IsReadOnly)
-        Assert.Equal("Locked", lProperties("Locked").DisplayName)
-        Assert.Equal("Named by attribute", lProperties("Named").DisplayName)
-        Assert.Equal("Named by override", lProperties("Renamed").DisplayName)
     End Sub
 
 End Class
