@@ -12,7 +12,6 @@ Imports ExcelDataReader
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
-        Implements IDisposable
 
         Private mDataSource As String
         Friend Sheets As DataSet
@@ -48,10 +47,6 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Close()
             Sheets = Nothing
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
 
     End Class

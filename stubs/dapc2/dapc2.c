@@ -85,7 +85,7 @@ typedef struct {
 
 typedef struct {
     int open, connect_type, version; char server[256];
-    monitor_callback tx, rx; uint32_t counter, notifications; int auto_delivery;
+    monitor_callback tx, rx; uint32_t counter, notifications;
     sent_message sent[MAX_SENT]; int nsent;
 } session;
 
@@ -265,7 +265,6 @@ int DAP_registration_exec(session *s, registration *reg)
 {
     if ((reg->rc = check(s)) != DAP_SUCCESS) return reg->rc;
     monitor(s, 1, "REGISTER station=%u type=%d value=%s", reg->rq.control_station_id, reg->rq.request_type, reg->rq.value);
-    s->auto_delivery = (strcmp(reg->rq.value, "2") == 0);
     reg->rs.flag = 'A';
     reg->rs.request_type = reg->rq.request_type;
     reg->rs.response_code = ok_code(s);
