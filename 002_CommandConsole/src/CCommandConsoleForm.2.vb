@@ -189,6 +189,7 @@ Partial Public Class CCommandConsoleForm
         Dim Port As String
         Dim Baud2 As String
         Dim TcpPort2 As String
+        Dim Number As String
 
         'Load Command Console Settings
         Dim SubKey As RegistryKey = Registry.CurrentUser.CreateSubKey(REGKEY)
@@ -199,9 +200,11 @@ Partial Public Class CCommandConsoleForm
         End If
 
         'Convert to port number
-        If Port.StartsWith("COM") Then
-            ' "COM7" gives 7. A port name not starting with "COM" falls back to port 1.
-            PortNumber = CInt(Port.Substring(3))
+        Number = Port.Substring(Port.TrimEnd("0123456789".ToCharArray).Length)
+        If Number.Length > 0 Then
+            ' The number at the end of the name: "COM7" gives 7, and so does Mono's "/dev/ttyS7".
+            ' A name with no number at its end falls back to port 1.
+            PortNumber = CInt(Number)
         Else
             PortNumber = 1
         End If

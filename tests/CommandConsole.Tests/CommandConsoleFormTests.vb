@@ -143,10 +143,10 @@ Public Class CommandConsoleFormTests
     <Fact>
     Public Sub DefaultArgumentsFollowTheConnectSettings()
         Assert.Equal("-c1 -b9600 -t4", Run("GetDefaultArgs"))
-        SetSetting("Port", "COM3")
+        SetSetting("Port", "/dev/ttyS62")
         SetSetting("Baud", "115200")
         SetSetting("Timestamp", 2)
-        Assert.Equal("-c3 -b115200 -t2", Run("GetDefaultArgs"))
+        Assert.Equal("-c62 -b115200 -t2", Run("GetDefaultArgs"))
         SetSetting("Remote", True)
         SetSetting("Host", "localhost")
         SetSetting("TcpPort", "5000")
