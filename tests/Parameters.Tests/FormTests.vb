@@ -191,4 +191,29 @@ Public Class FormTests
         Assert.NotEqual(Before(CParameters.EParm.DataTransformer00), p(CParameters.EParm.DataTransformer00))
     End Sub
 
+    <Fact>
+    Public Sub DaylightSavingPresetFillsStartAndEndFromTheChosenZonesRule()
+        ' Under Mono this needs the .NET 3.5 key of stubs/registry in Mono's registry (.ci/run).
+        Dim Rule As TimeZoneInfo.AdjustmentRule = Nothing
+        Dim StartMonth, EndMonth As Integer
+        RunModal(Function() New CDaylightSavingEditorForm().ShowDialog(), _
+            Sub(f)
+                Ctl(Of Button)(f, "PresetButton").PerformClick()
+                StartMonth = Ctl(Of ComboBox)(f, "StartMonthComboBox").SelectedIndex
+                EndMonth = Ctl(Of ComboBox)(f, "EndMonthComboBox").SelectedIndex
+                f.Close()
+            End Sub, _
+            Sub(f)
+                ' Without that key this is the download offer, which is turned down.
+                If TypeOf f Is CTimeZoneForm Then
+                    Ctl(Of ListView)(f, "TimeZoneListView").Items.Cast(Of ListViewItem)().First(Function(i) CType(i.Tag, TimeZoneInfo).Id = "Australia/Sydney").Selected = True
+                    Rule = CType(f, CTimeZoneForm).SelectedAdjustment
+                End If
+                Accept(f)
+            End Sub)
+        Assert.NotNull(Rule)
+        Assert.Equal(Rule.DaylightTransitionStart.Month - 1, StartMonth)
+        Assert.Equal(Rule.DaylightTransitionEnd.Month - 1, EndMonth)
+    End Sub
+
 End Class
