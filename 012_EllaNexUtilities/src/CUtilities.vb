@@ -432,10 +432,9 @@ Public Class CUtilities
                     Dim thisChar As String = _
                      Chr(Byte.Parse(Text.Substring(index + 1, 2), _
                      System.Globalization.NumberStyles.AllowHexSpecifier))
-                    ' Replace swaps every occurrence of this same escape at once. Stepping
-                    ' past the inserted character keeps a decoded backslash (from \5C) from
-                    ' starting a new escape.
-                    Text = Text.Replace(Text.Substring(index, 3), thisChar)
+                    ' Only the escape at index is replaced. Stepping past the inserted
+                    ' character keeps a decoded backslash (from \5C) from starting a new escape.
+                    Text = Text.Remove(index, 3).Insert(index, thisChar)
                     index += 1
                 Catch ex As Exception
                     ' A malformed or cut-off escape, such as a trailing "\" or "\G1", ends

@@ -28,9 +28,9 @@ Public Class UtilitiesTests
 
     <Fact>
     Public Sub EscapedTextRoundTripsEveryByte()
-        Dim Data() As Byte = {65, 13, &H5C, 200, 32, 48}
+        Dim Data() As Byte = {65, 13, &H5C, 200, 32, &H5C, 52, 49}
         Dim Text As String = CUtilities.BytesToString(Data)
-        Assert.Equal("A\0D\5C\C8 0", Text)
+        Assert.Equal("A\0D\5C\C8 \5C41", Text)
         Assert.Equal(Data, CUtilities.StringToBytes(Text))
         Assert.Null(CUtilities.StringToBytes(""))
     End Sub
