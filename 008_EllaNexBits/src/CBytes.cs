@@ -36,7 +36,7 @@ namespace EllaNex.Bits {
 		
 		public static int GetBitCount(int maxValue) {
 			for (int n = 0; n < 32; n++)
-				if ((1L << n) >= maxValue)
+				if ((1L << n) > maxValue)
 					return n;
 			return 32;
 		}

@@ -74,7 +74,7 @@ Public Class SendMessageFormTests
     <Fact>
     Public Sub TextTabSendsThePhraseNumberOfTheDictionary()
         Dim Poll As New CCustomPoll
-        For Each Text As String In New String() {"Return to base", "Hold position", "Proceed"}
+        For Each Text As String In New String() {"Return to base", "Hold position", "Proceed", "Stop"}
             Dim Phrase As New CForwardPhrase
             Phrase.PhraseFields.Add(New CTextPhraseField With {.Text = Text})
             Poll.TextDictionary.ForwardPhrases.Add(Phrase)
@@ -82,10 +82,10 @@ Public Class SendMessageFormTests
         Poll = CCustomPoll.LoadString(Poll.SaveString())
         Dim Submit As CDapSubmit = Send("TextTabPage", "SendTextButton", Sub(f)
                                                                             f.CustomPoll = Poll
-                                                                            AddHandler f.Load, Sub() DialogTests.C(Of ListBox)(f, "PhraseListBox").SelectedIndex = 1
+                                                                            AddHandler f.Load, Sub() DialogTests.C(Of ListBox)(f, "PhraseListBox").SelectedIndex = 3
                                                                         End Sub)
         Assert.Equal(EMessageCategory.SATELLITE_TEXT, Submit.MessageCategory)
-        ' Phrase 2 of 3 in two bits.
+        ' Phrase 4 of 4 in three bits.
         Assert.Equal("80", Submit.Payload)
     End Sub
 End Class
