@@ -1599,6 +1599,7 @@ Public Class CTerminalCommand
 
                 'verify checksum -- read 1 byte
                 If c <> Byte.Parse(HexString.Substring(s, 2), Globalization.NumberStyles.AllowHexSpecifier) Then
+                    Throw New CTerminalCommandException("checksum error")
                 End If
                 ' Moves past the two checksum digits so the next length field lines up.
                 s += 2

@@ -65,6 +65,7 @@ Public Class TerminalCommandTests
         Assert.Equal(New String() {"getstat 5", "getgeoinit"}, CTerminalCommand.HexToCommand("038500, 0B8300"))
         Assert.Equal("odd number of hex digits", Assert.Throws(Of CTerminalCommandException)(Function() CTerminalCommand.HexToCommand("038500,0B830")).Message)
         Assert.Equal("non-hexadecimal characters ""ZZ""", Assert.Throws(Of CTerminalCommandException)(Function() CTerminalCommand.HexToCommand("0385ZZ,00")).Message)
+        Assert.Equal("checksum error", Assert.Throws(Of CTerminalCommandException)(Function() CTerminalCommand.HexToCommand("0303850075")).Message)
         Assert.Equal("byte count 0x5 exceeds length of string", Assert.Throws(Of CTerminalCommandException)(Function() CTerminalCommand.HexToCommand("050385")).Message)
         Assert.Equal("non-hexadecimal characters ""QQ""", Assert.Throws(Of CTerminalCommandException)(Function() CTerminalCommand.HexToCommand("03QQ")).Message)
     End Sub
