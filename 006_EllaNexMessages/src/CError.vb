@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Describes a terminal error message laid out as CStatus.GetStatusDescriptions reads a status
-''' message: byte 1 is the error code.
+''' message: byte 1 is the error count and byte 3 the error code.
 ''' </summary>
 Public Class CError
     Private Shared ErrorNames() As String = {"Reserved", "Data link", "Invalid message class", "Invalid message type", _
@@ -11,7 +11,7 @@ Public Class CError
         "Reserved", "Reserved", "GTM", "Fdisk large file access", "Fdisk large file data", "Reserved", "Expansion module"}
 
     Public Shared Function GetErrorDescription(ByVal Message As Byte()) As String
-        Dim Code As Integer = Message(1)
+        Dim Code As Integer = Message(3)
         If Code < ErrorNames.Length Then Return String.Format("error {0:X2} {1}", Code, ErrorNames(Code))
         Return String.Format("error {0:X2}", Code)
     End Function

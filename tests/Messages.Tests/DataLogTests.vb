@@ -26,7 +26,7 @@ Public Class DataLogTests
         AddEntry(Message, 1, CDataLogEntry.EEntryType.Poll_Category_1, 2, Position(51.5, -0.12))
         AddEntry(Message, 2, CDataLogEntry.EEntryType.Poll_Category_1, 3, Position(51.51, -0.1))
         AddEntry(Message, 3, CDataLogEntry.EEntryType.Terminal_Status, 0, New Byte() {24, 4})
-        AddEntry(Message, 4, CDataLogEntry.EEntryType.Terminal_Error, 0, New Byte() {&H11, 0})
+        AddEntry(Message, 4, CDataLogEntry.EEntryType.Terminal_Error, 0, New Byte() {1, &H11})
         AddEntry(Message, 5, CDataLogEntry.EEntryType.Running_Counters, 0, New Byte() {2, 0, 0, 0, 0, 0, 0, 0, 5})
         AddEntry(Message, 6, CType(99, CDataLogEntry.EEntryType), 0, New Byte() {})
         Dim Entries As New CDataLogEntries
