@@ -17,8 +17,8 @@ Public Class CDataLogExport
         Dim objFileWriter As StreamWriter = Nothing
         Try
 
-            ' Overwrites any existing file. ASCII encoding writes non-ASCII characters as "?".
-            objFileWriter = New StreamWriter(CsvPath, False, System.Text.Encoding.ASCII)
+            ' Overwrites any existing file.
+            objFileWriter = New StreamWriter(CsvPath)
 
             ' Write header line
 
