@@ -47,11 +47,7 @@ Public Class CMessageHandelingForm
     Private Sub OpenControl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OpenControl.Click
 
         If MessageControl.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' Written straight to the original set, not the temporary one, so Cancel does not
-            ' revert it.
-            If mOriginalParameters.Parameter(23) <> MessageControl.Value Then
-                mOriginalParameters.Parameter(23) = MessageControl.Value
-            End If
+            mTemporaryParameters.Parameter(23) = MessageControl.Value
 
         End If
 
@@ -156,6 +152,12 @@ Public Class CMessageHandelingForm
         If mTemporaryParameters.Parameter(106) <> mOriginalParameters.Parameter(106) Then
 
             mOriginalParameters.Parameter(106) = mTemporaryParameters.Parameter(106)
+
+        End If
+
+        If mTemporaryParameters.Parameter(23) <> mOriginalParameters.Parameter(23) Then
+
+            mOriginalParameters.Parameter(23) = mTemporaryParameters.Parameter(23)
 
         End If
 

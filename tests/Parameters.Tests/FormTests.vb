@@ -125,12 +125,25 @@ Public Class FormTests
         Dim p As New CParameters(2, 2006)
         Dim Before As ULong() = Enumerable.Range(0, 1024).Select(Function(i) p(i)).ToArray()
 
+        ' The default control (parameter 23) is kept on OK only, as the other fields are.
+        Dim SetControl As Action(Of Form) = Sub(f)
+                                                f.GetType().GetProperty("Value").SetValue(f, &H480UL, Nothing)
+                                                Accept(f)
+                                            End Sub
+        RunModal(Function() New CMessageHandelingForm With {.Parameters = p}.ShowDialog(), _
+            Sub(f)
+                Ctl(Of Button)(f, "OpenControl").PerformClick()
+                Ctl(Of Button)(f, "AbordButton").PerformClick()
+            End Sub, SetControl)
+        Assert.Equal(Before(23), p(23))
         RunModal(Function() New CMessageHandelingForm With {.Parameters = p}.ShowDialog(), _
             Sub(f)
                 Ctl(Of DateTimePicker)(f, "DateTimePickerRetry").Value = New Date(1980, 1, 1).AddSeconds(90)
+                Ctl(Of Button)(f, "OpenControl").PerformClick()
                 Ctl(Of Button)(f, "OKButton").PerformClick()
-            End Sub)
+            End Sub, SetControl)
         Assert.Equal(90UL, p(25))
+        Assert.Equal(&H480UL, p(23))
 
         RunModal(Function() New CIOEditorForm With {.Parameters = p}.ShowDialog(), _
             Sub(f)
