@@ -1272,6 +1272,10 @@ Public Class TerminalInstallerForm
         mTestTimeoutSeconds = 0
         mTestStartTime = Nothing
         mISN = Nothing
+        mHardwareVersion = 0
+        mModelCode = 0
+        mProduct = Nothing
+        mVariant = Nothing
         mConfigVersion = GetOption("ConfigVersion")
         ISNToolStripStatusLabel.Text = Translate("ISN:")
 

@@ -52,17 +52,21 @@ Public Class InstallerTests
     ''' Starts the terminal stand-in on a pty, opens the form and selects that port.
     ''' </summary>
     Private Sub OpenInstaller(ByVal ParamArray TerminalArgs() As String)
+        StartTerminal(TerminalArgs)
+        mForm = New TerminalInstallerForm()
+        mForm.Show()
+        Application.DoEvents()
+        Dim Ports As ComboBox = Prop(Of ComboBox)("PortComboBox")
+        Ports.SelectedIndex = Ports.Items.Add(mPty)
+    End Sub
+
+    Private Sub StartTerminal(ByVal ParamArray TerminalArgs() As String)
         mPty = Path.Combine(mFolder, "ttyTerminal")
         Dim Info As New ProcessStartInfo("mono", String.Format("""{0}"" --listen 127.0.0.1:0 --pty ""{1}"" {2}", Path.Combine(RepoRoot(), "stubs", "terminal", "bin", "terminal.exe"), mPty, String.Join(" ", TerminalArgs)))
         Info.UseShellExecute = False
         Info.RedirectStandardOutput = True
         mTerminal = Process.Start(Info)
         Assert.StartsWith("pty", mTerminal.StandardOutput.ReadLine())
-        mForm = New TerminalInstallerForm()
-        mForm.Show()
-        Application.DoEvents()
-        Dim Ports As ComboBox = Prop(Of ComboBox)("PortComboBox")
-        Ports.SelectedIndex = Ports.Items.Add(mPty)
     End Sub
 
     Private Function Prop(Of T)(ByVal Name As String) As T
@@ -153,6 +157,14 @@ Public Class InstallerTests
         ' the port is released for the next terminal
         Assert.True(Prop(Of Button)("InstallButton").Enabled)
         Assert.Null(Prop(Of Object)("mSerial"))
+
+        ' the next terminal refuses the password: its row has nothing of this one
+        mTerminal.Kill()
+        mTerminal.WaitForExit()
+        StartTerminal("--password 1234")
+        Prop(Of Button)("InstallButton").PerformClick()
+        WaitFor(Function() Not Installing())
+        Assert.Contains(",,,,0x00,0x00,False,", SummaryRows()(2))
     End Sub
 
     <Fact>
