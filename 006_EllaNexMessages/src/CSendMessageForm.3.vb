@@ -283,7 +283,7 @@ Partial Public Class CSendMessageForm
             Exit Sub
         End Try
         ' Spaces and line breaks are removed so hex may be laid out freely across lines.
-        Payload = Me.TerminalPayloadTextBox.Text.Replace(" ", String.Empty).Replace(vbCrLf, String.Empty)
+        Payload = Me.TerminalPayloadTextBox.Text.Replace(" ", String.Empty).Replace(vbCr, String.Empty).Replace(vbLf, String.Empty)
         If Not ValidPayload(Payload, TRANSPARENTVALIDATE) Then Exit Sub
         Dim DapSubmit As New CDapSubmit
         DapSubmit.MessageCategory = EMessageCategory.Transparent

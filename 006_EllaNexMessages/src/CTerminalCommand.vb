@@ -1562,7 +1562,7 @@ Public Class CTerminalCommand
 
     ''' <summary>
     ''' Reads messages back to back until the string ends. Each one is a length byte, that many data
-    ''' bytes, then a checksum byte. Spaces and CR LF pairs are removed first so messages may be
+    ''' bytes, then a checksum byte. Spaces and line breaks are removed first so messages may be
     ''' split across lines.
     ''' </summary>
     Private Shared Function DapHexStringToBytes(ByVal HexString As String) As ArrayList
@@ -1574,7 +1574,7 @@ Public Class CTerminalCommand
         Dim c As Integer
         Dim i As Integer
 
-        HexString = HexString.Replace(" ", String.Empty).Replace(vbNewLine, String.Empty)
+        HexString = HexString.Replace(" ", String.Empty).Replace(vbCr, String.Empty).Replace(vbLf, String.Empty)
         Try
             While s < HexString.Length
                 'message length is first byte -- read at least 1 byte
@@ -1630,7 +1630,7 @@ Public Class CTerminalCommand
 
         Dim i As Integer
 
-        HexString = HexString.Replace(" ", String.Empty).Replace(vbNewLine, String.Empty)
+        HexString = HexString.Replace(" ", String.Empty).Replace(vbCr, String.Empty).Replace(vbLf, String.Empty)
 
         Try
             For Each q As String In HexString.Split(","c)

@@ -34,13 +34,13 @@ Public Class SendMessageFormTests
 
     <Fact>
     Public Sub TerminalTabSendsCommandsAsHexAndShowsThemAgain()
-        Dim Submit As CDapSubmit = Send("TerminalTabPage", "TerminalSendButton", Sub(f) DialogTests.C(Of TextBox)(f, "TerminalCommandTextBox").Lines = New String() {"getprm 5"})
-        Assert.Equal("04048600056C", Submit.Payload)
+        Dim Submit As CDapSubmit = Send("TerminalTabPage", "TerminalSendButton", Sub(f) DialogTests.C(Of TextBox)(f, "TerminalCommandTextBox").Lines = New String() {"getprm 5", "getstat 5"})
+        Assert.Equal("04048600056C0303850074", Submit.Payload)
         Assert.Equal(15, CInt(Submit.InformationType))
         Assert.Equal(3, CInt(Submit.CommandCode))
         Using f As New CSendMessageForm
             f.DapSubmit = Submit
-            Assert.Equal(New String() {"getprm 5"}, DialogTests.C(Of TextBox)(f, "TerminalCommandTextBox").Lines)
+            Assert.Equal(New String() {"getprm 5", "getstat 5"}, DialogTests.C(Of TextBox)(f, "TerminalCommandTextBox").Lines)
         End Using
     End Sub
 

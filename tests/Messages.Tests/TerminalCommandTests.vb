@@ -63,6 +63,7 @@ Public Class TerminalCommandTests
     <Fact>
     Public Sub HexInBothFormsIsCheckedForCountDigitsAndCharacters()
         Assert.Equal(New String() {"getstat 5", "getgeoinit"}, CTerminalCommand.HexToCommand("038500, 0B8300"))
+        Assert.Equal(New String() {"getprm 5", "getstat 5"}, CTerminalCommand.HexToCommand("04048600056C" & vbLf & "0303850074"))
         Assert.Equal("odd number of hex digits", Assert.Throws(Of CTerminalCommandException)(Function() CTerminalCommand.HexToCommand("038500,0B830")).Message)
         Assert.Equal("non-hexadecimal characters ""ZZ""", Assert.Throws(Of CTerminalCommandException)(Function() CTerminalCommand.HexToCommand("0385ZZ,00")).Message)
         Assert.Equal("checksum error", Assert.Throws(Of CTerminalCommandException)(Function() CTerminalCommand.HexToCommand("0303850075")).Message)
