@@ -295,7 +295,7 @@ Partial Public Class CSendMessageForm
 
     Private Sub SendUserButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserSendButton.Click
         Dim DapSubmit As New CDapSubmit
-        Dim Payload As String = Me.UserAsciiTextBox.Text.Replace(vbCrLf, String.Empty)
+        Dim Payload As String = Me.UserAsciiTextBox.Text.Replace(vbCr, String.Empty).Replace(vbLf, String.Empty)
         Select Case Me.UserCategoryComboBox.SelectedIndex
             Case 0
                 DapSubmit.MessageCategory = EMessageCategory.CannedText

@@ -48,7 +48,7 @@ Public Class SendMessageFormTests
     Public Sub UserTabSendsNumericText()
         Dim Submit As CDapSubmit = Send("UserTabPage", "UserSendButton", Sub(f) AddHandler f.Load, Sub()
                                                                                                       DialogTests.C(Of ComboBox)(f, "UserCategoryComboBox").SelectedIndex = 1
-                                                                                                      DialogTests.C(Of TextBox)(f, "UserAsciiTextBox").Text = "123"
+                                                                                                      DialogTests.C(Of TextBox)(f, "UserAsciiTextBox").Lines = New String() {"12", "3"}
                                                                                                   End Sub)
         Assert.Equal(EMessageCategory.Numeric, Submit.MessageCategory)
         Assert.Equal("123", Submit.Payload)
