@@ -115,7 +115,7 @@ public partial class Terminal
                 Time = (uint)(time - Epoch).TotalSeconds,
                 Type = byte.Parse(w[2]),
                 Attributes = byte.Parse(w[3], NumberStyles.HexNumber),
-                Data = w[4] == "-" ? new byte[0] : Enumerable.Range(0, w[4].Length / 2).Select(i => byte.Parse(w[4].Substring(i * 2, 2), NumberStyles.HexNumber)).ToArray()
+                Data = w[4] == "-" ? new byte[0] : Hex(w[4])
             });
         }
         return list;
