@@ -161,15 +161,18 @@ Public Class CDaylightSavingEditorForm
                     EnableCheckBox.Checked = True
                     ' TransitionTime.Week runs 1..5, with 5 meaning the last week, the same as the
                     ' list.
-                    StartWeekOfMonthComboBox.SelectedIndex = vAdjustmentRule.DaylightTransitionStart.Week - 1
-                    StartDayOfWeekComboBox.SelectedIndex = vAdjustmentRule.DaylightTransitionStart.DayOfWeek
+                    Dim vWeek, vDayOfWeek As Integer
+                    GetWeekAndDayOfWeek(vAdjustmentRule.DaylightTransitionStart, vAdjustmentRule.DateStart.Year, vWeek, vDayOfWeek)
+                    StartWeekOfMonthComboBox.SelectedIndex = vWeek - 1
+                    StartDayOfWeekComboBox.SelectedIndex = vDayOfWeek
                     StartMonthComboBox.SelectedIndex = vAdjustmentRule.DaylightTransitionStart.Month - 1
                     ' TimeOfDay holds only a time on the minimum date, so subtracting
                     ' DateTime.MinValue leaves that time as a span to add to the base date.
                     StartDateTimePicker.Value = New DateTime(624511296000000000L).Add(vAdjustmentRule.DaylightTransitionStart.TimeOfDay - DateTime.MinValue)
 
-                    EndWeekOfMonthComboBox.SelectedIndex = vAdjustmentRule.DaylightTransitionEnd.Week - 1
-                    EndDayOfWeekComboBox.SelectedIndex = vAdjustmentRule.DaylightTransitionEnd.DayOfWeek
+                    GetWeekAndDayOfWeek(vAdjustmentRule.DaylightTransitionEnd, vAdjustmentRule.DateEnd.Year, vWeek, vDayOfWeek)
+                    EndWeekOfMonthComboBox.SelectedIndex = vWeek - 1
+                    EndDayOfWeekComboBox.SelectedIndex = vDayOfWeek
                     EndMonthComboBox.SelectedIndex = vAdjustmentRule.DaylightTransitionEnd.Month - 1
                     EndDateTimePicker.Value = New DateTime(624511296000000000L).Add(vAdjustmentRule.DaylightTransitionEnd.TimeOfDay - DateTime.MinValue)
                 Else
@@ -182,6 +185,20 @@ Public Class CDaylightSavingEditorForm
             If MessageBox.Show("Time zone presets requires the .NET Framework 3.5 or higher." & vbCr & "Go to the Microsoft web site to download an upgrade?", Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                 Process.Start("http://www.microsoft.com/net/Download.aspx")
             End If
+        End If
+    End Sub
+    '------------------------------------------------------------------------------
+    Private Shared Sub GetWeekAndDayOfWeek(ByVal vTransition As TimeZoneInfo.TransitionTime, ByVal vYear As Integer, ByRef vWeek As Integer, ByRef vDayOfWeek As Integer)
+        ' A fixed-date transition (Mono gives only these) holds no week or day of the week, so both
+        ' come from its date in the rule's year; the week is the last (5) when the same day of the
+        ' week does not come again in that month.
+        If vTransition.IsFixedDateRule Then
+            Dim vDate As New DateTime(vYear, vTransition.Month, vTransition.Day)
+            vWeek = If(vDate.AddDays(7).Month <> vDate.Month, 5, (vDate.Day - 1) \ 7 + 1)
+            vDayOfWeek = vDate.DayOfWeek
+        Else
+            vWeek = vTransition.Week
+            vDayOfWeek = vTransition.DayOfWeek
         End If
     End Sub
     '------------------------------------------------------------------------------

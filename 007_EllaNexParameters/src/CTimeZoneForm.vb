@@ -70,9 +70,10 @@ Public Class CTimeZoneForm
 
     Private Function GetCurrentAdjustment(TZI As TimeZoneInfo) As TimeZoneInfo.AdjustmentRule
         For Each Rule As TimeZoneInfo.AdjustmentRule In TZI.GetAdjustmentRules()
-            ' This returns the first rule in effect now, or Nothing for zones without daylight
-            ' saving.
-            If Rule.DateStart < DateTime.UtcNow AndAlso DateTime.UtcNow < Rule.DateEnd Then
+            ' This returns the first rule that shifts the clock and has not ended yet, or Nothing
+            ' for zones without daylight saving. On Windows that is the rule in effect now; Mono
+            ' gives one fixed-date rule per period, winter ones and "no change" ones included.
+            If Rule.DaylightDelta <> TimeSpan.Zero AndAlso DateTime.UtcNow < Rule.DateEnd Then
                 Return Rule
             End If
         Next
@@ -81,7 +82,8 @@ Public Class CTimeZoneForm
     End Function
 
     ''' <summary>
-    ''' This is Nothing when no zone is selected or the selected zone has no rule in effect now.
+    ''' This is Nothing when no zone is selected or the selected zone has no daylight saving rule
+    ''' that has not ended yet.
     ''' </summary>
     Public ReadOnly Property SelectedAdjustment() As TimeZoneInfo.AdjustmentRule
         Get

@@ -207,26 +207,30 @@ Public Class FormTests
     <Fact>
     Public Sub DaylightSavingPresetFillsStartAndEndFromTheChosenZonesRule()
         ' Under Mono this needs the .NET 3.5 key of stubs/registry in Mono's registry (.ci/run).
-        Dim Rule As TimeZoneInfo.AdjustmentRule = Nothing
-        Dim StartMonth, EndMonth As Integer
+        ' Europe/London's summer runs from the last Sunday of March to the last Sunday of October,
+        ' whatever the date now; Asia/Tokyo has no daylight saving.
+        Dim Fields As String() = {"StartWeekOfMonth", "StartDayOfWeek", "StartMonth", "EndWeekOfMonth", "EndDayOfWeek", "EndMonth"}
+        Dim Shown As Integer() = Nothing
+        Dim Tokyo As TimeZoneInfo.AdjustmentRule = Nothing
         RunModal(Function() New CDaylightSavingEditorForm().ShowDialog(), _
             Sub(f)
                 Ctl(Of Button)(f, "PresetButton").PerformClick()
-                StartMonth = Ctl(Of ComboBox)(f, "StartMonthComboBox").SelectedIndex
-                EndMonth = Ctl(Of ComboBox)(f, "EndMonthComboBox").SelectedIndex
+                Shown = Fields.Select(Function(n) Ctl(Of ComboBox)(f, n & "ComboBox").SelectedIndex).ToArray()
                 f.Close()
             End Sub, _
             Sub(f)
                 ' Without that key this is the download offer, which is turned down.
                 If TypeOf f Is CTimeZoneForm Then
-                    Ctl(Of ListView)(f, "TimeZoneListView").Items.Cast(Of ListViewItem)().First(Function(i) CType(i.Tag, TimeZoneInfo).Id = "Australia/Sydney").Selected = True
-                    Rule = CType(f, CTimeZoneForm).SelectedAdjustment
+                    Dim Zone As Func(Of String, ListViewItem) = Function(Id) Ctl(Of ListView)(f, "TimeZoneListView").Items.Cast(Of ListViewItem)().First(Function(i) CType(i.Tag, TimeZoneInfo).Id = Id)
+                    Zone("Asia/Tokyo").Selected = True
+                    Tokyo = CType(f, CTimeZoneForm).SelectedAdjustment
+                    Zone("Asia/Tokyo").Selected = False
+                    Zone("Europe/London").Selected = True
                 End If
                 Accept(f)
             End Sub)
-        Assert.NotNull(Rule)
-        Assert.Equal(Rule.DaylightTransitionStart.Month - 1, StartMonth)
-        Assert.Equal(Rule.DaylightTransitionEnd.Month - 1, EndMonth)
+        Assert.Null(Tokyo)
+        Assert.Equal(New Integer() {4, DayOfWeek.Sunday, 2, 4, DayOfWeek.Sunday, 9}, Shown)
     End Sub
 
 End Class
