@@ -9,6 +9,7 @@ Public Class CMessageControlEditorForm
     Private WithEvents Cancel_Button As New Button
     Private ControlPropertyGrid As New PropertyGrid
     Private mParameter As New CDefaultControlParameter(0UL)
+    Private mShownValue As ULong
 
     Public Sub New()
         Text = "Default Message Control"
@@ -40,5 +41,16 @@ Public Class CMessageControlEditorForm
             ControlPropertyGrid.SelectedObject = mParameter
         End Set
     End Property
+
+    ' The grid edits the parameter in place, so a close other than OK puts back the value shown.
+    Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+        If Visible Then mShownValue = Value
+        MyBase.OnVisibleChanged(e)
+    End Sub
+
+    Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+        If DialogResult <> Windows.Forms.DialogResult.OK Then Value = mShownValue
+        MyBase.OnFormClosed(e)
+    End Sub
 
 End Class

@@ -36,6 +36,8 @@ Public Class FormTests
         For Each f As Form In Application.OpenForms
             If f.Modal AndAlso f.Visible AndAlso Not mHandled.Contains(f) Then
                 mHandled.Add(f)
+                ' A form that is hidden is handed the next action when it is shown again.
+                AddHandler f.VisibleChanged, Sub(x, ea) If Not CType(x, Form).Visible Then mHandled.Remove(CType(x, Form))
                 Dim Act As Action(Of Form) = If(mActions.Count > 0, mActions.Dequeue(), Sub(x) x.Close())
                 f.BeginInvoke(Act, f)
             End If
@@ -140,8 +142,15 @@ Public Class FormTests
             Sub(f)
                 Ctl(Of DateTimePicker)(f, "DateTimePickerRetry").Value = New Date(1980, 1, 1).AddSeconds(90)
                 Ctl(Of Button)(f, "OpenControl").PerformClick()
+                Ctl(Of Button)(f, "OpenControl").PerformClick()
+                Ctl(Of Button)(f, "OpenControl").PerformClick()
                 Ctl(Of Button)(f, "OKButton").PerformClick()
-            End Sub, SetControl)
+            End Sub, SetControl, _
+            Sub(f)
+                ' Cancel in the editor puts back the value it showed, which OK then keeps.
+                f.GetType().GetProperty("Value").SetValue(f, &H80UL, Nothing)
+                Ctl(Of Button)(f, "Cancel_Button").PerformClick()
+            End Sub, AddressOf Accept)
         Assert.Equal(90UL, p(25))
         Assert.Equal(&H480UL, p(23))
 
