@@ -59,7 +59,14 @@ Module ParametersExample
     Private Sub OpenGtm(ByVal sender As Object, ByVal e As EventArgs)
         Dim d As New OpenFileDialog
         d.Filter = GTM_FILTER
-        If d.ShowDialog() = DialogResult.OK Then mGtmGrid.SelectedObject = CGtmConfiguration.Load(d.FileName)
+        If d.ShowDialog() = DialogResult.OK Then
+            ' A value Load can't take leaves the grid as it was.
+            Try
+                mGtmGrid.SelectedObject = CGtmConfiguration.Load(d.FileName)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "Open .gtm", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
+        End If
     End Sub
 
     Private Sub SaveGtm(ByVal sender As Object, ByVal e As EventArgs)
