@@ -19,7 +19,11 @@ Module NewMessageExample
             Dialog.SpikeForwardMessages.Load(Args(1), 0, 1)
         End If
         If Args.Length > 2 Then Dialog.CustomPoll = EllaNex.Configuration.CCustomPoll.Load(Args(2))
-        If Dialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+        ' The dialog is disposed once it has returned its message, which it still holds; left to
+        ' Mono's finalizer, it can end the program after a message box was shown.
+        Dim Answer As System.Windows.Forms.DialogResult = Dialog.ShowDialog()
+        Dialog.Dispose()
+        If Answer <> System.Windows.Forms.DialogResult.OK Then
             Console.WriteLine("cancelled")
             Return
         End If
