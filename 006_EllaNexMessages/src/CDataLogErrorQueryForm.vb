@@ -111,10 +111,11 @@ Public Class CDataLogErrorQueryForm
     End Sub
 
     Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
-        ' 8191 minutes is 5 days 16:31. Setting None keeps the dialog open.
+        ' 8191 minutes is 5 days 16:31. Only an interval within that closes the dialog with OK.
         If Interval > &H1FFF Then
             MessageBox.Show("The maximum interval is 5 days + 16:31.", "logerrquery Command", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.DialogResult = Windows.Forms.DialogResult.None
+        Else
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
 

@@ -140,7 +140,6 @@ Partial Class CDataLogPollQueryForm
         '
         'OKButton
         '
-        Me.OKButton.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.OKButton.Location = New System.Drawing.Point(269, 404)
         Me.OKButton.Name = "OKButton"
         Me.OKButton.Size = New System.Drawing.Size(75, 23)

@@ -169,11 +169,11 @@ Public Class CDataLogPollQueryForm
 
     Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
         ' &H1FFF is 8191 minutes, which is 5 days + 16:31, while the pickers allow up to 5 days +
-        ' 23:59. Setting DialogResult.None keeps the dialog open.
+        ' 23:59. Only an interval within that closes the dialog with OK.
         If Me.Interval > &H1FFF Then
             MessageBox.Show("The maximum interval is 5 days + 16:31.", "logpollquery Command", MessageBoxButtons.OK, MessageBoxIcon.Information)
-
-            Me.DialogResult = DialogResult.None
+        Else
+            Me.DialogResult = DialogResult.OK
         End If
     End Sub
 

@@ -208,11 +208,12 @@ Public Class CDataLogStatusQueryForm
     ' Disallow higher values.
     ''
     Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
-        ' 8191 is the largest accepted interval. Setting DialogResult to None keeps the dialog
-        ' open even though OKButton returns OK.
+        ' 8191 is the largest accepted interval. OKButton returns no result of its own, so a
+        ' higher one leaves the dialog open.
         If Me.Interval > 8191 Then
             MessageBox.Show("The maximum interval is 5 days + 16:31.", "logstatquery Command", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.DialogResult = System.Windows.Forms.DialogResult.None
+        Else
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
         End If
     End Sub
 End Class

@@ -120,7 +120,6 @@ Partial Class CDataLogInfoQueryForm
         '
         'OKButton
         '
-        Me.OKButton.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.OKButton.Location = New System.Drawing.Point(533, 415)
         Me.OKButton.Name = "OKButton"
         Me.OKButton.Size = New System.Drawing.Size(75, 23)

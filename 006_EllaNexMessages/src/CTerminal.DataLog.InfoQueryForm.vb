@@ -184,11 +184,12 @@ Public Class CDataLogInfoQueryForm
     End Sub
 
     Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
-        ' 8191 is 5 * 1440 + 991 minutes, the 5 days + 16:31 in the message; None keeps the dialog
-        ' open.
+        ' 8191 is 5 * 1440 + 991 minutes, the 5 days + 16:31 in the message; only an interval
+        ' within that closes the dialog with OK.
         If Interval > 8191 Then
             MessageBox.Show("The maximum interval is 5 days + 16:31.", "loginfoquery Command", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-            Me.DialogResult = Windows.Forms.DialogResult.None
+        Else
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
 End Class

@@ -65,6 +65,43 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub AnIntervalPastTheMaximumKeepsTheDialogOpen()
+        ' OK with 5 days 20:00 shows the box and leaves the dialog as it was. Once the box is
+        ' closed, 1 day and OK return 1 day 20:00, 2640 (a50) minutes, as the fifth word.
+        Dim Boxes As Integer = 0
+        Dim Steps As Integer = 0
+        Dim Timer As New Timer With {.Interval = 50}
+        AddHandler Timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToArray()
+                                       If Not TypeOf f Is CDataLogErrorQueryForm Then
+                                           Boxes += 1
+                                           f.DialogResult = DialogResult.OK
+                                       ElseIf Steps = 0 Then
+                                           Steps = 1
+                                           C(Of RadioButton)(f, "SendIntervalRadioButton").Checked = True
+                                           C(Of ComboBox)(f, "IntervalDayComboBox").SelectedIndex = 5
+                                           C(Of DateTimePicker)(f, "IntervalMinDateTimePicker").Value = New Date(1980, 1, 1, 20, 0, 0)
+                                           ' The click comes as a message of its own, as a user's does.
+                                           f.BeginInvoke(New MethodInvoker(AddressOf CType(f.AcceptButton, Button).PerformClick))
+                                       ElseIf Boxes = 1 Then
+                                           Timer.Stop()
+                                           C(Of ComboBox)(f, "IntervalDayComboBox").SelectedIndex = 1
+                                           CType(f.AcceptButton, Button).PerformClick()
+                                       End If
+                                   Next
+                               End Sub
+        Timer.Start()
+        Dim Line As String
+        Try
+            Line = CTerminalCommand.BuildCommandWithDialog(Nothing, "logerrquery")
+        Finally
+            Timer.Dispose()
+        End Try
+        Assert.Equal(1, Boxes)
+        Assert.Equal("a50", Line?.Split(" "c)(4))
+    End Sub
+
+    <Fact>
     Public Sub HolidayDialogsReturnQuarterMonthsAndDays()
         ' OK waits for a month, as no quarter can be sent without one.
         Assert.False(CType(New CCurfewGetHolidayForm().AcceptButton, Button).Enabled)
