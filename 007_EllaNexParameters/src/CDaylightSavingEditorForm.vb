@@ -162,19 +162,25 @@ Public Class CDaylightSavingEditorForm
                     ' TransitionTime.Week runs 1..5, with 5 meaning the last week, the same as the
                     ' list.
                     Dim vWeek, vDayOfWeek As Integer
-                    GetWeekAndDayOfWeek(vAdjustmentRule.DaylightTransitionStart, vAdjustmentRule.DateStart.Year, vWeek, vDayOfWeek)
+                    ' A rule with a negative delta (Mono's Europe/Dublin) is the winter, so the
+                    ' clocks go forward at its end and back at its start.
+                    Dim vForward As Boolean = vAdjustmentRule.DaylightDelta > TimeSpan.Zero
+                    Dim vStart As TimeZoneInfo.TransitionTime = If(vForward, vAdjustmentRule.DaylightTransitionStart, vAdjustmentRule.DaylightTransitionEnd)
+                    Dim vEnd As TimeZoneInfo.TransitionTime = If(vForward, vAdjustmentRule.DaylightTransitionEnd, vAdjustmentRule.DaylightTransitionStart)
+                    GetWeekAndDayOfWeek(vStart, If(vForward, vAdjustmentRule.DateStart, vAdjustmentRule.DateEnd).Year, vWeek, vDayOfWeek)
                     StartWeekOfMonthComboBox.SelectedIndex = vWeek - 1
                     StartDayOfWeekComboBox.SelectedIndex = vDayOfWeek
-                    StartMonthComboBox.SelectedIndex = vAdjustmentRule.DaylightTransitionStart.Month - 1
+                    StartMonthComboBox.SelectedIndex = vStart.Month - 1
                     ' TimeOfDay holds only a time on the minimum date, so subtracting
-                    ' DateTime.MinValue leaves that time as a span to add to the base date.
-                    StartDateTimePicker.Value = New DateTime(624511296000000000L).Add(vAdjustmentRule.DaylightTransitionStart.TimeOfDay - DateTime.MinValue)
+                    ' DateTime.MinValue leaves that time as a span to add to the base date, in whole
+                    ' minutes as Value stores it (Mono's 01:59:59 is 02:00).
+                    StartDateTimePicker.Value = New DateTime(624511296000000000L).AddMinutes(CInt((vStart.TimeOfDay - DateTime.MinValue).TotalMinutes))
 
-                    GetWeekAndDayOfWeek(vAdjustmentRule.DaylightTransitionEnd, vAdjustmentRule.DateEnd.Year, vWeek, vDayOfWeek)
+                    GetWeekAndDayOfWeek(vEnd, If(vForward, vAdjustmentRule.DateEnd, vAdjustmentRule.DateStart).Year, vWeek, vDayOfWeek)
                     EndWeekOfMonthComboBox.SelectedIndex = vWeek - 1
                     EndDayOfWeekComboBox.SelectedIndex = vDayOfWeek
-                    EndMonthComboBox.SelectedIndex = vAdjustmentRule.DaylightTransitionEnd.Month - 1
-                    EndDateTimePicker.Value = New DateTime(624511296000000000L).Add(vAdjustmentRule.DaylightTransitionEnd.TimeOfDay - DateTime.MinValue)
+                    EndMonthComboBox.SelectedIndex = vEnd.Month - 1
+                    EndDateTimePicker.Value = New DateTime(624511296000000000L).AddMinutes(CInt((vEnd.TimeOfDay - DateTime.MinValue).TotalMinutes))
                 Else
                     ' no adjustment -> uncheck
                     EnableCheckBox.Checked = False

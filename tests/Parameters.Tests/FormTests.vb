@@ -216,30 +216,33 @@ Public Class FormTests
     <Fact>
     Public Sub DaylightSavingPresetFillsStartAndEndFromTheChosenZonesRule()
         ' Under Mono this needs the .NET 3.5 key of stubs/registry in Mono's registry (.ci/run).
-        ' Europe/London's summer runs from the last Sunday of March to the last Sunday of October,
-        ' whatever the date now; Asia/Tokyo has no daylight saving.
-        Dim Fields As String() = {"StartWeekOfMonth", "StartDayOfWeek", "StartMonth", "EndWeekOfMonth", "EndDayOfWeek", "EndMonth"}
-        Dim Shown As Integer() = Nothing
+        ' Europe/London's summer runs from the last Sunday of March 01:00 to the last Sunday of
+        ' October 02:00, whatever the date now, and so does Europe/Dublin's, which Mono gives as a
+        ' winter rule that sets the clock back; Asia/Tokyo has no daylight saving.
+        Dim Shown As New List(Of String)
         Dim Tokyo As TimeZoneInfo.AdjustmentRule = Nothing
-        RunModal(Function() New CDaylightSavingEditorForm().ShowDialog(), _
-            Sub(f)
-                Ctl(Of Button)(f, "PresetButton").PerformClick()
-                Shown = Fields.Select(Function(n) Ctl(Of ComboBox)(f, n & "ComboBox").SelectedIndex).ToArray()
-                f.Close()
-            End Sub, _
+        Dim Pick As Func(Of String, Action(Of Form)) = Function(Id) _
             Sub(f)
                 ' Without that key this is the download offer, which is turned down.
                 If TypeOf f Is CTimeZoneForm Then
-                    Dim Zone As Func(Of String, ListViewItem) = Function(Id) Ctl(Of ListView)(f, "TimeZoneListView").Items.Cast(Of ListViewItem)().First(Function(i) CType(i.Tag, TimeZoneInfo).Id = Id)
+                    Dim Zone As Func(Of String, ListViewItem) = Function(z) Ctl(Of ListView)(f, "TimeZoneListView").Items.Cast(Of ListViewItem)().First(Function(i) CType(i.Tag, TimeZoneInfo).Id = z)
                     Zone("Asia/Tokyo").Selected = True
                     Tokyo = CType(f, CTimeZoneForm).SelectedAdjustment
                     Zone("Asia/Tokyo").Selected = False
-                    Zone("Europe/London").Selected = True
+                    Zone(Id).Selected = True
                 End If
                 Accept(f)
-            End Sub)
+            End Sub
+        RunModal(Function() New CDaylightSavingEditorForm().ShowDialog(), _
+            Sub(f)
+                For Each Zone As String In {"London", "Dublin"}
+                    Ctl(Of Button)(f, "PresetButton").PerformClick()
+                    Shown.Add(Zone & " " & String.Join(" ", {"Start", "End"}.Select(Function(n) String.Format("{0} {1} {2} {3:HH:mm:ss}", Ctl(Of ComboBox)(f, n & "WeekOfMonthComboBox").SelectedIndex, Ctl(Of ComboBox)(f, n & "DayOfWeekComboBox").SelectedIndex, Ctl(Of ComboBox)(f, n & "MonthComboBox").SelectedIndex, Ctl(Of DateTimePicker)(f, n & "DateTimePicker").Value))))
+                Next
+                f.Close()
+            End Sub, Pick("Europe/London"), Pick("Europe/Dublin"))
         Assert.Null(Tokyo)
-        Assert.Equal(New Integer() {4, DayOfWeek.Sunday, 2, 4, DayOfWeek.Sunday, 9}, Shown)
+        Assert.Equal({"London 4 0 2 01:00:00 4 0 9 02:00:00", "Dublin 4 0 2 01:00:00 4 0 9 02:00:00"}, Shown)
     End Sub
 
 End Class
