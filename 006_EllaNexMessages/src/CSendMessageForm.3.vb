@@ -627,7 +627,8 @@ Partial Public Class CSendMessageForm
     Private Sub AddCommand(ByVal Command As String)
         Dim Text As String = Me.TerminalCommandTextBox.Text
         ' The insertion point is the end of the selection, so selected text is kept, not replaced.
-        Dim SelectionStart As Integer = Me.TerminalCommandTextBox.SelectionStart + Me.TerminalCommandTextBox.SelectionLength
+        ' A point past the end (Mono's select-all on Focus counts CR LF twice) is the end.
+        Dim SelectionStart As Integer = Math.Min(Text.Length, Me.TerminalCommandTextBox.SelectionStart + Me.TerminalCommandTextBox.SelectionLength)
         Dim NewLine As Integer = Text.IndexOf(vbCrLf, SelectionStart)
         Dim StartOfRB As Integer = -1
         ' LastIndexOf searches the three characters ending at the cursor for a CRLF, which is true

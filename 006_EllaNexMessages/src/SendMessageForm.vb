@@ -48,8 +48,8 @@ Partial Public Class CSendMessageForm
     ''' <summary>
     ''' Selects the next "&lt;...&gt;" placeholder at or after InsertPoint, brackets included. In
     ''' "SET &lt;a&gt; &lt;b&gt;" with "&lt;a&gt;" selected, the search starts at 7 and selects
-    ''' start 8, length 3. From 11, nothing is found and the caller wraps to 0. Negative starts are
-    ''' clamped because IndexOf rejects them.
+    ''' start 8, length 3. From 11, nothing is found and the caller wraps to 0. Starts outside the
+    ''' text are clamped because IndexOf rejects them.
     ''' </summary>
     Private Function SelectNextParameter(ByVal InsertPoint As Integer) As Boolean
         Dim OpenBracketIndex As Integer
@@ -60,6 +60,8 @@ Partial Public Class CSendMessageForm
 
         If InsertPoint < 0 Then
             InsertPoint = 0
+        ElseIf InsertPoint > TerminalCommand.Length Then
+            InsertPoint = TerminalCommand.Length
         End If
 
         OpenBracketIndex = TerminalCommand.IndexOf("<"c, InsertPoint)

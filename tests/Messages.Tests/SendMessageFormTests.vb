@@ -45,6 +45,26 @@ Public Class SendMessageFormTests
     End Sub
 
     <Fact>
+    Public Sub TerminalAddPutsEachCommandOnItsOwnLineAfterTheLast()
+        Using f As New CSendMessageForm
+            f.Show()
+            Dim Tabs As TabControl = DialogTests.C(Of TabControl)(f, "SendTabControl")
+            Tabs.SelectedTab = CType(DialogTests.C(Of TabPage)(f, "TerminalTabPage"), TabPage)
+            Application.DoEvents()
+            Dim Menu As ContextMenuStrip = CType(f.GetType.GetProperty("TerminalContextMenuStrip", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ContextMenuStrip)
+            Dim Items = Menu.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(c) c.DropDownItems.Cast(Of ToolStripItem))
+            Dim Box As TextBox = DialogTests.C(Of TextBox)(f, "TerminalCommandTextBox")
+            Items.First(Function(i) i.Text = "lognext").PerformClick()
+            Application.DoEvents()
+            ' Tab right after an add finds no placeholder and leaves the text as it is.
+            f.GetType.GetMethod("TerminalCommandTextBox_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Box, New KeyPressEventArgs(ControlChars.Tab)})
+            Assert.Equal("lognext" & vbCrLf, Box.Text)
+            Items.First(Function(i) i.Text = "logerrstatus").PerformClick()
+            Assert.Equal("lognext" & vbCrLf & "logerrstatus" & vbCrLf, Box.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UserTabSendsNumericText()
         Dim Submit As CDapSubmit = Send("UserTabPage", "UserSendButton", Sub(f) AddHandler f.Load, Sub()
                                                                                                       DialogTests.C(Of ComboBox)(f, "UserCategoryComboBox").SelectedIndex = 1
