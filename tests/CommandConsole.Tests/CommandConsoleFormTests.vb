@@ -416,6 +416,21 @@ Public Class CommandConsoleFormTests
     End Sub
 
     <Fact>
+    Public Sub ACommandMenuDialogsLineStaysInTheBoxAndIsSent()
+        Dim Box As ToolStripComboBox = M(Of ToolStripComboBox)("mCommandToolStripTextBox")
+        Dim Item As ToolStripMenuItem = M(Of ToolStripMenuItem)("CommandToolStripMenuItem").DropDownItems.Cast(Of ToolStripMenuItem) _
+            .SelectMany(Function(g) g.DropDownItems.OfType(Of ToolStripMenuItem)).First(Function(i) i.Text.StartsWith("logerrquery"))
+        Box.Focus()
+        Application.DoEvents()
+        WithDialog(Sub() Item.PerformClick(), AddressOf Accept)
+        Box.Focus()
+        Application.DoEvents()
+        Assert.StartsWith("logerrquery 0 0 ", Box.Text)
+        Box.GetType.GetMethod("ProcessCmdKey", Flags).Invoke(Box, {Message.Create(IntPtr.Zero, 256, IntPtr.Zero, IntPtr.Zero), Keys.Enter})
+        WaitFor(Function() Log.Contains(">logerrquery 0 0 "))
+    End Sub
+
+    <Fact>
     Public Sub MailslotCommandsRunAndTheOutputGoesBack()
         Dim Reply As New CMailSlot("dmrhost_out")
         Assert.True(Reply.Create())
