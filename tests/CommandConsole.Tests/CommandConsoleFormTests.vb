@@ -70,6 +70,12 @@ Public Class CommandConsoleFormTests
         Return M(Of ToolStripStatusLabel)("ConnectToolStripStatusLabel").Text
     End Function
 
+    ''' <summary>A key pressed in the command box, as the form passes it on.</summary>
+    Private Function Press(ByVal Key As Keys) As Boolean
+        Dim Box As ToolStripComboBox = M(Of ToolStripComboBox)("mCommandToolStripTextBox")
+        Return CBool(Box.GetType.GetMethod("ProcessCmdKey", Flags).Invoke(Box, {Message.Create(IntPtr.Zero, 256, IntPtr.Zero, IntPtr.Zero), Key}))
+    End Function
+
     Private Sub Send(ByVal Command As String)
         Run("ExecuteCommand", Command, False)
     End Sub
@@ -371,7 +377,6 @@ Public Class CommandConsoleFormTests
     <Fact>
     Public Sub CommandTemplatesFillTheCommandBoxAndKeysRunAndRecallThem()
         Dim Box As ToolStripComboBox = M(Of ToolStripComboBox)("mCommandToolStripTextBox")
-        Dim Press As Func(Of Keys, Boolean) = Function(k) CBool(Box.GetType.GetMethod("ProcessCmdKey", Flags).Invoke(Box, {Message.Create(IntPtr.Zero, 256, IntPtr.Zero, IntPtr.Zero), k}))
         Dim Item As ToolStripMenuItem = Nothing
         For Each Group As ToolStripMenuItem In M(Of ToolStripMenuItem)("CommandToolStripMenuItem").DropDownItems
             For Each SubItem As ToolStripMenuItem In Group.DropDownItems
@@ -426,7 +431,7 @@ Public Class CommandConsoleFormTests
         Box.Focus()
         Application.DoEvents()
         Assert.StartsWith("logerrquery 0 0 ", Box.Text)
-        Box.GetType.GetMethod("ProcessCmdKey", Flags).Invoke(Box, {Message.Create(IntPtr.Zero, 256, IntPtr.Zero, IntPtr.Zero), Keys.Enter})
+        Press(Keys.Enter)
         WaitFor(Function() Log.Contains(">logerrquery 0 0 "))
     End Sub
 
