@@ -35,6 +35,11 @@ Partial Public Class CSendMessageForm
         End If
     End Sub
 
+    Private Sub TerminalCommandTextBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TerminalCommandTextBox.KeyDown
+        'Mono's text box puts the tab in on key down; KeyPress above still moves to the next parameter
+        e.Handled = (e.KeyCode = Keys.Tab)
+    End Sub
+
     ''' <summary>
     ''' Searches forward from the end of the current selection first, then wraps to the start of the
     ''' text, so Tab cycles through all placeholders.

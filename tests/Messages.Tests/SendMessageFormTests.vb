@@ -44,23 +44,54 @@ Public Class SendMessageFormTests
         End Using
     End Sub
 
+    ''' <summary>Shows the dialog on the Terminal tab and returns the command items of its Add menu.</summary>
+    Private Shared Function ShowTerminal(ByVal f As CSendMessageForm) As IEnumerable(Of ToolStripItem)
+        f.Show()
+        Dim Tabs As TabControl = DialogTests.C(Of TabControl)(f, "SendTabControl")
+        Tabs.SelectedTab = CType(DialogTests.C(Of TabPage)(f, "TerminalTabPage"), TabPage)
+        Application.DoEvents()
+        Dim Menu As ContextMenuStrip = CType(f.GetType.GetProperty("TerminalContextMenuStrip", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ContextMenuStrip)
+        Return Menu.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(c) c.DropDownItems.Cast(Of ToolStripItem))
+    End Function
+
     <Fact>
     Public Sub TerminalAddPutsEachCommandOnItsOwnLineAfterTheLast()
         Using f As New CSendMessageForm
-            f.Show()
-            Dim Tabs As TabControl = DialogTests.C(Of TabControl)(f, "SendTabControl")
-            Tabs.SelectedTab = CType(DialogTests.C(Of TabPage)(f, "TerminalTabPage"), TabPage)
-            Application.DoEvents()
-            Dim Menu As ContextMenuStrip = CType(f.GetType.GetProperty("TerminalContextMenuStrip", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), ContextMenuStrip)
-            Dim Items = Menu.Items.Cast(Of ToolStripMenuItem).SelectMany(Function(c) c.DropDownItems.Cast(Of ToolStripItem))
+            Dim Items As IEnumerable(Of ToolStripItem) = ShowTerminal(f)
             Dim Box As TextBox = DialogTests.C(Of TextBox)(f, "TerminalCommandTextBox")
             Items.First(Function(i) i.Text = "lognext").PerformClick()
             Application.DoEvents()
             ' Tab right after an add finds no placeholder and leaves the text as it is.
-            f.GetType.GetMethod("TerminalCommandTextBox_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {Box, New KeyPressEventArgs(ControlChars.Tab)})
+            Key(Box, ControlChars.Tab)
             Assert.Equal("lognext" & vbCrLf, Box.Text)
             Items.First(Function(i) i.Text = "logerrstatus").PerformClick()
             Assert.Equal("lognext" & vbCrLf & "logerrstatus" & vbCrLf, Box.Text)
+        End Using
+    End Sub
+
+    ''' <summary>Gives the box a key as Mono's text box gets it: the key down, then the character.</summary>
+    Private Shared Sub Key(ByVal Box As TextBox, ByVal KeyChar As Char)
+        Dim WndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        WndProc.Invoke(Box, {Message.Create(Box.Handle, &H100, New IntPtr(AscW(KeyChar)), IntPtr.Zero)})
+        WndProc.Invoke(Box, {Message.Create(Box.Handle, &H102, New IntPtr(AscW(KeyChar)), IntPtr.Zero)})
+    End Sub
+
+    <Fact>
+    Public Sub TerminalTabMovesBetweenParametersAndPutsNoTabIn()
+        Using f As New CSendMessageForm
+            ShowTerminal(f).First(Function(i) i.Text.StartsWith("fdfilerdat ")).PerformClick()
+            Application.DoEvents()
+            Dim Box As TextBox = DialogTests.C(Of TextBox)(f, "TerminalCommandTextBox")
+            Key(Box, "1"c)
+            Key(Box, ControlChars.Tab)
+            Key(Box, ControlChars.Tab)
+            ' From the last placeholder, Tab wraps to the first one left.
+            Key(Box, ControlChars.Tab)
+            Assert.Equal("<offset>", Box.SelectedText)
+            For Each c As Char In "0" & ControlChars.Tab & "10"
+                Key(Box, c)
+            Next
+            Assert.Equal("fdfilerdat 1 0 10" & vbCrLf, Box.Text)
         End Using
     End Sub
 
