@@ -12,9 +12,9 @@ namespace EllaNex.Bits
 		
 		public static Section CreateSection(int high, int low) {
 			Section s;
-			// For high 7 and low 4 the mask is 0xF and signMask 0x8; the shift is in int, so a
-			// field of 32 or more bits wraps.
-			s.mask = (1 << (high - low + 1)) - 1;
+			// For high 7 and low 4 the mask is 0xF and signMask 0x8; the shift is in long, so a
+			// field of up to 32 bits fits the int mask.
+			s.mask = unchecked((int)((1L << (high - low + 1)) - 1));
 			s.signMask = (1 << (high - low));
 			s.shift = low;
 			return s;
@@ -28,7 +28,7 @@ namespace EllaNex.Bits
 			set {
 				// Bits of value above the field width are dropped, leaving the rest of mValue
 				// untouched.
-				mValue = (mValue & ~((ulong)s.mask << s.shift)) | (((ulong)value << s.shift) & ((ulong)s.mask << s.shift));
+				mValue = (mValue & ~((ulong)(uint)s.mask << s.shift)) | (((ulong)value << s.shift) & ((ulong)(uint)s.mask << s.shift));
 				if (Written != null)
 					Written(mValue);
 			}
