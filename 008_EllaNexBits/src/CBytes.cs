@@ -15,9 +15,8 @@ namespace EllaNex.Bits {
 	
 		public CBytes(int size) {
 			this.mBytes = new byte[(size + 7) / 8];
-			// Unlike the array size, BitCount is size times 8, so size is treated as bits for
-			// storage and bytes for the count.
-			this.mBitCount = size * 8;
+			// Size is a bit count, used both for storage and for BitCount.
+			this.mBitCount = size;
 		}
 
 		public CBytes() {
