@@ -1,6 +1,6 @@
 ''' <summary>
-''' Parameter indexes by property name, as CConfigAll.14.vb names them. Each value is the hex
-''' index in the name.
+''' Parameter indexes by property name, as CConfigAll.Timers55-Transformers.vb names them. Each
+''' value is the hex index in the name.
 ''' </summary>
 Public Enum Param
     x0001_Reserved = &H1
@@ -52,8 +52,8 @@ Public Enum Param
 End Enum
 
 ''' <summary>
-''' Parameter indexes of the alarms 19 to 43, as CConfigAll.11.vb names them. Alarm control n is
-''' at 2n + 368 and its threshold at 2n + 369.
+''' Parameter indexes of the alarms 19 to 43, as CConfigAll.Alarms20-43.vb names them. Alarm
+''' control n is at 2n + 368 and its threshold at 2n + 369.
 ''' </summary>
 Public Class CProtocol
 
