@@ -320,7 +320,7 @@ Imports EllaNex.Utilities
 
   <System.ComponentModel.RefreshProperties(System.ComponentModel.RefreshProperties.Repaint),
    System.ComponentModel.Description("Transmit poll over air (only when ActionType=Message and MessageFormat=Poll)")>
-  Public Property PollTransmit() As Boolean ' DAC-2629. Polarity inversion.
+  Public Property PollTransmit() As Boolean ' Polarity inversion.
     Get
       ' The stored bit means do not transmit, so a cleared bit reads as transmit enabled and
       ' setting true clears it.

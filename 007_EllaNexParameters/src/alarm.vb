@@ -77,15 +77,14 @@ Imports EllaNex.Configuration
     Return CompareType <> DefaultParameter().CompareType
   End Function
 
-  ' DAC-2408
   Public Enum eComparison
     None = &H0
-    ' DAC-3536 Also GreaterThanOrEqual uses DMS value 2, LessThanOrEqual uses 3. Value 4 is a NOP.
+    ' GreaterThanOrEqual uses DMS value 2, LessThanOrEqual uses 3. Value 4 is a NOP.
     Equals = &H1
     GreaterThanOrEqual = &H2
     LessThanOrEqual = &H3
-    AllSet = &H5 ' DAC-2849
-    AllReset = &H6 ' DAC-2849
+    AllSet = &H5
+    AllReset = &H6
   End Enum
 
   <System.ComponentModel.RefreshProperties(System.ComponentModel.RefreshProperties.Repaint),
@@ -175,7 +174,7 @@ Imports EllaNex.Configuration
 
   <System.ComponentModel.RefreshProperties(System.ComponentModel.RefreshProperties.Repaint),
    System.ComponentModel.Description("Automatically reset alarm after it is triggered")>
-  Public Property ResetOnTrigger() As Boolean ' DAC-2629. Action bits audit
+  Public Property ResetOnTrigger() As Boolean
     Get
       ' The stored bit has the opposite sense, so a cleared bit reads as reset enabled and
       ' setting true clears it.
@@ -325,7 +324,6 @@ Imports EllaNex.Configuration
     Return Port <> DefaultParameter().Port
   End Function
 
-  ' DAC-4052
   Public Property ElseActionEnable() As Boolean
     Get
       Return Bool(bvElseActionEnable)
@@ -339,7 +337,6 @@ Imports EllaNex.Configuration
     Return ElseActionEnable <> DefaultParameter().ElseActionEnable
   End Function
 
-  ' DAC-4052
   Public Property ElseAction() As Integer
     Get
       Return Me(bvElseAction)

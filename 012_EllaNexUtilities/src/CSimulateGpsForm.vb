@@ -120,7 +120,6 @@ Public Class CSimulateGpsForm
 
         DrawDot()
 
-        'ID 4661
         If DoMapUpdate Then SendMapUpdate()
     End Sub
 
@@ -728,7 +727,7 @@ Public Class CSimulateGpsForm
         Static mDoubleLongitude As Double
 
         'send updates to scope
-        'ID 4661 - no threshold for pan distance and zoom factor
+        'no threshold for pan distance and zoom factor
         If mDoubleLatitude <> mAdjustedLatitude OrElse _
             mDoubleLongitude <> mAdjustedLongitude Then
             If Not mMailSlotMap Is Nothing Then
