@@ -162,7 +162,7 @@ Public Class TerminalInstallerForm
 
 #Region " Form Events "
 
-    Private Sub FMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TerminalInstallerForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The options sheet could not be read in the constructor, so the form closes before any
         ' port, product or registry work is done.
@@ -191,7 +191,7 @@ Public Class TerminalInstallerForm
 
     End Sub
 
-    Private Sub FMain_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub TerminalInstallerForm_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
 
         ' event log
         If mEventLog IsNot Nothing Then
@@ -343,7 +343,7 @@ Public Class TerminalInstallerForm
         MyKey = Registry.CurrentUser.CreateSubKey(REGKEY)
 
         ' read registry entries
-        Dim MyPort, MyFirmwareType, MyReleaseType As String
+        Dim MyPort, MyProduct, MyVariant As String
         ' comm port
         MyPort = MyKey.GetValue("Port", "COM1").ToString()
         Dim MyIndex As Integer
@@ -356,14 +356,14 @@ Public Class TerminalInstallerForm
             PortComboBox.SelectedIndex = MyIndex
         End If
         ' product
-        MyFirmwareType = MyKey.GetValue("Product", "").ToString()
-        MyIndex = ProductComboBox.FindString(MyFirmwareType)
+        MyProduct = MyKey.GetValue("Product", "").ToString()
+        MyIndex = ProductComboBox.FindString(MyProduct)
         If MyIndex <> -1 Then
             ProductComboBox.SelectedIndex = MyIndex
         End If
         ' variant
-        MyReleaseType = MyKey.GetValue("Variant", "").ToString()
-        MyIndex = VariantComboBox.FindString(MyReleaseType)
+        MyVariant = MyKey.GetValue("Variant", "").ToString()
+        MyIndex = VariantComboBox.FindString(MyVariant)
         If MyIndex <> -1 Then
             VariantComboBox.SelectedIndex = MyIndex
         End If
@@ -462,22 +462,22 @@ Public Class TerminalInstallerForm
 
         If mTranslationDataSet IsNot Nothing AndAlso Original IsNot Nothing AndAlso Original.Length > 0 Then
 
-            Dim ME1 As String = Nothing
-            Dim ME2 As String = Nothing
+            Dim MatchEnglish As String = Nothing
+            Dim MatchTranslation As String = Nothing
             For Each MyDataRow As DataRow In mTranslationDataSet.Tables(0).Rows
-                Dim ENG As String = MyDataRow("English").ToString()
-                Dim RUS As String = MyDataRow("Translation").ToString()
-                If ENG IsNot Nothing AndAlso ENG.Length > 0 AndAlso Original.IndexOf(ENG) >= 0 Then
-                    If ME1 Is Nothing OrElse ENG.Length > ME1.Length Then
-                        ME1 = ENG
-                        ME2 = RUS
+                Dim RowEnglish As String = MyDataRow("English").ToString()
+                Dim RowTranslation As String = MyDataRow("Translation").ToString()
+                If RowEnglish IsNot Nothing AndAlso RowEnglish.Length > 0 AndAlso Original.IndexOf(RowEnglish) >= 0 Then
+                    If MatchEnglish Is Nothing OrElse RowEnglish.Length > MatchEnglish.Length Then
+                        MatchEnglish = RowEnglish
+                        MatchTranslation = RowTranslation
                     End If
                 End If
             Next
 
             ' A row with an empty translation leaves the text unchanged.
-            If ME2 IsNot Nothing AndAlso ME2.Length > 0 Then
-                Return Original.Replace(ME1, ME2)
+            If MatchTranslation IsNot Nothing AndAlso MatchTranslation.Length > 0 Then
+                Return Original.Replace(MatchEnglish, MatchTranslation)
             End If
         End If
 
@@ -761,13 +761,11 @@ Public Class TerminalInstallerForm
     ''' </summary>
     Private Function OpenPort(ByVal CommPort As String) As Boolean
 
-        Dim MyCommPort As String
-        MyCommPort = CommPort
         mSerial = New CSerial
         Do
             ' try to open the serial port
             Try
-                mSerial.OpenSerial(MyCommPort, 9600, 115200)
+                mSerial.OpenSerial(CommPort, 9600, 115200)
             Catch
 
                 ' the port is not available, so suggest the user close programs
@@ -852,7 +850,7 @@ Public Class TerminalInstallerForm
     End Function
 
     ' load script events
-    Private Sub mLoadScript_OnProgress(ByVal Percent As Integer) Handles mLoadConfigFiles.OnProgress
+    Private Sub mLoadConfigFiles_OnProgress(ByVal Percent As Integer) Handles mLoadConfigFiles.OnProgress
 
         Static LastPercent As Integer
 
@@ -870,7 +868,7 @@ Public Class TerminalInstallerForm
 
     End Sub
 
-    Private Sub mLoadScript_OnComplete(ByVal Success As Boolean) Handles mLoadConfigFiles.OnComplete
+    Private Sub mLoadConfigFiles_OnComplete(ByVal Success As Boolean) Handles mLoadConfigFiles.OnComplete
 
         OnCompleteThreadSafe(Success)
 
@@ -918,7 +916,7 @@ Public Class TerminalInstallerForm
 
     End Sub
 
-    Private Sub mLoadScript_OnMessage(ByVal Text As String) Handles mLoadConfigFiles.OnMessage
+    Private Sub mLoadConfigFiles_OnMessage(ByVal Text As String) Handles mLoadConfigFiles.OnMessage
 
         AppendTextThreadSafe(Text + vbCr, Color.Black, False)
 
@@ -1867,9 +1865,9 @@ Public Class TerminalInstallerForm
 
             Case ETest.Satellite_Message
 
-                Dim MyOnChannel As Boolean
-                MyOnChannel = mLoadConfigFiles.TestSatelliteMessage
-                If MyOnChannel = True Then
+                Dim MyMessageSent As Boolean
+                MyMessageSent = mLoadConfigFiles.TestSatelliteMessage
+                If MyMessageSent = True Then
                     UpdateTestState(Test, ETestState.Passed)
                 End If
 
