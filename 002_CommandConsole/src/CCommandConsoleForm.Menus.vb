@@ -51,19 +51,19 @@ Partial Public Class CCommandConsoleForm
     ''' </summary>
     Private Sub LoadRegistrySettings()
         Dim LastSize As Size
-        Dim Path As String
-        Dim Path2 As String
+        Dim FontText As String
+        Dim CurrentPath As String
         Dim LogFile As String
 
         'Load Command Console specifc settings
         Dim SubKey As RegistryKey = Registry.CurrentUser.CreateSubKey(REGKEY)
         'Load values
         LastSize = New Size(CInt(SubKey.GetValue("Width", Size.Empty.Width)), CInt(SubKey.GetValue("Height", Size.Empty.Height)))
-        Path = CStr(SubKey.GetValue("Font", String.Empty))
+        FontText = CStr(SubKey.GetValue("Font", String.Empty))
         Dim WrapText As Boolean = CBool(SubKey.GetValue("WordWrap", False))
         mAutoDeleteLines = CInt(SubKey.GetValue("AutoDelete", 0))
         mGpsRate = CInt(SubKey.GetValue("GpsRate", 5))
-        Path2 = CStr(SubKey.GetValue("CurrentPath", String.Empty))
+        CurrentPath = CStr(SubKey.GetValue("CurrentPath", String.Empty))
         Dim ScriptPath As String = CStr(SubKey.GetValue("ScriptPath", String.Empty))
         Dim Timestamp As Integer = CInt(SubKey.GetValue("Timestamp", 4))
         LogFile = CStr(SubKey.GetValue("LogFile", String.Empty))
@@ -75,12 +75,12 @@ Partial Public Class CCommandConsoleForm
             Me.Size = LastSize
         End If
 
-        If Path.Length > 0 Then
+        If FontText.Length > 0 Then
             Try
                 Dim FontConvert As System.ComponentModel.TypeConverter = System.ComponentModel.TypeDescriptor.GetConverter(GetType(Font))
                 ' The string is the Font TypeConverter form written by
                 ' FontToolStripMenuItem_Click. If it cannot be parsed, the current font stays.
-                Me.LogTextBox.Font = CType(FontConvert.ConvertFromString(Path), Font)
+                Me.LogTextBox.Font = CType(FontConvert.ConvertFromString(FontText), Font)
             Catch ex As Exception
                 ' Note: Catches:  FormatException, ArgumentException
             End Try
@@ -107,25 +107,25 @@ Partial Public Class CCommandConsoleForm
         ' Fallback order for the working folder: the saved CurrentPath, then the installer's
         ' Firmware folder, then the process's current directory. Only a folder that exists is
         ' used.
-        If Path2.Length = 0 Then
+        If CurrentPath.Length = 0 Then
             'Check if the installer was run. If it was use the Firmware directory as the initial path
             Dim InstallRegKey As RegistryKey = Registry.LocalMachine.OpenSubKey(CCommandConsoleForm.INSTALLKEY)
             If Not InstallRegKey Is Nothing Then
                 Dim InstallPath As String = CStr(InstallRegKey.GetValue("Install Directory", String.Empty))
                 If InstallPath.Length > 0 Then
-                    Path2 = System.IO.Path.Combine(InstallPath, "Firmware")
+                    CurrentPath = System.IO.Path.Combine(InstallPath, "Firmware")
                 End If
             End If
         End If
 
-        If (Path2.Length = 0) OrElse (Not System.IO.Directory.Exists(Path2)) Then
-            Path2 = Environment.CurrentDirectory
+        If (CurrentPath.Length = 0) OrElse (Not System.IO.Directory.Exists(CurrentPath)) Then
+            CurrentPath = Environment.CurrentDirectory
         End If
 
-        Me.DirectoryFolderBrowserDialog.SelectedPath = Path2
+        Me.DirectoryFolderBrowserDialog.SelectedPath = CurrentPath
         ' This must be set before DmrConsoleStart, because the host inherits it as its working
         ' directory.
-        ConsoleProcess.StartInfo.WorkingDirectory = Path2
+        ConsoleProcess.StartInfo.WorkingDirectory = CurrentPath
 
         ' ScriptPath holds a folder, not a file, because OpenScript saves only the directory name.
         If (ScriptPath.Length > 0) AndAlso (System.IO.Directory.Exists(ScriptPath)) Then
@@ -240,7 +240,7 @@ Partial Public Class CCommandConsoleForm
 
     Private Function GetDefaultArgs() As String
         Dim Baud As Integer
-        Dim GetArgs As String
+        Dim Args As String
         Dim PortNumber As Integer
         Dim Connect As Boolean
         Dim Remote As Boolean
@@ -255,21 +255,21 @@ Partial Public Class CCommandConsoleForm
                 ' Examples: remote gives "-hhost -p5000". Serial COM3 at 115200 gives "-c3
                 ' -b115200". No connection gives "-c0". " -t4" is then appended with the default
                 ' timestamp.
-                GetArgs = String.Format("-h{0} -p{1}", Host, TcpPort)
+                Args = String.Format("-h{0} -p{1}", Host, TcpPort)
             Else
-                GetArgs = String.Format("-c{0} -b{1}", PortNumber, Baud)
+                Args = String.Format("-c{0} -b{1}", PortNumber, Baud)
             End If
         Else
-            GetArgs = "-c0"
+            Args = "-c0"
         End If
 
         Dim SubKey As RegistryKey = Registry.CurrentUser.CreateSubKey(REGKEY)
         ' The default of 4 matches the one in LoadRegistrySettings, so the host and the menu start
         ' with the same timestamp mode.
         Dim Timestamp As Integer = CInt(SubKey.GetValue("Timestamp", 4))
-        GetArgs += String.Format(" -t{0}", Timestamp)
+        Args += String.Format(" -t{0}", Timestamp)
 
-        Return GetArgs
+        Return Args
     End Function
 
     Private Sub SendConnect()
@@ -347,19 +347,19 @@ Partial Public Class CCommandConsoleForm
         Dim Start As New CStartLogForm
         Start.LogFilename = mLogFilename
         If Start.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim mLogStream As FileStream = Nothing
+            Dim LogStream As FileStream = Nothing
             Try
                 ' The old log keeps running until this new file opens. On failure the new stream
                 ' is closed and the current log writer is left as it was.
-                mLogStream = New FileStream(Start.LogFilename, Start.LogFileMode)
+                LogStream = New FileStream(Start.LogFilename, Start.LogFileMode)
                 ' Existing text is written first, so the writer appends new lines after it.
                 If Start.SaveHistory Then
                     'Save the log contents to a stream
-                    LogTextBox.SaveFile(mLogStream, RichTextBoxStreamType.PlainText)
+                    LogTextBox.SaveFile(LogStream, RichTextBoxStreamType.PlainText)
                 End If
             Catch ex As Exception
-                If Not mLogStream Is Nothing Then
-                    mLogStream.Close()
+                If Not LogStream Is Nothing Then
+                    LogStream.Close()
                 End If
                 MessageBox.Show("Failed to save to file." & vbCr & vbCr & "Error: " & ex.Message, "Open Log", MessageBoxButtons.OK, MessageBoxIcon.Hand)
                 Exit Sub
@@ -370,7 +370,7 @@ Partial Public Class CCommandConsoleForm
                 mLogWriter.Close()
                 mLogWriter = Nothing
             End If
-            mLogWriter = New StreamWriter(mLogStream)
+            mLogWriter = New StreamWriter(LogStream)
 
             mLogFilename = Start.LogFilename
             LogToolStripStatusLabel.Text = String.Format("Logging to {0}", Path.GetFileName(mLogFilename))
@@ -564,8 +564,7 @@ Partial Public Class CCommandConsoleForm
     End Sub
 
     Private Sub ContentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentsToolStripMenuItem.Click
-        Dim HelpFilename As String = CCommandConsoleForm.HELPFILE
-        Help.ShowHelp(Me, HelpFilename, HelpNavigator.TableOfContents)
+        Help.ShowHelp(Me, HELPFILE, HelpNavigator.TableOfContents)
     End Sub
 
     Private Sub WhatsThisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles WhatsThisToolStripMenuItem.Click

@@ -60,7 +60,7 @@ Partial Public Class CCommandConsoleForm
     Private WithEvents mSimulateGpsForm As CSimulateGpsForm
 #End Region
 
-#Region "Initialisation - Form1_Load, Form1_FormClosing"
+#Region "Initialisation - CCommandConsoleForm_Load, CCommandConsoleForm_FormClosing"
 
     Public Sub New()
         ' The command box, GPS form and lists exist before InitializeComponent, whose layout of
@@ -74,7 +74,7 @@ Partial Public Class CCommandConsoleForm
         ConsoleProcess.StartInfo.FileName = Path.Combine(Path.GetDirectoryName(GetType(CCommandConsoleForm).Assembly.Location), ConsoleProcess.StartInfo.FileName)
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CCommandConsoleForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Initialise some of the controls
         mSimulateGpsForm.Owner = Me
         mSimulateGpsForm.Location = New Point(Location.X + 50, Location.Y + 50)
@@ -90,12 +90,12 @@ Partial Public Class CCommandConsoleForm
         LoadRegistrySettings()
 
         ' Start the console
-        Dim DateTimeParam As String
-        DateTimeParam = Command()
+        Dim CommandLineArgs As String
+        CommandLineArgs = Command()
 
         ' Any occurrence of "-hlocalhost" in the arguments means Scope owns the connection, so
         ' connect, disconnect and GPS simulation are disabled.
-        mConnectedViaScope = (DateTimeParam.IndexOf("-hlocalhost") <> -1)
+        mConnectedViaScope = (CommandLineArgs.IndexOf("-hlocalhost") <> -1)
         If mConnectedViaScope = True Then
             ConnectToolStripMenuItem.Enabled = False
             DisconnectToolStripMenuItem.Enabled = False
@@ -105,19 +105,19 @@ Partial Public Class CCommandConsoleForm
         Else
             ' When there are no arguments, the defaults are used both for the status text and for
             ' starting the console.
-            If DateTimeParam.Length = 0 Then DateTimeParam = GetDefaultArgs()
+            If CommandLineArgs.Length = 0 Then CommandLineArgs = GetDefaultArgs()
             UpdateStatusBar("com 0")
 
             Dim Argument As String
             ' A "-c" argument takes precedence, so "-h" and "-p" are ignored when it is present.
-            Argument = GetArg(DateTimeParam, "-c")
+            Argument = GetArg(CommandLineArgs, "-c")
             If Argument IsNot Nothing Then
                 UpdateStatusBar(String.Format("com {0}", Argument))
             Else
                 Dim Hostname As String
                 Dim ServicePort As String
-                Hostname = GetArg(DateTimeParam, "-h")
-                ServicePort = GetArg(DateTimeParam, "-p")
+                Hostname = GetArg(CommandLineArgs, "-h")
+                ServicePort = GetArg(CommandLineArgs, "-p")
 
                 ' Both a host and a port are needed; otherwise the status stays "com 0".
                 If (Hostname IsNot Nothing) AndAlso (ServicePort IsNot Nothing) Then
@@ -127,7 +127,7 @@ Partial Public Class CCommandConsoleForm
         End If
 
         ' On failure the form closes before the menu handlers and mailslots are set up.
-        If DmrConsoleStart(DateTimeParam) = False Then
+        If DmrConsoleStart(CommandLineArgs) = False Then
             MessageBox.Show("Failed to start subprocess ""EllaNex.Console.exe""", _
                             APPNAME, _
                             MessageBoxButtons.OK, _
@@ -154,7 +154,7 @@ Partial Public Class CCommandConsoleForm
 
         ' Deferred until Load has returned and the form is shown, because focusing a control
         ' before the form is visible has no effect.
-        Me.BeginInvoke(New MyDelegete(AddressOf FocusCommand))
+        Me.BeginInvoke(New NoArgInvoker(AddressOf FocusCommand))
     End Sub
     ''' <summary>
     ''' Splits on whitespace and returns what follows the prefix in the first matching token. For
@@ -171,7 +171,7 @@ Partial Public Class CCommandConsoleForm
         Return Nothing
     End Function
 
-    Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub CCommandConsoleForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         ' A failure at any step skips all the later ones, including saving the registry settings.
         Try

@@ -16,7 +16,7 @@ Public Class CStartLogForm
 
 #Region " Event Handlers "
 
-    Private Sub CSaveLogForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CStartLogForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Validating on load disables OK until a file is chosen.
         ValidateForm()
     End Sub

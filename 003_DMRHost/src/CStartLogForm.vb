@@ -10,7 +10,7 @@ Public Class CStartLogForm
     Private mAppendFilename As String
 
 #Region "Load Form"
-    Private Sub CSaveLogForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CStartLogForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The create option starts checked with no filename, so OK starts disabled.
         ValidateForm()
