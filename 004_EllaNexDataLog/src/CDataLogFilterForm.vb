@@ -6,7 +6,7 @@ Public Class CDataLogFilterForm
     ''' <summary>
     ''' An empty mask checks "(All)", which checks every item through ItemCheck.
     ''' </summary>
-    Private Sub FDataLogFilter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CDataLogFilterForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set defaults
         If TypeMask = 0 Then LogTypeCheckedListBox.SetItemChecked(0, True)
         If PollMask = 0 Then PollTypeCheckedListBox.SetItemChecked(0, True)

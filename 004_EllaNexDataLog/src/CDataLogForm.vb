@@ -348,10 +348,10 @@ Public Class CDataLogForm
         End If
 
         'create the message (only once)
-        Static mMessage As Byte() = New Byte() {6, 66, 0, 11, 1, 16, &HA5, &H5A}
+        Static EraseMessage As Byte() = New Byte() {6, 66, 0, 11, 1, 16, &HA5, &H5A}
 
         'send the message to the terminal
-        mSerial.SendTerminalMessage(mMessage)
+        mSerial.SendTerminalMessage(EraseMessage)
 
     End Sub
 
