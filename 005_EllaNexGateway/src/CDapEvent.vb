@@ -204,15 +204,15 @@ Public Class CDapSubmit
 			Case EProtocol.DAP
 				' An explicit validity time wins over lifetime. Example: lifetime 30 with base
 				' 10:00 gives validity 10:30.
-				If mSubmit.rq.lifetime <> 0 AndAlso mSubmit.rq.validity_time.Date = Nothing Then
+				If mSubmit.rq.lifetime <> Dapc.LifetimeNone AndAlso mSubmit.rq.validity_time.Date = Nothing Then
                     mSubmit.rq.validity_time.Date = MyNow.AddMinutes(mSubmit.rq.lifetime)
                 End If
-                mSubmit.rq.lifetime = 0
+                mSubmit.rq.lifetime = Dapc.LifetimeNone
 
             Case EProtocol.DAP_XML
                 ' An explicit lifetime wins. Example: validity 10:30 with base 10:00:20 is 29.67
                 ' minutes, rounded up to 30.
-                If mSubmit.rq.lifetime = 0 AndAlso mSubmit.rq.validity_time.Date <> Nothing Then
+                If mSubmit.rq.lifetime = Dapc.LifetimeNone AndAlso mSubmit.rq.validity_time.Date <> Nothing Then
                     Dim Span As Double = Math.Ceiling(mSubmit.rq.validity_time.Date.Subtract(MyNow).TotalMinutes)
                     ' A span outside 1 to 32767, including a validity time already past, leaves
                     ' lifetime 0.

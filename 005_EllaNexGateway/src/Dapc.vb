@@ -96,8 +96,7 @@ Public Module Dapc
                 ' tm_wday, tm_yday and tm_isdst are ignored. Out-of-range fields, such as tm_mday
                 ' 0 with a valid year, make the Date constructor throw
                 ' ArgumentOutOfRangeException.
-                Dim i As New Date(Me.tm_year + 1900, Me.tm_mon + 1, Me.tm_mday, Me.tm_hour, Me.tm_min, Me.tm_sec)
-                Return i
+                Return New Date(Me.tm_year + 1900, Me.tm_mon + 1, Me.tm_mday, Me.tm_hour, Me.tm_min, Me.tm_sec)
             End Get
             Set(ByVal Value As Date)
                 ' Nothing clears the fields to zero, which the getter reads back as Nothing. Any
