@@ -29,9 +29,7 @@ namespace EllaNex.Bits
 	    	// 16 bytes fill the four words the rounds index.
 	    	uint[] kk = bytesToUints(k, true);
 	    	
-	    	byte[] encrypted = uintsToBytes(encrypt(vv, kk), littleEndian);
-	    	
-	    	return encrypted;
+	    	return uintsToBytes(encrypt(vv, kk), littleEndian);
 	   	}
     
 	    /**
@@ -85,9 +83,7 @@ namespace EllaNex.Bits
     	uint[] vv = bytesToUints(v, littleEndian);
     	uint[] kk = bytesToUints(k, true);
     	
-    	byte[] encrypted = uintsToBytes(decrypt(vv, kk), littleEndian);
-    	
-    	return encrypted;
+    	return uintsToBytes(decrypt(vv, kk), littleEndian);
    	}
     
     /**
