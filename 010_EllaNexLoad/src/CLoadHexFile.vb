@@ -197,7 +197,7 @@ Public Class CLoadHexFile
         Dim blockNumber As Integer
         Dim blockData As Byte()
         Dim configReg As SConfigRegister()
-        Dim recordFirst As Boolean
+        Dim blockEmpty As Boolean
 
         ' Open files
         Try
@@ -303,7 +303,7 @@ Public Class CLoadHexFile
             For memAddress = 0 To 175103 Step 128
 
                 ' Assume that block is empty
-                recordFirst = True
+                blockEmpty = True
 
                 ' Pack block data
                 index = 0
@@ -319,12 +319,12 @@ Public Class CLoadHexFile
                        programMemory(memAddress + recordIndex + 1) <> UInt16.MaxValue Then
                         ' The empty test compares whole words, so a non-FF value in the dropped
                         ' byte alone still keeps the block.
-                        recordFirst = False
+                        blockEmpty = False
                     End If
                 Next recordIndex
 
                 ' Write only non-empty blocks
-                If Not recordFirst Then
+                If Not blockEmpty Then
                     ' The address is the word index of the block's first word, a multiple of 128.
                     ' 175104 words give at most 1368 blocks.
                     Call WriteBlockHeader(binFile, EBlockType.Program, 3, 64, memAddress)
