@@ -220,7 +220,7 @@ Public Class CSerial
 
         ' Deal with an escaped message.
         Dim lMessage() As Byte
-        Dim lCount As Int32
+        Dim lCalculatedChecksum As Int32
         Dim lChecksum As Int32
         Dim lDataLength As Int32
 
@@ -261,12 +261,12 @@ Public Class CSerial
 
         ' Validate Framing, Verify Checksum
         lChecksum = (CInt(lUnescapedMessage(lMessageLength - 2)) << 8) Or lUnescapedMessage(lMessageLength - 1)
-        lCount = 0
+        lCalculatedChecksum = 0
         For lIndex As Int32 = 0 To lMessageLength - 3
-            lCount += lUnescapedMessage(lIndex)
+            lCalculatedChecksum += lUnescapedMessage(lIndex)
         Next
-        lCount = Not (lCount) And &HFFFF
-        If lCount <> lChecksum Then
+        lCalculatedChecksum = Not (lCalculatedChecksum) And &HFFFF
+        If lCalculatedChecksum <> lChecksum Then
             Exit Sub
         End If
 
@@ -456,8 +456,8 @@ Public Class CSerial
 
         ReDim lMessage(0 To lEscapedMessage.Count + 2 - 1)
 
-        lMessage(0) = &H1
-        lMessage(UBound(lMessage)) = &H4
+        lMessage(0) = SOH
+        lMessage(UBound(lMessage)) = EOT
         Array.Copy(lEscapedMessage.ToArray(), 0, lMessage, 1, lEscapedMessage.Count)
 
         Write(lMessage, lMessage.Length)
@@ -554,8 +554,8 @@ Public Class CSerial
         lEscapedMessage = EscapeMessage(lUnescapedMessage)
 
         ReDim lMessage(0 To lEscapedMessage.Count + 2 - 1)
-        lMessage(0) = &H1
-        lMessage(UBound(lMessage)) = &H4
+        lMessage(0) = SOH
+        lMessage(UBound(lMessage)) = EOT
         Array.Copy(lEscapedMessage.ToArray(), 0, lMessage, 1, lEscapedMessage.Count)
 
         Write(lMessage, lMessage.Length)

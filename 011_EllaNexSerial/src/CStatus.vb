@@ -852,7 +852,7 @@ Public Class CStatus
 
           'add the report
           Statuses.Add(String.Format("entered {0} for {1}", _
-                                      RemoveUnderscores(CType(CType(Message(3), ELowPowerMode), ELowPowerMode).ToString), _
+                                      RemoveUnderscores(CType(Message(3), ELowPowerMode).ToString), _
                                       Duration.ToString))
 
 
@@ -866,7 +866,7 @@ Public Class CStatus
 
           'add the report
           Statuses.Add(String.Format("exited {0} for {1}", _
-                                     RemoveUnderscores(CType(CType(Message(3), ELowPowerMode), ELowPowerMode).ToString), _
+                                     RemoveUnderscores(CType(Message(3), ELowPowerMode).ToString), _
                                      Duration.ToString))
 
 
@@ -972,7 +972,7 @@ Public Class CStatus
           'convert to temperature
           Dim temperature As Integer
           If Message(4) > 127 Then
-            temperature = -1 - CType(Not CType(Message(4), Byte), Integer)
+            temperature = -1 - CType(Not Message(4), Integer)
           Else
             temperature = CType(Message(4), Integer)
           End If
@@ -1235,16 +1235,16 @@ Public Class CStatus
 
           ' byte 3 is the action number; the alarm and timer cases below use byte 3 the same
           ' way.
-          Statuses.Add(String.Format("action {0} triggered", CInt(CInt(Message(3))).ToString))
+          Statuses.Add(String.Format("action {0} triggered", CInt(Message(3)).ToString))
 
         Case EStatus.alarm_detected
 
-          Statuses.Add(String.Format("alarm {0} fired", CInt(CInt(Message(3))).ToString))
+          Statuses.Add(String.Format("alarm {0} fired", CInt(Message(3)).ToString))
 
 
         Case EStatus.timer_expired
 
-          Statuses.Add(String.Format("timer {0} expired", CInt(CInt(Message(3))).ToString))
+          Statuses.Add(String.Format("timer {0} expired", CInt(Message(3)).ToString))
 
         Case EStatus.flex_frag_sent
 
@@ -1256,14 +1256,14 @@ Public Class CStatus
 
           Else
 
-            Statuses.Add(String.Format("flex sent fragment {0} of {1}", CInt(CInt(Message(5))), CInt(CInt(Message(6)))))
+            Statuses.Add(String.Format("flex sent fragment {0} of {1}", CInt(Message(5)), CInt(Message(6))))
 
           End If
 
         Case EStatus.flex_message_event
 
           ' the event code is byte 5; bytes 3 and 4 are not read.
-          Statuses.Add(String.Format("flex message {0}", RemoveUnderscores(CType(CType(Message(5), EFlexMessageEvent), EFlexMessageEvent).ToString)))
+          Statuses.Add(String.Format("flex message {0}", RemoveUnderscores(CType(Message(5), EFlexMessageEvent).ToString)))
 
         ' byte 5 is the fence number. Byte 6 bit 0 is outside, bit 1 violated and bit 7 active.
         ' Only the violated flag decides the text.
@@ -1538,17 +1538,17 @@ Public Class CStatus
         ' the state is byte 6; bytes 3 to 5 are not read.
         Case EStatus.upgrade_manager
 
-          Statuses.Add(String.Format("upgrade manager {0}", RemoveUnderscores(CType(CType(Message(6), EUpgradeManagerState), EUpgradeManagerState).ToString)))
+          Statuses.Add(String.Format("upgrade manager {0}", RemoveUnderscores(CType(Message(6), EUpgradeManagerState).ToString)))
 
         Case EStatus.expansion_module
 
           ' the percentage in byte 4 is shown only when it is above zero.
           If Message(4) > 0 Then
             'also reporting the percentage
-            Statuses.Add(String.Format("expansion module {0} {1} %", RemoveUnderscores(CType(CType(Message(3), EExpansionModuleState), EExpansionModuleState).ToString), CInt(Message(4))))
+            Statuses.Add(String.Format("expansion module {0} {1} %", RemoveUnderscores(CType(Message(3), EExpansionModuleState).ToString), CInt(Message(4))))
           Else
             'just the state
-            Statuses.Add(String.Format("expansion module {0}", RemoveUnderscores(CType(CType(Message(3), EExpansionModuleState), EExpansionModuleState).ToString)))
+            Statuses.Add(String.Format("expansion module {0}", RemoveUnderscores(CType(Message(3), EExpansionModuleState).ToString)))
           End If
 
         ' codes with no case of their own are reported by name, with underscores as spaces, or
