@@ -211,16 +211,16 @@ Public Class CSimulateGpsForm
     'Draw Satellite Limits
     Private Sub DrawSatelliteLimits(ByVal g As Graphics, ByVal Width As Integer, ByVal Height As Integer)
         Static names As String() = New String() {"AORW", "AORE", "IOR", "POR", "PACC"}
-        ' Each region lies between width1(i) and width2(i). A width2 smaller than width1 (120 to
-        ' -161) means the region wraps across 180°.
-        Static width1 As Double() = New Double() {-99, -36, 27, 120, -163}
-        Static width2 As Double() = New Double() {-34, 29, 122, -161, -97}
+        ' Each region lies between westEdges(i) and eastEdges(i). An east edge smaller than its
+        ' west edge (120 to -161) means the region wraps across 180°.
+        Static westEdges As Double() = New Double() {-99, -36, 27, 120, -163}
+        Static eastEdges As Double() = New Double() {-34, 29, 122, -161, -97}
 
         For i As Int32 = 0 To 4
-            DrawLongitude(g, width1(i), Width, Height)
-            DrawLongitude(g, width2(i), Width, Height)
+            DrawLongitude(g, westEdges(i), Width, Height)
+            DrawLongitude(g, eastEdges(i), Width, Height)
             ' Labels sit at latitude -80, near the bottom of the map.
-            DrawLabel(g, -80, GetMedianLongitude(width1(i), width2(i)), Width, Height, names(i))
+            DrawLabel(g, -80, GetMedianLongitude(westEdges(i), eastEdges(i)), Width, Height, names(i))
         Next
     End Sub
 
@@ -436,7 +436,7 @@ Public Class CSimulateGpsForm
         Dim sFormat As String = _
             "GPRMC,{0:HHmmss}.000,{1:c},{2:00}{3:00.0000},{4:c},{5:000}{6:00.0000},{7:c},{8:0.00},{9:s},{0:ddMMyy},,"
         ' Status is A for a 2D or 3D fix and V for None.
-        Dim onbject() As Object = {DateTime.UtcNow, _
+        Dim objects() As Object = {DateTime.UtcNow, _
                                    IIf(FixComboBox.SelectedIndex > 0, "A"c, "V"c), _
                                    Latitude.IntDegrees, _
                                    Latitude.DblMinutes, _
@@ -448,7 +448,7 @@ Public Class CSimulateGpsForm
                                    IIf(SpeedInKnots < 0.1, _
                                        String.Empty, String.Format("{0:000.00}", mHeading))}
         ' InvariantCulture keeps '.' as the decimal point whatever the user's locale.
-        Return String.Format(ic, sFormat, onbject)
+        Return String.Format(ic, sFormat, objects)
     End Function
 
     Private Function GetNmeaGSA() As String
@@ -456,8 +456,8 @@ Public Class CSimulateGpsForm
         Dim sFormat As String = "GPGSA,A,{0},,,,,,,,,,,,,1.0,1.0,1.0"
         ' Fix mode is the combo index plus one: None 1, 2D 2, 3D 3. The three DOP fields are fixed
         ' at 1.0.
-        Dim onbject() As Object = {FixComboBox.SelectedIndex + 1}
-        Return String.Format(ic, sFormat, onbject)
+        Dim objects() As Object = {FixComboBox.SelectedIndex + 1}
+        Return String.Format(ic, sFormat, objects)
     End Function
 
     Private Function GetNmeaGGA(ByVal AltitudeInMeters As Double, ByVal Latitude As DMS, ByVal Longitude As DMS) As String
@@ -467,7 +467,7 @@ Public Class CSimulateGpsForm
         ' at 1.0.
         Dim sFormat As String = "GPGGA,{0:HHmmss}.000,{1:00}{2:00.0000},{3:c},{4:000}{5:00.0000},{6:c},{7:c},09,1.0,{8:0.00},M,,,,0000"
 
-        Dim onbject() As Object = {DateTime.UtcNow, _
+        Dim objects() As Object = {DateTime.UtcNow, _
                                    Latitude.IntDegrees, _
                                    Latitude.DblMinutes, _
                                    Latitude.LatOrdinal, _
@@ -476,7 +476,7 @@ Public Class CSimulateGpsForm
                                    Longitude.LongOrdinal, _
                                    IIf(FixComboBox.SelectedIndex > 0, "1"c, "0"c), _
                                    AltitudeInMeters}
-        Return String.Format(ic, sFormat, onbject)
+        Return String.Format(ic, sFormat, objects)
     End Function
 
     Private Sub MapPictureBox_MouseMove(ByVal sender As Object, _
@@ -723,13 +723,13 @@ Public Class CSimulateGpsForm
     End Sub
 
     Private Sub SendMapUpdate()
-        Static mDoubleLatitude As Double
-        Static mDoubleLongitude As Double
+        Static lastSentLatitude As Double
+        Static lastSentLongitude As Double
 
         'send updates to scope
         'no threshold for pan distance and zoom factor
-        If mDoubleLatitude <> mAdjustedLatitude OrElse _
-            mDoubleLongitude <> mAdjustedLongitude Then
+        If lastSentLatitude <> mAdjustedLatitude OrElse _
+            lastSentLongitude <> mAdjustedLongitude Then
             If Not mMailSlotMap Is Nothing Then
                 ' The map slot is opened and closed around each message. Only the sim slot is
                 ' created in SimulateGps_Load.
@@ -739,8 +739,8 @@ Public Class CSimulateGpsForm
             End If
         End If
 
-        mDoubleLatitude = mAdjustedLatitude
-        mDoubleLongitude = mAdjustedLongitude
+        lastSentLatitude = mAdjustedLatitude
+        lastSentLongitude = mAdjustedLongitude
 
     End Sub
 

@@ -174,14 +174,14 @@ Public Class FSimulateGps
         ' The three arrays are parallel, one region per index. The loop runs 0 To 4, so each needs
         ' five entries.
         Static mRegion() As String = New String() {"AORW", "AORE", "IOR", "POR", "PACC"}
-        Static mEast() As Double = New Double() {-99, -36, 27, 120, -163}
-        Static mWest() As Double = New Double() {-34, 29, 122, -161, -97}
+        Static mWestEdge() As Double = New Double() {-99, -36, 27, 120, -163}
+        Static mEastEdge() As Double = New Double() {-34, 29, 122, -161, -97}
         Dim Index As Integer
 
         For Index = 0 To 4
-            DrawLongitude(g, mEast(Index), Width, Height)
-            DrawLongitude(g, mWest(Index), Width, Height)
-            DrawLabel(g, -80, GetMedianLongitude(mEast(Index), mWest(Index)), Width, Height, mRegion(Index))
+            DrawLongitude(g, mWestEdge(Index), Width, Height)
+            DrawLongitude(g, mEastEdge(Index), Width, Height)
+            DrawLabel(g, -80, GetMedianLongitude(mWestEdge(Index), mEastEdge(Index)), Width, Height, mRegion(Index))
         Next
     End Sub
 
@@ -509,12 +509,12 @@ Public Class FSimulateGps
     End Sub
 
     Private Sub UpdateTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UpdateTimer.Tick
-        Static mGravSendLast As Date
+        Static lastUpdate As Date
         ' The timer ticks every second, but the position is recomputed and sent only after more
         ' than 5 s. The static starts at Date.MinValue, so the first tick updates at once. The
         ' mailslot is polled every tick.
-        If Now.Subtract(mGravSendLast).TotalSeconds > 5 Then
-            mGravSendLast = Now
+        If Now.Subtract(lastUpdate).TotalSeconds > 5 Then
+            lastUpdate = Now
             UpdateAdjustedPosition(True)
         End If
 
@@ -539,30 +539,30 @@ Public Class FSimulateGps
 
     Private Sub HeadingRadioButton_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Heading0RadioButton.CheckedChanged, Heading1RadioButton.CheckedChanged, Heading2RadioButton.CheckedChanged, _
             Heading3RadioButton.CheckedChanged, Heading4RadioButton.CheckedChanged, Heading5RadioButton.CheckedChanged, Heading6RadioButton.CheckedChanged, Heading7RadioButton.CheckedChanged
-        Dim mRadWhichCheckBox As RadioButton
-        mRadWhichCheckBox = CType(sender, RadioButton)
+        Dim Button As RadioButton
+        Button = CType(sender, RadioButton)
         ' Checking one button also raises CheckedChanged on the one being cleared; only the newly
         ' checked button acts.
-        If mRadWhichCheckBox.Checked Then
+        If Button.Checked Then
             If Not mUpdateHeading Then
                 mUpdateHeading = True 'Make sure we don't have recursive loops with the numeric box
                 ' Setting the box raises HeadingNumericUpDown_ValueChanged. That handler still
                 ' stores mHeading and re-anchors, but skips the radio sync while the flag is set.
-                If mRadWhichCheckBox Is Heading0RadioButton Then
+                If Button Is Heading0RadioButton Then
                     HeadingNumericUpDown.Value = 0
-                ElseIf mRadWhichCheckBox Is Heading1RadioButton Then
+                ElseIf Button Is Heading1RadioButton Then
                     HeadingNumericUpDown.Value = 45
-                ElseIf mRadWhichCheckBox Is Heading2RadioButton Then
+                ElseIf Button Is Heading2RadioButton Then
                     HeadingNumericUpDown.Value = 90
-                ElseIf mRadWhichCheckBox Is Heading3RadioButton Then
+                ElseIf Button Is Heading3RadioButton Then
                     HeadingNumericUpDown.Value = 135
-                ElseIf mRadWhichCheckBox Is Heading4RadioButton Then
+                ElseIf Button Is Heading4RadioButton Then
                     HeadingNumericUpDown.Value = 180
-                ElseIf mRadWhichCheckBox Is Heading5RadioButton Then
+                ElseIf Button Is Heading5RadioButton Then
                     HeadingNumericUpDown.Value = 225
-                ElseIf mRadWhichCheckBox Is Heading6RadioButton Then
+                ElseIf Button Is Heading6RadioButton Then
                     HeadingNumericUpDown.Value = 270
-                ElseIf mRadWhichCheckBox Is Heading7RadioButton Then
+                ElseIf Button Is Heading7RadioButton Then
                     HeadingNumericUpDown.Value = 315
                 End If
                 mUpdateHeading = False
@@ -602,11 +602,11 @@ Public Class FSimulateGps
     End Sub
 
     Private Sub SendMapUpdate()
-        Static mGravLatitude As Double
-        Static mGravLongitude As Double
+        Static lastSentLatitude As Double
+        Static lastSentLongitude As Double
         ' Sends only when the position changed since the last call, so at zero speed nothing is
         ' put on the mailslot.
-        If mGravLatitude <> mAdjustedLatitude OrElse mGravLongitude <> mAdjustedLongitude Then
+        If lastSentLatitude <> mAdjustedLatitude OrElse lastSentLongitude <> mAdjustedLongitude Then
             If mMailSlotMap IsNot Nothing Then
                 mMailSlotMap.Open()
                 mMailSlotMap.SendMessage(String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0:g},{1:g}", mAdjustedLatitude, mAdjustedLongitude))
@@ -614,8 +614,8 @@ Public Class FSimulateGps
 
             End If
         End If
-        mGravLatitude = mAdjustedLatitude
-        mGravLongitude = mAdjustedLongitude
+        lastSentLatitude = mAdjustedLatitude
+        lastSentLongitude = mAdjustedLongitude
     End Sub
 
 
