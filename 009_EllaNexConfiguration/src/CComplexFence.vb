@@ -96,8 +96,8 @@ Public Class CComplexFence
 
         For Each Vertex As CVertex In Outline
             ByteArray = New ArrayList
-            HexTriplet(CInt(Math.Max(-90.0, Math.Min(90.0, Vertex.Latitude)) * 3600.0), ByteArray)
-            HexTriplet(CInt(Math.Max(-180.0, Math.Min(180.0, Vertex.Longitude)) * 3600.0), ByteArray)
+            HexTriplet(CInt(Math.Max(-MAX_LATITUDE, Math.Min(MAX_LATITUDE, Vertex.Latitude)) * 3600.0), ByteArray)
+            HexTriplet(CInt(Math.Max(-MAX_LONGITUDE, Math.Min(MAX_LONGITUDE, Vertex.Longitude)) * 3600.0), ByteArray)
             ByteArrayList.Add(ByteArray)
         Next
     End Sub

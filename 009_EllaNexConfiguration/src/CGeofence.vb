@@ -230,13 +230,13 @@ Public Class CGeofence
        End Function
 
        Public Function VerticesCount() As Integer
-           Dim MinimumGeofenceVerticesCount As Integer
+           Dim MaxGeofenceVerticesCount As Integer
            Dim GeofenceVerticesCount As Integer
            Dim ComplexFence As CComplexFence
 
-           ' starting with zero minimum vertices, find the greatest
+           ' starting with zero vertices, find the greatest
            ' vertices count among the entries in the list
-           MinimumGeofenceVerticesCount = 0
+           MaxGeofenceVerticesCount = 0
            For Each Fence As CFence In mFences
                ' Simple fences add no vertices. With no complex fences the result is 0.
                If TypeOf Fence Is CComplexFence Then
@@ -244,15 +244,15 @@ Public Class CGeofence
                    GeofenceVerticesCount = ComplexFence.ToInterpolatedVertices.Count
 
                    ' we've found a geofence with more vertices than we thought;
-                   ' update the recorded minimum-vertices value to that of the
+                   ' update the recorded maximum-vertices value to that of the
                    ' new geofence
-                   If GeofenceVerticesCount > MinimumGeofenceVerticesCount Then
-                       MinimumGeofenceVerticesCount = GeofenceVerticesCount
+                   If GeofenceVerticesCount > MaxGeofenceVerticesCount Then
+                       MaxGeofenceVerticesCount = GeofenceVerticesCount
                    End If
                End If
            Next
 
-           Return MinimumGeofenceVerticesCount
+           Return MaxGeofenceVerticesCount
        End Function
 
        ''' <summary>

@@ -61,7 +61,7 @@ Public MustInherit Class CSimpleFence
            Set(ByVal value As Double)
                ' Clamped in degrees and then rounded to whole seconds, so 0.0001 degrees (0.36 s)
                ' becomes 0.
-               mLatitudeSeconds = CInt(Math.Max(-90.0, Math.Min(90.0, value)) * 3600.0)
+               mLatitudeSeconds = CInt(Math.Max(-MAX_LATITUDE, Math.Min(MAX_LATITUDE, value)) * 3600.0)
            End Set
        End Property
 
@@ -71,7 +71,7 @@ Public MustInherit Class CSimpleFence
                Return (CDbl(mLongitudeSeconds) / 3600.0)
            End Get
            Set(ByVal value As Double)
-               mLongitudeSeconds = CInt(Math.Max(-180.0, Math.Min(180.0, value)) * 3600.0)
+               mLongitudeSeconds = CInt(Math.Max(-MAX_LONGITUDE, Math.Min(MAX_LONGITUDE, value)) * 3600.0)
            End Set
        End Property
 

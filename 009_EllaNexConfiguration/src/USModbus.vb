@@ -127,7 +127,7 @@ Public Class CModbusPort
     End Property
 
     ''' <summary>
-    ''' Command layout: byte 0 port index, 1 function, 2 device address, 3 port configuration, 4
+    ''' Command layout: byte 0 port index, 1 port configuration, 2 device address, 3 function, 4
     ''' and 5 register number high then low, 6 register count, 7 and 8 zero. The byte fields
     ''' must fit 0 to 255.
     ''' </summary>
@@ -138,14 +138,14 @@ Public Class CModbusPort
         Dim ModbusConfigCommand() As Byte
         If Enabled = True Then
 
-            GetModbusFields(ModbusFunction, PortConfiguration, RegisterNumber)
+            GetModbusFields(PortConfiguration, ModbusFunction, RegisterNumber)
 
             ModbusConfigCommand = New Byte(8) {}
 
             ModbusConfigCommand(0) = CType(PortIndex, Byte)
-            ModbusConfigCommand(1) = ModbusFunction
+            ModbusConfigCommand(1) = PortConfiguration
             ModbusConfigCommand(2) = CType(mDeviceAddress, Byte)
-            ModbusConfigCommand(3) = PortConfiguration
+            ModbusConfigCommand(3) = ModbusFunction
             ' Register number in big-endian order. For example, 300 (0x012C) gives 0x01 then
             ' 0x2C.
             ModbusConfigCommand(4) = CType(((RegisterNumber >> 8) And &HFF), Byte)
