@@ -244,8 +244,7 @@ Public Class CParameters
         Get
             ' Writable means the build uses the index and its write level is 2 or lower.
             ' IsReadable applies the same rule to the read level.
-            Dim Writable As Boolean = mParameterDefaults(Index) AndAlso mParameterDefaults.WriteLevel(Index) <= 2
-            Return Writable
+            Return mParameterDefaults(Index) AndAlso mParameterDefaults.WriteLevel(Index) <= 2
         End Get
     End Property
 
@@ -386,8 +385,8 @@ Public Class CParameters
     ''' ResetAll gave them.
     ''' </summary>
     Public Sub InitBasic()
-        Values(69) = Convert.ToUInt32(124453663)
-        Values(70) = Convert.ToUInt32(517791167)
+        Values(EParm.AutoNotification0) = Convert.ToUInt32(124453663)
+        Values(EParm.AutoNotification1) = Convert.ToUInt32(517791167)
     End Sub
 
     ''' <summary>
@@ -800,82 +799,37 @@ Public Class CParameters
         tTimerRandomize = &H1A
         tGroupRandomize1 = &H1B
         tGroupRandomize2 = &H1C
-        tModemLockGroupRandomize1 = &H1D
-        tModemLockGroupRandomize2 = &H1E
-        bactive_satellite = &H20
-        bfrequencies_allowed1 = &H21
-        bfrequencies_allowed2 = &H22
-        bfrequencies_allowed3 = &H23
-        bfrequencies_allowed4 = &H24
-        bfrequencies_allowed5 = &H25
-        bfrequencies_allowed6 = &H26
-        bfrequencies_allowed7 = &H27
-        bbitrate1 = &H28
-        bbitrate2 = &H29
-        bbitrate3 = &H2A
-        bbitrate4 = &H2B
-        bbitrate5 = &H2C
-        bbitrate6 = &H2D
-        bbitrate7 = &H2E
-        bbitrate8 = &H2F
-        bfreqlimit_low1 = &H30
-        bfreqlimit_low2 = &H31
-        bfreqlimit_low3 = &H32
-        bfreqlimit_low4 = &H33
-        bfreqlimit_high1 = &H34
-        bfreqlimit_high2 = &H35
-        bfreqlimit_high3 = &H36
-        bfreqlimit_high4 = &H37
         nServiceID = &H3B
         nServiceMode = &H3C
         nRS232Configuration = &H42
         iSerialPortModeSel = &H44
         nRxMsgHandling = &H47
         nTxMsgHandling = &H48
-        tRxInterframeTimeout = &H49
-        tTxDelay = &H4A
         wConsolePort = &H4B
         bLEDBehavior = &H4C
-        tAutoAnswerTimeout = &H4D
         Schedule0Config = &H50
         Schedule0Period = &H50
         Schedule0Offset = &H58
         ScheduleOffsetSecs = &H58
-        tEventReporting = &H58
-        bCTSSupressionDuration = &H59
         SCSConfig = &H5A
         eDataLogTransport = &H5B
         eDataLogConfig = &H5C
         iDataLogConfig = &H5C
         eDataLogControl = &H5D
-        tHeartbeatInterval = &H64
-        atHeartbeatRetries = &H65
-        msHeartbeatDelay = &H66
-        msHeartbeatTimeout = &H67
-        tHeartbeatJitter = &H68
-        tBootHeartbeatJitter = &H69
-        tShutdownTimeout = &H6A
-        tRF2GObjTimeout = &H6B
         LowPowerDisable1 = &H6C
         LowPowerDisable2 = &H6D
         LowPowerDisable3 = &H6E
         LowPowerDisable4 = &H6F
         nGPSDataLifetime = &HA0
         iGPSCommMode = &HA1
-        iGPSMinSVElevation = &HA2
-        iGPSMinPosElevation = &HA3
-        cGPSMinSatCountForGeoFence = &HA4
         eGPSConfig = &HA5
         eGeofenceConfig = &HA6
         iRandomNumber = &HA7
-        cGPSMaxTimeoutInHours = &HA8
         iIAMRemoteDevice = &HA9
         iIOLinesSetup2 = &HAB
-        tNoEdgeTimeout = &HAC
         tToneActions = &HAF
         iSPFeatures = &HE0
         iAccessLevels = &HE1
-        sSerialNumber = &HE3
         iModbusControl = &HE4
         iAuxilliarySerial = &HE5
         iServiceConfig = &HE6
@@ -903,9 +857,6 @@ Public Class CParameters
         x0320_Reserved = &H320
         iBACMiscHandling = &H324
         iLowPowerMisc = &H325
-        iUserMisc = &H329
-        sMMI2562Version = &H32A
-        sUserLoginPassword = &H32B
         x03f7_Reserved = &H3F7
     End Enum
 End Class
