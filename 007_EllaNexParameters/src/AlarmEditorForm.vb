@@ -131,17 +131,17 @@ Public Class AlarmEditorForm
     '--------------------------------------------------------------------------
     Public Shared Sub ModuleChanged(ByVal ModuleComboBox As ComboBox, ByVal PortComboBox As ComboBox)
         Dim Port As Integer
-        Dim Module_Renamed As Integer
+        Dim ModuleIndex As Integer
 
         ' Read before Clear, which drops the selection, so the same port index is reselected in
         ' the new list.
         Port = PortComboBox.SelectedIndex
         PortComboBox.Items.Clear()
-        Module_Renamed = ModuleComboBox.SelectedIndex
-        If Module_Renamed <> -1 Then
+        ModuleIndex = ModuleComboBox.SelectedIndex
+        If ModuleIndex <> -1 Then
             ' The module combo index is used as the PortDescription index, so both lists must stay
             ' in the same order.
-            PortComboBox.Items.AddRange(PortDescription(Module_Renamed))
+            PortComboBox.Items.AddRange(PortDescription(ModuleIndex))
         End If
         If Port >= 0 Then
             PortComboBox.SelectedIndex = Port

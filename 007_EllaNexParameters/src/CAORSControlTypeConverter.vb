@@ -11,13 +11,13 @@ ByVal value As Object) As Object
 
         ' Rewrap a generic result as CAORSControlParameter over the same Data. Other results
         ' come back unchanged.
-        Dim cList As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf cList Is CExpandableParameter Then
-            cList = New CAORSControlParameter(CType(cList, CExpandableParameter).Data)
+        If TypeOf result Is CExpandableParameter Then
+            result = New CAORSControlParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return cList
+        Return result
 
     End Function
 

@@ -10,13 +10,13 @@ ByVal culture As CultureInfo, _
 ByVal value As Object) As Object
 
         ' Rewrap generic results around the same Data as CAORSReportingParameter.
-        Dim cList As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf cList Is CExpandableParameter Then
-            cList = New CAORSReportingParameter(CType(cList, CExpandableParameter).Data)
+        If TypeOf result Is CExpandableParameter Then
+            result = New CAORSReportingParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return cList
+        Return result
 
     End Function
 

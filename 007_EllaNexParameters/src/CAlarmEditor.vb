@@ -25,12 +25,12 @@ Public Class CAlarmEditor
 
 		If service IsNot Nothing Then
 
-			Dim lBitEditorForm As New CAlarmEditorForm
-			lBitEditorForm.Value = value
+			Dim lAlarmEditorForm As New CAlarmEditorForm
+			lAlarmEditorForm.Value = value
 			' Only OK replaces value; closing the dialog any other way returns the original.
-			If lBitEditorForm.ShowDialog() = DialogResult.OK Then
+			If lAlarmEditorForm.ShowDialog() = DialogResult.OK Then
 
-				value = lBitEditorForm.Value
+				value = lAlarmEditorForm.Value
 
 			End If
 		End If

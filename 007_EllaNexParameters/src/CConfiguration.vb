@@ -324,8 +324,7 @@ Public Class CExpandableParameterTypeConverter : Inherits ExpandableObjectConver
                 Dim r As ULong = ULong.Parse(CStr(value), NumberStyles.AllowHexSpecifier)
                 ' Returns a standalone parameter; the derived converters rewrap its Data as
                 ' their own type.
-                Dim r2 As New CExpandableParameter(r)
-                Return r2
+                Return New CExpandableParameter(r)
             Catch
                 Throw New ArgumentException("Can not convert '" & CStr(value) & "'")
             End Try

@@ -172,8 +172,7 @@ Public Class CDataLogConfigForm
     End Function
 
     Private Function TimeInSecondCalculation(ByVal Seconds As Integer) As Integer
-        Dim TimeInSeconds As Integer = Seconds - (mNumbersOfDays * 24 * 60 * 60)
-        Return TimeInSeconds
+        Return Seconds - (mNumbersOfDays * 24 * 60 * 60)
     End Function
 
     ''' <summary>
@@ -242,7 +241,7 @@ Public Class CDataLogConfigForm
                     mTemporaryParameters.Parameter(CParameters.EParm.eErrorLogUpload) = CULng(value)
                 Case 10
                     value = mTemporaryParameters.Parameter(CParameters.EParm.ePollLogUpload)
-                    bitEditor = New CBitEditor(64, "10C PollLogUpload", "Poll Reports", x010C_PollLogUploadBitEditor.mBitTitles, CByte(0 + 80))
+                    bitEditor = New CBitEditor(64, "10C PollLogUpload", "Poll Reports", x010C_PollLogUploadBitEditor.mBitTitles, 80)
                     bitEditor.EditValue(value)
                     mTemporaryParameters.Parameter(CParameters.EParm.ePollLogUpload) = CULng(value)
             End Select

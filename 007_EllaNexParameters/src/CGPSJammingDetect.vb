@@ -72,8 +72,7 @@ Public Class CGPSJammingDetectParameter
             Return Me.bv(CGPSJammingDetectParameter.bvLevel)
         End Get
         Set(ByVal value As Integer)
-            ' The value is already an Integer, so CInt changes nothing here.
-            Me.bv(CGPSJammingDetectParameter.bvLevel) = CInt(value)
+            Me.bv(CGPSJammingDetectParameter.bvLevel) = value
         End Set
     End Property
     Public Function ShouldSerializeLevel() As Boolean

@@ -246,20 +246,20 @@ Public Class CGtmConfiguration
     ' Read properties from file
     Public Shared Function Load(ByVal Filename As String) As CGtmConfiguration
         ' The file stream is opened read-only and is closed whether or not parsing succeeds.
-        Dim xmlStream As Stream = Nothing
+        Dim InputStream As Stream = Nothing
         Try
-            xmlStream = New FileStream(Filename, FileMode.Open, FileAccess.Read)
-            Return Load(xmlStream)
+            InputStream = New FileStream(Filename, FileMode.Open, FileAccess.Read)
+            Return Load(InputStream)
         Finally
-            If xmlStream IsNot Nothing Then xmlStream.Close()
+            If InputStream IsNot Nothing Then InputStream.Close()
         End Try
     End Function
 
     ' Read properties from Stream.
-    Public Shared Function Load(ByVal xmlStream As Stream) As CGtmConfiguration
+    Public Shared Function Load(ByVal InputStream As Stream) As CGtmConfiguration
         ' The reader is not disposed here, so the caller keeps ownership of the stream and must
         ' close it.
-        Return Load(New StreamReader(xmlStream))
+        Return Load(New StreamReader(InputStream))
     End Function
 
     Public Shared Function LoadString(ByVal ConfigText As String) As CGtmConfiguration

@@ -73,43 +73,43 @@ Public Class CIOEditorForm
         ' points to the same entry.
         IOLinesListView.Items.Clear()
 
-        Dim TmpList As System.Windows.Forms.ListViewItem
+        Dim TmpItem As System.Windows.Forms.ListViewItem
         Dim TmpValue As UInt64 = mTemporaryParameters.Parameter(CParameters.EParm.IOLinesSetup1)
         For TmpIndex As Integer = 0 To 3
             Dim TmpCIOLinesSetup1Parameter As New CIOLinesSetup1Parameter(TmpValue >> (8 * TmpIndex))
             ' The 1-based line number is converted to the item's text.
-            TmpList = New System.Windows.Forms.ListViewItem(TmpIndex + 1)
+            TmpItem = New System.Windows.Forms.ListViewItem(TmpIndex + 1)
             Select Case TmpCIOLinesSetup1Parameter.Line1Type
                 Case CIOLinesSetup1Parameter.EIOType.DigitalIn
-                    TmpList.SubItems.Add("Digital input")
+                    TmpItem.SubItems.Add("Digital input")
                 Case CIOLinesSetup1Parameter.EIOType.DigitalOut
-                    TmpList.SubItems.Add("Digital output")
+                    TmpItem.SubItems.Add("Digital output")
                 Case CIOLinesSetup1Parameter.EIOType.AnalogInVoltage
-                    TmpList.SubItems.Add("Analog voltage input")
+                    TmpItem.SubItems.Add("Analog voltage input")
                 Case CIOLinesSetup1Parameter.EIOType.AnalogInCurrent
-                    TmpList.SubItems.Add("Analog current input")
+                    TmpItem.SubItems.Add("Analog current input")
                 Case CIOLinesSetup1Parameter.EIOType.HighImpedance
-                    TmpList.SubItems.Add("High-Z")
+                    TmpItem.SubItems.Add("High-Z")
                 Case Else
-                    TmpList.SubItems.Add("Unknown")
+                    TmpItem.SubItems.Add("Unknown")
             End Select
 
             'Line level
             Select Case TmpCIOLinesSetup1Parameter.Line1Type
                 Case CIOLinesSetup1Parameter.EIOType.DigitalIn, CIOLinesSetup1Parameter.EIOType.DigitalOut
                     If TmpCIOLinesSetup1Parameter.Line1Invert = True Then
-                        TmpList.SubItems.Add("Inverted")
+                        TmpItem.SubItems.Add("Inverted")
                     Else
-                        TmpList.SubItems.Add("Normal")
+                        TmpItem.SubItems.Add("Normal")
                     End If
                 Case Else
-                    TmpList.SubItems.Add("N/A")
+                    TmpItem.SubItems.Add("N/A")
             End Select
 
             ' Reselect the row that was selected before the rebuild so the user keeps their place.
-            If TmpIndex = TmpSelectedIndex Then TmpSelectedItem = TmpList
+            If TmpIndex = TmpSelectedIndex Then TmpSelectedItem = TmpItem
 
-            IOLinesListView.Items.Add(TmpList)
+            IOLinesListView.Items.Add(TmpItem)
         Next
 
         If TmpSelectedItem Is Nothing Then
@@ -128,7 +128,7 @@ Public Class CIOEditorForm
 
         IOWakeupListView.Items.Clear()
 
-        Dim TmpList As System.Windows.Forms.ListViewItem
+        Dim TmpItem As System.Windows.Forms.ListViewItem
         Dim TmpValue As UInt64
 
         For TmpIndex As Integer = 0 To 3
@@ -145,29 +145,29 @@ Public Class CIOEditorForm
             End Select
 
             Dim TmpCIOLPWakeupParameter As New CIOLPWakeupParameter(TmpValue)
-            TmpList = New System.Windows.Forms.ListViewItem(TmpIndex + 1)
+            TmpItem = New System.Windows.Forms.ListViewItem(TmpIndex + 1)
             Select Case TmpCIOLPWakeupParameter.Condition1
                 Case CIOLPWakeupParameter.EConditionType.Disabled
-                    TmpList.SubItems.Add("Disabled")
+                    TmpItem.SubItems.Add("Disabled")
                 Case CIOLPWakeupParameter.EConditionType.OnLow
-                    TmpList.SubItems.Add("On Low")
+                    TmpItem.SubItems.Add("On Low")
                 Case CIOLPWakeupParameter.EConditionType.OnHigh
-                    TmpList.SubItems.Add("On High")
+                    TmpItem.SubItems.Add("On High")
                 Case CIOLPWakeupParameter.EConditionType.OnChange
-                    TmpList.SubItems.Add("On Change")
+                    TmpItem.SubItems.Add("On Change")
                 Case Else
-                    TmpList.SubItems.Add("Unknown")
+                    TmpItem.SubItems.Add("Unknown")
             End Select
 
             Select Case TmpCIOLPWakeupParameter.Condition1
                 Case CIOLPWakeupParameter.EConditionType.OnLow, CIOLPWakeupParameter.EConditionType.OnHigh, CIOLPWakeupParameter.EConditionType.OnChange
-                    TmpList.SubItems.Add(EllaNex.Configuration.CPortDescription.PortDescription(EllaNex.Configuration.CPortDescription.EPortListType.SerialTx)(TmpCIOLPWakeupParameter.IOPort1))
+                    TmpItem.SubItems.Add(EllaNex.Configuration.CPortDescription.PortDescription(EllaNex.Configuration.CPortDescription.EPortListType.SerialTx)(TmpCIOLPWakeupParameter.IOPort1))
                 Case Else
-                    TmpList.SubItems.Add("N/A")
+                    TmpItem.SubItems.Add("N/A")
             End Select
 
-            If TmpIndex = TmpSelectedIndex Then TmpSelectedItem = TmpList
-            IOWakeupListView.Items.Add(TmpList)
+            If TmpIndex = TmpSelectedIndex Then TmpSelectedItem = TmpItem
+            IOWakeupListView.Items.Add(TmpItem)
         Next
 
         If TmpSelectedItem Is Nothing Then

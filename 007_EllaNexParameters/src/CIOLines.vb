@@ -112,7 +112,7 @@ Public Class HexNumericUpdown
                 Me.ChangingText = True
                 ' Negative values are masked to 32 bits so they display as two's-complement
                 ' hex, e.g. -1 shows as FFFFFFFF rather than a 16-digit Int64 value.
-                Me.Text = String.Format("{0:X}", Convert.ToInt64(Me.[Value]) And CLng(&HFFFFFFFFL))
+                Me.Text = String.Format("{0:X}", Convert.ToInt64(Me.[Value]) And &HFFFFFFFFL)
             End If
 
         Else

@@ -10,13 +10,13 @@ ByVal value As Object) As Object
 
         ' Rewrap the base's generic parameter around the same Data so the grid gets the typed
         ' class. Other results pass through.
-        Dim cList As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf cList Is CExpandableParameter Then
-            cList = New CISNParameter(CType(cList, CExpandableParameter).Data)
+        If TypeOf result Is CExpandableParameter Then
+            result = New CISNParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return cList
+        Return result
 
     End Function
 

@@ -292,7 +292,7 @@ Public Class CLowPowerEditorForm
     Private Function GetSyncSchedulePeriod(ByVal Period As CSyncScheduleParameter.EInterval) As String
         ' The entries are passed to AddMinutes, so they are minutes. For example, 720 shows as
         ' 12:00.
-        Static secs() As Integer = {1, 2, 4, 5, 10, 15, 20, 30, 60, 120, 240, 360, 480, 720, MINSPERDAY}
+        Static intervalMinutes() As Integer = {1, 2, 4, 5, 10, 15, 20, 30, 60, 120, 240, 360, 480, 720, MINSPERDAY}
 
         ' Disabled and Hours24 are handled first. Hours24 needs its own case because HH:mm would
         ' show 1440 minutes as 00:00.
@@ -304,7 +304,7 @@ Public Class CLowPowerEditorForm
         End If
         ' The interval value minus one indexes the table, so the first non-disabled value maps to
         ' the first entry. A value outside 1 to 15 throws IndexOutOfRangeException.
-        Return String.Format("{0:HH:mm}", Date.MinValue.AddMinutes(secs(Period - 1)))
+        Return String.Format("{0:HH:mm}", Date.MinValue.AddMinutes(intervalMinutes(Period - 1)))
     End Function
 
     Private Sub ScheduleListView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScheduleEditButton.LostFocus, ScheduleListView.GotFocus, ScheduleListView.LostFocus
@@ -321,16 +321,16 @@ Public Class CLowPowerEditorForm
 
     Private Sub ScheduleEdit()
         Dim scheduleIndex As Integer
-        Dim isSyncSchedule As Integer
+        Dim firstScheduleIndex As Integer
         If ScheduleListView.SelectedIndices.Count = 1 Then
             scheduleIndex = ScheduleListView.SelectedIndices(0)
-            isSyncSchedule = 0
+            firstScheduleIndex = 0
             ' This must match the offset used in ScheduleListRefresh. Otherwise a row would open
             ' the wrong schedule.
             If mTemporaryParameters.IsUsed(CParameters.EParm.SyncSchedule) Then
-                isSyncSchedule = 2
+                firstScheduleIndex = 2
             End If
-            If scheduleIndex < isSyncSchedule Then
+            If scheduleIndex < firstScheduleIndex Then
                 Dim frmSyncSchedule As New CSyncScheduleEditorForm
                 frmSyncSchedule.Value = mTemporaryParameters.Parameter(CParameters.EParm.SyncSchedule)
                 ' Rows 0 and 1 both edit the single SyncSchedule parameter. The row only chooses
@@ -345,7 +345,7 @@ Public Class CLowPowerEditorForm
                 Dim frmSchedule As New CScheduleEditorForm
                 Dim index As Integer
                 ' This turns the list row back into the schedule number 0 to 7.
-                index = scheduleIndex - isSyncSchedule
+                index = scheduleIndex - firstScheduleIndex
                 frmSchedule.Number = index
                 frmSchedule.SCSEnabled = mTemporaryParameters.IsUsed(CParameters.EParm.SyncSchedule)
                 frmSchedule.Value = mTemporaryParameters.Parameter(CParameters.EParm.Schedule0Period + index)

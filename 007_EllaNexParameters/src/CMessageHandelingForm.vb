@@ -34,12 +34,12 @@ Public Class CMessageHandelingForm
         ' Each picker shows a count of seconds as a time after 1 Jan 1980 midnight. For example,
         ' 3725 shows 01:02:05. A value of a day or more moves into the date, which HH:mm:ss does
         ' not show.
-        DateTimePickerLifetime.Value = New Date(1980, 1, 1).AddSeconds(mOriginalParameters.Parameter(74))
-        DateTimePickerRetry.Value = New Date(1980, 1, 1).AddSeconds(mOriginalParameters.Parameter(25))
-        DateTimePickerTimout.Value = New Date(1980, 1, 1).AddSeconds(mOriginalParameters.Parameter(106))
+        DateTimePickerLifetime.Value = New Date(1980, 1, 1).AddSeconds(mOriginalParameters.Parameter(CParameters.EParm.TxMessageLifetime))
+        DateTimePickerRetry.Value = New Date(1980, 1, 1).AddSeconds(mOriginalParameters.Parameter(CParameters.EParm.TxMessageRetryInterval))
+        DateTimePickerTimout.Value = New Date(1980, 1, 1).AddSeconds(mOriginalParameters.Parameter(CParameters.EParm.PolledMessageTimeout))
 
         ' Seeds the editor with the current default control.
-        MessageControl.Value = mOriginalParameters.Parameter(23)
+        MessageControl.Value = mOriginalParameters.Parameter(CParameters.EParm.DefaultControl)
 
     End Sub
 
@@ -47,7 +47,7 @@ Public Class CMessageHandelingForm
     Private Sub OpenControl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles OpenControl.Click
 
         If MessageControl.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            mTemporaryParameters.Parameter(23) = MessageControl.Value
+            mTemporaryParameters.Parameter(CParameters.EParm.DefaultControl) = MessageControl.Value
 
         End If
 
@@ -125,39 +125,39 @@ Public Class CMessageHandelingForm
         '   which has been adjusted for the correct units.
         '
 
-        mTemporaryParameters.Parameter(25) = CULng(DateTimePickerRetry.Value.Subtract(New Date(1980, 1, 1)).TotalSeconds)
+        mTemporaryParameters.Parameter(CParameters.EParm.TxMessageRetryInterval) = CULng(DateTimePickerRetry.Value.Subtract(New Date(1980, 1, 1)).TotalSeconds)
         ' Subtracts the same 1980 base used in Load, so an unedited picker gives back the seconds
         ' it was loaded with.
-        mTemporaryParameters.Parameter(74) = CULng(DateTimePickerLifetime.Value.Subtract(New Date(1980, 1, 1)).TotalSeconds)
+        mTemporaryParameters.Parameter(CParameters.EParm.TxMessageLifetime) = CULng(DateTimePickerLifetime.Value.Subtract(New Date(1980, 1, 1)).TotalSeconds)
 
-        mTemporaryParameters.Parameter(106) = CULng(DateTimePickerTimout.Value.Subtract(New Date(1980, 1, 1)).TotalSeconds)
+        mTemporaryParameters.Parameter(CParameters.EParm.PolledMessageTimeout) = CULng(DateTimePickerTimout.Value.Subtract(New Date(1980, 1, 1)).TotalSeconds)
 
 
         '
         ' if any values were modified
 
 
-        If mTemporaryParameters.Parameter(25) <> mOriginalParameters.Parameter(25) Then
+        If mTemporaryParameters.Parameter(CParameters.EParm.TxMessageRetryInterval) <> mOriginalParameters.Parameter(CParameters.EParm.TxMessageRetryInterval) Then
 
-            mOriginalParameters.Parameter(25) = mTemporaryParameters.Parameter(25)
-
-        End If
-
-        If mTemporaryParameters.Parameter(74) <> mOriginalParameters.Parameter(74) Then
-
-            mOriginalParameters.Parameter(74) = mTemporaryParameters.Parameter(74)
+            mOriginalParameters.Parameter(CParameters.EParm.TxMessageRetryInterval) = mTemporaryParameters.Parameter(CParameters.EParm.TxMessageRetryInterval)
 
         End If
 
-        If mTemporaryParameters.Parameter(106) <> mOriginalParameters.Parameter(106) Then
+        If mTemporaryParameters.Parameter(CParameters.EParm.TxMessageLifetime) <> mOriginalParameters.Parameter(CParameters.EParm.TxMessageLifetime) Then
 
-            mOriginalParameters.Parameter(106) = mTemporaryParameters.Parameter(106)
+            mOriginalParameters.Parameter(CParameters.EParm.TxMessageLifetime) = mTemporaryParameters.Parameter(CParameters.EParm.TxMessageLifetime)
 
         End If
 
-        If mTemporaryParameters.Parameter(23) <> mOriginalParameters.Parameter(23) Then
+        If mTemporaryParameters.Parameter(CParameters.EParm.PolledMessageTimeout) <> mOriginalParameters.Parameter(CParameters.EParm.PolledMessageTimeout) Then
 
-            mOriginalParameters.Parameter(23) = mTemporaryParameters.Parameter(23)
+            mOriginalParameters.Parameter(CParameters.EParm.PolledMessageTimeout) = mTemporaryParameters.Parameter(CParameters.EParm.PolledMessageTimeout)
+
+        End If
+
+        If mTemporaryParameters.Parameter(CParameters.EParm.DefaultControl) <> mOriginalParameters.Parameter(CParameters.EParm.DefaultControl) Then
+
+            mOriginalParameters.Parameter(CParameters.EParm.DefaultControl) = mTemporaryParameters.Parameter(CParameters.EParm.DefaultControl)
 
         End If
 

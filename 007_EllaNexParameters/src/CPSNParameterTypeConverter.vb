@@ -11,13 +11,13 @@ Public Class CPSNParameterTypeConverter : Inherits CExpandableParameterTypeConve
 
         ' Rewrap a generic result around the same Data as CPSNParameter so its fields show.
         ' Anything else is returned as is.
-        Dim cList As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf cList Is CExpandableParameter Then
-            cList = New CPSNParameter(CType(cList, CExpandableParameter).Data)
+        If TypeOf result Is CExpandableParameter Then
+            result = New CPSNParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return cList
+        Return result
 
     End Function
 

@@ -10,13 +10,13 @@ ByVal value As Object) As Object
 
         ' Rebuild a generic result as CSatelliteParameter over the same Data so Satellite and
         ' AutoSwitch appear. Other results are returned unchanged.
-        Dim cList As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf cList Is CExpandableParameter Then
-            cList = New CSatelliteParameter(CType(cList, CExpandableParameter).Data)
+        If TypeOf result Is CExpandableParameter Then
+            result = New CSatelliteParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return cList
+        Return result
 
     End Function
 

@@ -11,10 +11,10 @@ Public Class CScheduleOffsetEditorForm
                 + OffsetDaysNumericUpDown.Value * SECSPERDAY)
         End Get
         Set(ByVal Value As Integer)
-            OffsetDaysNumericUpDown.Value = CInt(Value \ SECSPERDAY)
+            OffsetDaysNumericUpDown.Value = Value \ SECSPERDAY
             ' Keep this reference date identical to the getter's, or whole days leak into the
             ' seconds.
-            OffsetDateTimePicker.Value = #1/1/1980#.AddSeconds(CInt(Value Mod SECSPERDAY))
+            OffsetDateTimePicker.Value = #1/1/1980#.AddSeconds(Value Mod SECSPERDAY)
         End Set
     End Property
 

@@ -34,7 +34,7 @@ Public Class CTimerEditorForm
                 With timer
                     ' Days times 86400 plus the picker's offset from 1 Jan 1980; for example, 2
                     ' days and 01:30:00 give 172800 + 5400 = 178200.
-                    .Time = CInt(IntervalDaysNumericUpDown.Value * 24 * 60 * 60) + CInt(IntervalDateTimePicker.Value.Subtract(New Date(1980, 1, 1)).TotalSeconds)
+                    .Time = CInt(IntervalDaysNumericUpDown.Value * SECSPERDAY) + CInt(IntervalDateTimePicker.Value.Subtract(New Date(1980, 1, 1)).TotalSeconds)
                 End With
             ElseIf TypeTimeOfDayRadioButton.Checked = True Then
                 timer.TimeType = CTimerParameter.eTimerType.TimeOfDay

@@ -76,8 +76,8 @@ Public Class CTransformerEditorForm
             Dim v As New Bits.CBits(Convert.ToUInt64(0))
             ' For None, module and port stay 0.
             If FunctionComboBox.SelectedIndex <> 0 Then
-                v(bvModule) = CType(SourceModuleComboBox.SelectedIndex, Integer)
-                v(bvPort) = CType(SourcePortComboBox.SelectedIndex, Integer)
+                v(bvModule) = SourceModuleComboBox.SelectedIndex
+                v(bvPort) = SourcePortComboBox.SelectedIndex
             End If
             Select Case FunctionComboBox.SelectedIndex
                 Case 0 ' None

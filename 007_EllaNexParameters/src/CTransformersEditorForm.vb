@@ -40,11 +40,11 @@ Public Class CTransformersEditorForm
             ' gives 272 + 4 = 276.
             If (Transformer < 16) Then
 
-                TransformerID = 208 + Transformer
+                TransformerID = CParameters.EParm.DataTransformer00 + Transformer
 
             Else
 
-                TransformerID = 272 + (Transformer - 16)
+                TransformerID = CParameters.EParm.DataTransformer16 + (Transformer - 16)
 
             End If
 
@@ -129,11 +129,11 @@ Public Class CTransformersEditorForm
 
             If (Transformer < 16) Then
 
-                TransformerID = 208 + Transformer
+                TransformerID = CParameters.EParm.DataTransformer00 + Transformer
 
             Else
 
-                TransformerID = 272 + (Transformer - 16)
+                TransformerID = CParameters.EParm.DataTransformer16 + (Transformer - 16)
 
             End If
 
@@ -195,11 +195,11 @@ Public Class CTransformersEditorForm
 
             If (Transformer < 16) Then
 
-                TransformerID = 208 + Transformer
+                TransformerID = CParameters.EParm.DataTransformer00 + Transformer
 
             Else
 
-                TransformerID = 272 + (Transformer - 16)
+                TransformerID = CParameters.EParm.DataTransformer16 + (Transformer - 16)
 
             End If
 

@@ -68,8 +68,8 @@ Imports EllaNex.Configuration
     Set(ByVal value As eComparison)
       ' Both parts are always written, so changing from a bitmap comparison to a plain one
       ' clears the bitmap flag.
-      Me(bvBitMapCondition) = (CInt(value) >> 2) And CInt(&H1)
-      Me(bvComparison) = CInt(value) And CInt(&H3)
+      Me(bvBitMapCondition) = (CInt(value) >> 2) And &H1
+      Me(bvComparison) = CInt(value) And &H3
     End Set
   End Property
 
