@@ -25,8 +25,8 @@ Public Class CCurfewGetHolidayForm
             Dim i As Integer
             Dim result As Integer = 0
             For i = 0 To 5
-                Dim mox As Integer = (base * 3 + i) Mod 12
-                If MonthCheckedListBox.GetItemChecked(mox) Then
+                Dim MonthIndex As Integer = (base * 3 + i) Mod 12
+                If MonthCheckedListBox.GetItemChecked(MonthIndex) Then
                     result = result Or (1 << i)
                 End If
             Next
@@ -40,22 +40,22 @@ Public Class CCurfewGetHolidayForm
     ''' span more than six.
     ''' </summary>
     Private Function GetBaseMonth() As Integer
-        Dim s As Integer
-        Dim g(3) As Boolean
-        For g1 As Integer = 0 To 3
-            For s = 0 To 2
-                If MonthCheckedListBox.GetItemChecked(g1 * 3 + s) Then
-                    g(g1) = True
+        Dim MonthInQuarter As Integer
+        Dim QuarterChecked(3) As Boolean
+        For Quarter As Integer = 0 To 3
+            For MonthInQuarter = 0 To 2
+                If MonthCheckedListBox.GetItemChecked(Quarter * 3 + MonthInQuarter) Then
+                    QuarterChecked(Quarter) = True
                 End If
             Next
         Next
-        If g(0) AndAlso (Not g(2)) AndAlso (Not g(3)) Then
+        If QuarterChecked(0) AndAlso (Not QuarterChecked(2)) AndAlso (Not QuarterChecked(3)) Then
             Return 0
-        ElseIf g(1) AndAlso (Not g(0)) AndAlso (Not g(3)) Then
+        ElseIf QuarterChecked(1) AndAlso (Not QuarterChecked(0)) AndAlso (Not QuarterChecked(3)) Then
             Return 1
-        ElseIf g(2) AndAlso (Not g(0)) AndAlso (Not g(1)) Then
+        ElseIf QuarterChecked(2) AndAlso (Not QuarterChecked(0)) AndAlso (Not QuarterChecked(1)) Then
             Return 2
-        ElseIf g(3) AndAlso (Not g(1)) AndAlso (Not g(2)) Then
+        ElseIf QuarterChecked(3) AndAlso (Not QuarterChecked(1)) AndAlso (Not QuarterChecked(2)) Then
             Return 3
         Else
             Return -1
@@ -64,11 +64,11 @@ Public Class CCurfewGetHolidayForm
 
     Private Sub MonthCheckedListBox_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles MonthCheckedListBox.ItemCheck
         If e.NewValue = CheckState.Checked Then
-            Dim codes(3) As Boolean
-            Dim checked As Integer
-            For checked = 0 To 11
-                If Me.MonthCheckedListBox.GetItemChecked(checked) Then
-                    codes(checked \ 3) = True
+            Dim QuarterChecked(3) As Boolean
+            Dim MonthIndex As Integer
+            For MonthIndex = 0 To 11
+                If Me.MonthCheckedListBox.GetItemChecked(MonthIndex) Then
+                    QuarterChecked(MonthIndex \ 3) = True
                 End If
             Next
             ' ItemCheck fires before the new state is applied, so this count leaves out the month
@@ -80,28 +80,28 @@ Public Class CCurfewGetHolidayForm
                 ' Rejects a month whose quarter is opposite an already ticked quarter.
                 Select Case (e.Index \ 3)
                     Case 0
-                        If codes(2) Then
+                        If QuarterChecked(2) Then
                             MessageBox.Show("January, February, or March cannot be selected" & vbCr & _
                                             "if July, August, or September are selected.", Me.Text, _
                                             MessageBoxButtons.OK, MessageBoxIcon.Information)
                             e.NewValue = CheckState.Unchecked
                         End If
                     Case 1
-                        If codes(3) Then
+                        If QuarterChecked(3) Then
                             MessageBox.Show("April, May or June cannot be selected" & vbCr & _
                                             "if October, November, or December are selected.", Me.Text, _
                                             MessageBoxButtons.OK, MessageBoxIcon.Information)
                             e.NewValue = CheckState.Unchecked
                         End If
                     Case 2
-                        If codes(0) Then
+                        If QuarterChecked(0) Then
                             MessageBox.Show("July, August, or September cannot be selected" & vbCr & _
                                             "if January, February, or March are selected.", Me.Text, _
                                             MessageBoxButtons.OK, MessageBoxIcon.Information)
                             e.NewValue = CheckState.Unchecked
                         End If
                     Case 3
-                        If codes(1) Then
+                        If QuarterChecked(1) Then
                             MessageBox.Show("October, November, or December cannot be selected" & vbCr & _
                                             "if April, May or June are selected.", Me.Text, _
                                             MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -112,12 +112,12 @@ Public Class CCurfewGetHolidayForm
         End If
         ' The pending change is not yet in CheckedIndices, so it is added here by hand. Without
         ' this, unticking the last month would leave OK enabled.
-        Dim state As Integer = Me.MonthCheckedListBox.CheckedIndices.Count
+        Dim CheckedCount As Integer = Me.MonthCheckedListBox.CheckedIndices.Count
         If e.CurrentValue = CheckState.Unchecked AndAlso e.NewValue = CheckState.Checked Then
-            state += 1
+            CheckedCount += 1
         ElseIf e.CurrentValue = CheckState.Checked AndAlso e.NewValue = CheckState.Unchecked Then
-            state -= 1
+            CheckedCount -= 1
         End If
-        Me.OK_Button.Enabled = (state > 0)
+        Me.OK_Button.Enabled = (CheckedCount > 0)
     End Sub
 End Class

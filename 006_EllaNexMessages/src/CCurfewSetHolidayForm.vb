@@ -212,15 +212,15 @@ Public Class CCurfewSetHolidayForm
 
     '// Month checked or unchecked.
     Private Sub MonthCheckedListBox_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles MonthCheckedListBox.ItemCheck
-        Dim Index As Integer
-        Dim lYear() As Boolean
+        Dim CheckedCount As Integer
+        Dim lQuarterChecked() As Boolean
 
         '// If a new month is being checked..
         If e.NewValue = CheckState.Checked Then
-            '// Determine if a year has been selected.
-            ReDim lYear(3)
+            '// Determine which quarters have a month selected.
+            ReDim lQuarterChecked(3)
             For L = 0 To 11
-                If Me.MonthCheckedListBox.GetItemChecked(L) Then lYear(L \ 3) = True
+                If Me.MonthCheckedListBox.GetItemChecked(L) Then lQuarterChecked(L \ 3) = True
             Next L
 
             '// Right now, a maximum of 6 months may be enabled.  This logic determines the maximum number of months.
@@ -235,28 +235,28 @@ Public Class CCurfewSetHolidayForm
                 Select Case e.Index \ 3
                     Case 0
                         '// If January, February or March are checked, don't allow July, August or September to be checked.
-                        If lYear(2) Then
+                        If lQuarterChecked(2) Then
                             MessageBox.Show("January, February, or March cannot be selected" & vbCr & "if July, August, or September are selected.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             e.NewValue = CheckState.Unchecked
                         End If
 
                     Case 1
                         '// If April, May or June are checked, don't allow October, November or December to be checked.
-                        If lYear(3) Then
+                        If lQuarterChecked(3) Then
                             MessageBox.Show("April, May or June cannot be selected" & vbCr & "if October, November, or December are selected.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             e.NewValue = CheckState.Unchecked
                         End If
 
                     Case 2
                         '// If July, August or September are checked, don't allow January, February or March to be checked.
-                        If lYear(0) Then
+                        If lQuarterChecked(0) Then
                             MessageBox.Show("July, August, or September cannot be selected" & vbCr & "if January, February, or March are selected.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             e.NewValue = CheckState.Unchecked
                         End If
 
                     Case 3
                         '// If October, November or December are checked, don't allow April, May or June to be checked.
-                        If lYear(1) Then
+                        If lQuarterChecked(1) Then
                             MessageBox.Show("October, November, or December cannot be selected" & vbCr & "if April, May or June are selected.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                             e.NewValue = CheckState.Unchecked
                         End If
@@ -277,13 +277,13 @@ Public Class CCurfewSetHolidayForm
         End If
 
         '// This logic disables the OK button if a month has not been selected.  This forces at least one month to be selected.
-        Index = Me.MonthCheckedListBox.CheckedIndices.Count
+        CheckedCount = Me.MonthCheckedListBox.CheckedIndices.Count
         If e.CurrentValue = CheckState.Unchecked AndAlso e.NewValue = CheckState.Checked Then
-            Index += 1
+            CheckedCount += 1
         ElseIf e.CurrentValue = CheckState.Checked AndAlso e.NewValue = CheckState.Unchecked Then
-            Index -= 1
+            CheckedCount -= 1
         End If
-        Me.OK_Button.Enabled = (Index > 0)
+        Me.OK_Button.Enabled = (CheckedCount > 0)
 
     End Sub
 

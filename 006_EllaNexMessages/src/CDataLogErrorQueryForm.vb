@@ -1,6 +1,6 @@
 Public Class CDataLogErrorQueryForm
 
-    Private Sub DataLogPollQueryForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CDataLogErrorQueryForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' An empty mask checks "(All)", whose ItemCheck handler then checks every type.
         If Mask = 0 Then LogTypeCheckedListBox.SetItemChecked(0, True)
         StartDatePicker.Value = Date.UtcNow

@@ -1,6 +1,6 @@
 Public Class CDataLogQueryForm
 
-    Private Sub DataLogQueryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CDataLogQueryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Nothing is checked on first load. That empty state becomes "(All)", which checks every
         ' item through ItemCheck.
@@ -29,13 +29,13 @@ Public Class CDataLogQueryForm
 
     Public ReadOnly Property Attributes() As Integer
         Get
-            Dim IntegerA As Integer = 0
-            If SequenceRadioButton.Checked Then IntegerA = IntegerA Or 128
-            If ReverseOrderCheckBox.Checked Then IntegerA = IntegerA Or 64
-            If ExcludeUploadedCheckBox.Checked Then IntegerA = IntegerA Or 16
+            Dim Result As Integer = 0
+            If SequenceRadioButton.Checked Then Result = Result Or 128
+            If ReverseOrderCheckBox.Checked Then Result = Result Or 64
+            If ExcludeUploadedCheckBox.Checked Then Result = Result Or 16
             ' Bit 4 is always set. Sequence start plus reverse order gives 128 Or 64 Or 4 = 196.
-            IntegerA = IntegerA Or 4
-            Attributes = IntegerA
+            Result = Result Or 4
+            Attributes = Result
         End Get
     End Property
 
@@ -56,15 +56,15 @@ Public Class CDataLogQueryForm
             Static logbit As Integer() = {1, 2, 7, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20}
 
             Dim i As Integer
-            Dim IntegerA As Integer = 0
+            Dim Mask As Integer = 0
             For i = 1 To LogTypeCheckedListBox.Items.Count - 1
 
                 If LogTypeCheckedListBox.GetItemChecked(i) Then
-                    IntegerA = IntegerA Or (1 << logbit(i - 1))
+                    Mask = Mask Or (1 << logbit(i - 1))
                 End If
             Next
 
-            QueryMask = IntegerA
+            QueryMask = Mask
         End Get
     End Property
 
@@ -103,28 +103,28 @@ Public Class CDataLogQueryForm
     Private Function GetMask(ByVal MyCheckedListBox As CheckedListBox) As Long
 
         Dim i As Integer
-        Dim LongA As Long = 0
+        Dim Mask As Long = 0
         For i = 1 To MyCheckedListBox.Items.Count - 1
             If MyCheckedListBox.GetItemChecked(i) Then
                 ' Item i sets bit i-1, so "Poll 3" (item 4) gives 8. CLng lets shifts above 31
                 ' reach bits 32 to 63.
-                LongA = LongA Or (CLng(&H1) << (i - 1))
+                Mask = Mask Or (CLng(&H1) << (i - 1))
             End If
         Next
-        GetMask = LongA
+        GetMask = Mask
 
     End Function
 
     ' Calculate the start time in seconds
     Private ReadOnly Property StartTime() As UInteger
         Get
-            Dim DateA As Date = StartDatePicker.Value.Date.Add(StartTimePicker.Value.TimeOfDay)
+            Dim Start As Date = StartDatePicker.Value.Date.Add(StartTimePicker.Value.TimeOfDay)
             ' Index 12 is GMT+00:00, so this moves local time to GMT. For example, index 14
             ' (GMT+02:00) adds -2 hours, and 14:00 becomes 12:00.
-            DateA = DateA.AddHours(12 - AdjustTimeComboBox.SelectedIndex)
+            Start = Start.AddHours(12 - AdjustTimeComboBox.SelectedIndex)
             ' Gives seconds since 1980-01-01 00:00; one day after that gives 86400. A result
             ' before that instant is negative, and CUInt then throws OverflowException.
-            Return CUInt(DateA.Subtract(New DateTime(1980, 1, 1)).TotalSeconds)
+            Return CUInt(Start.Subtract(New DateTime(1980, 1, 1)).TotalSeconds)
         End Get
     End Property
 

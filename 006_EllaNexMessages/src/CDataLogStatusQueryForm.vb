@@ -1,6 +1,6 @@
 Public Class CDataLogStatusQueryForm
 
-    Private Sub DataLogPollQueryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CDataLogStatusQueryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' No item is checked on a new form, so all types are selected by default.
         If Me.Mask = 0 Then

@@ -40,7 +40,7 @@ Public Class CDecodePoll
 
     Public Function Fields(ByVal DapMessage As CDapMessage) As Collection
         With DapMessage
-            Fields = Fields(CInt(.MessageDescriptor), .UserData, CInt(.DestinationAddress), CInt(.ControlWord), .ReplyRequested)
+            Fields = Fields(.MessageDescriptor, .UserData, .DestinationAddress, .ControlWord, .ReplyRequested)
         End With
     End Function
 
@@ -159,10 +159,10 @@ Public Class CDecodePoll
                             dsf.Value = CULng(db)
                         End If
                     Case EFieldType.FloatingPoint
-                        Dim X As String = String.Format("F{0}", field.Scale)
+                        Dim FixedFormat As String = String.Format("F{0}", field.Scale)
                         ' Rounds to Scale places through text, with the invariant culture so the
                         ' decimal point parses on any locale. Scale 2 turns 3.14159 into 3.14.
-                        dsf.Value = Decimal.Parse(db.ToString(X, System.Globalization.CultureInfo.InvariantCulture), System.Globalization.CultureInfo.InvariantCulture)
+                        dsf.Value = Decimal.Parse(db.ToString(FixedFormat, System.Globalization.CultureInfo.InvariantCulture), System.Globalization.CultureInfo.InvariantCulture)
                     Case EFieldType.Void
                         dsf.Value = db
                     Case Else

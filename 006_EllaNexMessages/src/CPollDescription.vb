@@ -21,21 +21,21 @@ Public Class CPollDescription
     Public Shared ReadOnly Property PollDescriptions() As CPollDescription()
         Get
             ' These are the standard poll numbers. Extended numbers 32 to 63 follow them.
-            Static x() As Int32 = {0, 1, 3, 7, 8, 9, 10, 11, 12, 13, 14, 16, 17, 18, 19, 20, 21}
-            Static y() As CPollDescription
+            Static StandardNumbers() As Int32 = {0, 1, 3, 7, 8, 9, 10, 11, 12, 13, 14, 16, 17, 18, 19, 20, 21}
+            Static Descriptions() As CPollDescription
             ' Built once on first use, so every caller gets the same array.
-            If y Is Nothing Then
-                ' An upper bound of x.Length + 31 leaves room for the listed numbers plus 32
-                ' extended ones.
-                ReDim y(x.Length + 31)
-                For i As Int32 = 0 To x.Length - 1
-                    y(i) = New CPollDescription(x(i))
+            If Descriptions Is Nothing Then
+                ' An upper bound of StandardNumbers.Length + 31 leaves room for the listed numbers
+                ' plus 32 extended ones.
+                ReDim Descriptions(StandardNumbers.Length + 31)
+                For i As Int32 = 0 To StandardNumbers.Length - 1
+                    Descriptions(i) = New CPollDescription(StandardNumbers(i))
                 Next
                 For i As Int32 = 0 To 31
-                    y(x.Length + i) = New CPollDescription(32 + i)
+                    Descriptions(StandardNumbers.Length + i) = New CPollDescription(32 + i)
                 Next
             End If
-            Return y
+            Return Descriptions
         End Get
     End Property
 

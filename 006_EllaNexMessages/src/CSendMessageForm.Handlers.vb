@@ -28,7 +28,7 @@ Partial Public Class CSendMessageForm
             If Value.Transport <> ETransport.NA Then Me.TransportComboBox.SelectedIndex = CInt(Value.Transport)
             Me.RepeatCheckBox.Checked = (Value.RepeatCount <> 0)
             If Value.RepeatCount <> 0 Then
-                Me.RepeatNumericUpDown.Value = CInt(Value.RepeatCount)
+                Me.RepeatNumericUpDown.Value = Value.RepeatCount
                 Me.IntervalNumericUpDown.Value = Value.RepeatInterval
             End If
             ' Date.MinValue means no deferral.
@@ -630,13 +630,13 @@ Partial Public Class CSendMessageForm
         ' A point past the end (Mono's select-all on Focus counts CR LF twice) is the end.
         Dim SelectionStart As Integer = Math.Min(Text.Length, Me.TerminalCommandTextBox.SelectionStart + Me.TerminalCommandTextBox.SelectionLength)
         Dim NewLine As Integer = Text.IndexOf(vbCrLf, SelectionStart)
-        Dim StartOfRB As Integer = -1
+        Dim LineBreakBefore As Integer = -1
         ' LastIndexOf searches the three characters ending at the cursor for a CRLF, which is true
         ' when the cursor sits at the start of a line. For example, in "A" CRLF "B" with the
         ' cursor at 3, the CRLF at 1 is found and the command is inserted before "B". With the
         ' cursor in the first three characters, the command goes after the current line instead.
-        If SelectionStart >= 3 Then StartOfRB = Text.LastIndexOf(vbCrLf, SelectionStart, 3)
-        If StartOfRB < 0 Then
+        If SelectionStart >= 3 Then LineBreakBefore = Text.LastIndexOf(vbCrLf, SelectionStart, 3)
+        If LineBreakBefore < 0 Then
             ' Not in a terminal dialog, insert at start of next line or end to text
             If NewLine < 0 Then
                 ' No complete lines after cursor

@@ -1,6 +1,6 @@
 Public Class CDataLogInfoQueryForm
 
-    Private Sub DataLogPollQueryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CDataLogInfoQueryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Nothing is checked yet at load, so each list starts with "(All)" checked, which checks
         ' every item through ItemCheck.
         If Mask = 0 Then LogTypeCheckedListBox.SetItemChecked(0, True)

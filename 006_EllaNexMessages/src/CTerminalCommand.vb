@@ -833,9 +833,9 @@ Public Class CTerminalCommand
                     ' were collapsed above. Without a value the line fails as too few parameters.
                     If Word.Length >= 3 Then
                         Dim s As String = String.Join(" ", Word, 2, Word.Length - 2)
-                        Dim pooByte() As Byte = StringToBytes(s)
-                        ReDim Preserve B(3 + pooByte.Length + 1 - 1)
-                        Array.Copy(pooByte, 0, B, 4, pooByte.Length)
+                        Dim ValueBytes() As Byte = StringToBytes(s)
+                        ReDim Preserve B(3 + ValueBytes.Length + 1 - 1)
+                        Array.Copy(ValueBytes, 0, B, 4, ValueBytes.Length)
                     Else
                         Throw New IndexOutOfRangeException
                     End If
@@ -848,10 +848,10 @@ Public Class CTerminalCommand
                     B(3) = 0
                     B(3) = Byte.Parse(Word(1), Globalization.NumberStyles.AllowHexSpecifier)
                     ' Only the first word after the index is sent; any further words are ignored.
-                    Dim pooByte() As Byte = StringToBytes(Word(2))
-                    ReDim Preserve B(3 + pooByte.Length + 1 - 1)
+                    Dim KeyBytes() As Byte = StringToBytes(Word(2))
+                    ReDim Preserve B(3 + KeyBytes.Length + 1 - 1)
 
-                    Array.Copy(pooByte, 0, B, 4, pooByte.Length)
+                    Array.Copy(KeyBytes, 0, B, 4, KeyBytes.Length)
 
                     Return B
                 Case "setholiday"

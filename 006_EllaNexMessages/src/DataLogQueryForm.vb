@@ -1,6 +1,6 @@
 Public Class DataLogQueryForm
 
-    Private Sub FDataLogFilter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DataLogQueryForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' With no type checked, start with (All), which checks every type through ItemCheck.
         If Me.QueryMask = 0 Then
@@ -69,16 +69,16 @@ Public Class DataLogQueryForm
 
     Private ReadOnly Property StartTime() As UInt32
         Get
-            Dim dummy As DateTime = StartDatePicker.Value.Date
-            dummy = dummy.Add(StartTimePicker.Value.TimeOfDay)
+            Dim Start As DateTime = StartDatePicker.Value.Date
+            Start = Start.Add(StartTimePicker.Value.TimeOfDay)
             ' Index 12 is GMT+00:00, so index i is an offset of i-12 hours, and adding 12-i turns
             ' the entered local time into UTC. Example: GMT+03:00 (index 15) subtracts 3 hours.
-            dummy = dummy.AddHours(12 - AdjustTimeComboBox.SelectedIndex)
-            Dim delta As New DateTime(1980, 1, 1)
+            Start = Start.AddHours(12 - AdjustTimeComboBox.SelectedIndex)
+            Dim Epoch As New DateTime(1980, 1, 1)
 
             ' Seconds since 1980-01-01 00:00, rounded. A result before that instant, such as
             ' 1980-01-01 00:00 in GMT+01:00, makes Convert.ToUInt32 throw OverflowException.
-            Return Convert.ToUInt32(dummy.Subtract(delta).TotalSeconds)
+            Return Convert.ToUInt32(Start.Subtract(Epoch).TotalSeconds)
         End Get
     End Property
 
