@@ -1094,7 +1094,7 @@ Public Class TerminalInstallerForm
         ' File names are listed without the root directory, so the root is removed before
         ' comparing.
         If Filename.StartsWith(Root) Then
-            Filename = Filename.Remove(0, Root.Length)
+            Filename = Filename.Remove(0, Root.Length).TrimStart("\"c, "/"c)
         End If
 
         ' find the file in the UI
@@ -1463,7 +1463,7 @@ Public Class TerminalInstallerForm
         ' Hex fields use at least two digits, so version 26 is written as "0x1A" and model code
         ' 300 as "0x12C". Free-text fields have their commas removed so they stay in one column.
         Dim MyText As New StringBuilder(String.Format("{0:yyyy-MM-dd HH:mm:ss},{1},{2},{3},{4},{5},{6},0x{7:X2},0x{8:X2},{9},{10},{11}", _
-        Now, SystemInformation.ComputerName, MyString, RemoveCommas(mConfigVersion), RemoveCommas(mProduct), RemoveCommas(mVariant), mISN, mHardwareVersion, mModelCode, mInstallWarn, mTestName, mTestFail))
+        Now, SystemInformation.ComputerName, MyString, RemoveCommas(mConfigVersion), RemoveCommas(mProduct), RemoveCommas(mVariant), mISN, mHardwareVersion, mModelCode, mInstallWarn, RemoveCommas(mTestName), mTestFail))
         For i As Integer = 0 To MAXINSTALLFILE
             Dim MyFile As CInstallFile
             MyFile = mInstallFile(i)
@@ -1479,7 +1479,7 @@ Public Class TerminalInstallerForm
                     Dim Root As String
                     Root = GetRootDirectory()
                     If MyFile.Filename.StartsWith(Root) Then
-                        MyText.Append(MyFile.Filename.Remove(0, Root.Length))
+                        MyText.Append(MyFile.Filename.Remove(0, Root.Length).TrimStart("\"c, "/"c))
                     Else
                         MyText.Append(MyFile.Filename)
                     End If
