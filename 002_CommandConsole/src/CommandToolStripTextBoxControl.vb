@@ -204,7 +204,8 @@ Public Class CommandToolStripTextBoxControl
         If InsertPoint > stTemp.Length Then InsertPoint = stTemp.Length
 
         I0 = stTemp.IndexOf("<"c, InsertPoint)
-        I1 = stTemp.IndexOf(">"c, InsertPoint)
+        If I0 = -1 Then Return False
+        I1 = stTemp.IndexOf(">"c, I0)
         ' For example, in "a <x>" from 0, this selects start 2, length 3.
         If I0 <> -1 AndAlso I1 <> -1 AndAlso I0 < I1 Then
             Me.SelectionStart = I0

@@ -390,6 +390,11 @@ Public Class CommandConsoleFormTests
         Assert.Equal("<parameter>", Box.SelectedText)
         Assert.True(Press(Keys.Tab))
         Assert.Equal("<value>", Box.SelectedText)
+        ' From inside a parameter, Tab also moves to the next one.
+        Box.SelectionStart = 8
+        Box.SelectionLength = 0
+        Assert.True(Press(Keys.Tab))
+        Assert.Equal("<value>", Box.SelectedText)
 
         ' A typed command root and Space bring its template.
         Box.Text = "getstat"
