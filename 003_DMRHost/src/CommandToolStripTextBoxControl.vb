@@ -290,6 +290,7 @@ Public Class CommandToolStripTextBoxControl
         ' Ensure insert point is valid.
 
         If (InsertPoint < 0) Then InsertPoint = 0
+        If (InsertPoint > commandText.Length) Then InsertPoint = commandText.Length
 
         ' Find next parameter.
 
