@@ -116,7 +116,7 @@ Partial Class ConnectForm
         'TcpPortNumericUpDown
         '
         Me.TcpPortNumericUpDown.Location = New System.Drawing.Point(97, 173)
-        Me.TcpPortNumericUpDown.Maximum = New Decimal(New Integer() {99999, 0, 0, 0})
+        Me.TcpPortNumericUpDown.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
         Me.TcpPortNumericUpDown.Name = "TcpPortNumericUpDown"
         Me.TcpPortNumericUpDown.Size = New System.Drawing.Size(56, 20)
         Me.TcpPortNumericUpDown.TabIndex = 8
