@@ -39,8 +39,8 @@ Public Class ConnectForm
         key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\EllaNex\DMRHost")
 
         port = key.GetValue("Port", "COM1").ToString
-        ' FindString takes the first item starting with the stored text, ignoring case.
-        index = PortComboBox.FindString(port)
+        ' FindStringExact takes the first item equal to the stored text, ignoring case.
+        index = PortComboBox.FindStringExact(port)
         If index = -1 Then
             PortComboBox.SelectedIndex = 0
         Else
