@@ -128,9 +128,9 @@ Partial Public Class DMRHost
         If WindowState = FormWindowState.Normal Then
             Key.SetValue("Width", Me.Size.Width)
             Key.SetValue("Height", Me.Size.Height)
-            If mLogFilename IsNot Nothing Then
-                Key.SetValue("LogFile", mLogFilename)
-            End If
+        End If
+        If mLogFilename IsNot Nothing Then
+            Key.SetValue("LogFile", mLogFilename)
         End If
 
         Key.Close()
@@ -144,6 +144,7 @@ Partial Public Class DMRHost
             Dim installPath As String
 
             installPath = CStr(installRegKey.GetValue("Install Directory", String.Empty))
+            installRegKey.Close()
             If installPath.Length > 0 Then
                 ' This is plain concatenation, so the path separator has to come from HELPDOCPATH
                 ' or the stored directory.
@@ -235,6 +236,7 @@ Partial Public Class DMRHost
 
         Dim Key As RegistryKey = Registry.CurrentUser.CreateSubKey(REGKEY)
         Dim timestamp As Integer = CInt(Key.GetValue("Timestamp", 4))
+        Key.Close()
         Args += String.Format(" -t{0}", timestamp)
 
         Return Args
@@ -596,6 +598,8 @@ Partial Public Class DMRHost
         End If
     End Sub
 
+    Private ReadOnly mOutMailSlotLock As New Object
+
     Private Sub ReadThread()
         Dim Output As String
 
@@ -605,14 +609,16 @@ Partial Public Class DMRHost
             Output = mStreamReader.ReadLine()
             If Output Is Nothing Then Exit Do
 
-            If mOutMailSlot IsNot Nothing Then
-                ' A failed forward drops the outgoing slot. CheckMailSlot opens a new one on the
-                ' next incoming message.
-                If Not mOutMailSlot.SendMessage(Output) Then
-                    mOutMailSlot.Close()
-                    mOutMailSlot = Nothing
+            SyncLock mOutMailSlotLock
+                If mOutMailSlot IsNot Nothing Then
+                    ' A failed forward drops the outgoing slot. CheckMailSlot opens a new one on the
+                    ' next incoming message.
+                    If Not mOutMailSlot.SendMessage(Output) Then
+                        mOutMailSlot.Close()
+                        mOutMailSlot = Nothing
+                    End If
                 End If
-            End If
+            End SyncLock
 
             LogOutputThreadSafe(Output)
         Loop
@@ -695,9 +701,12 @@ Partial Public Class DMRHost
         mInMailSlot.Close()
 
         ' Close outgoing mail slot
-        If mOutMailSlot IsNot Nothing Then
-            mOutMailSlot.Close()
-        End If
+        SyncLock mOutMailSlotLock
+            If mOutMailSlot IsNot Nothing Then
+                mOutMailSlot.Close()
+                mOutMailSlot = Nothing
+            End If
+        End SyncLock
     End Sub
 
     Private Sub CheckMailSlot()
@@ -708,18 +717,20 @@ Partial Public Class DMRHost
         ' Read command from incoming mail slot
         Message = mInMailSlot.GetMessage()
         If Message IsNot Nothing Then
-            If mOutMailSlot Is Nothing Then
-                ' Open outgoing mail slot
-                Dim OutMailSlot As New CMailSlot(MAILSLOTOUTNAME)
-                OutMailSlot.Open()
+            SyncLock mOutMailSlotLock
+                If mOutMailSlot Is Nothing Then
+                    ' Open outgoing mail slot
+                    Dim OutMailSlot As New CMailSlot(MAILSLOTOUTNAME)
+                    OutMailSlot.Open()
 
-                ' Request flush
-                If OutMailSlot.SendMessage(vbCr) Then
-                    mOutMailSlot = OutMailSlot
-                Else
-                    OutMailSlot.Close()
+                    ' Request flush
+                    If OutMailSlot.SendMessage(vbCr) Then
+                        mOutMailSlot = OutMailSlot
+                    Else
+                        OutMailSlot.Close()
+                    End If
                 End If
-            End If
+            End SyncLock
 
             ' Execute command and bring app to the front
             ExecuteCommand(Message)
