@@ -29,7 +29,7 @@ Public Class CDataLogFilterForm
 
     Public ReadOnly Property TimeOffset() As TimeSpan
         Get
-            If AdjustTimeCheckBox.Checked Then
+            If AdjustTimeCheckBox.Checked AndAlso AdjustTimeComboBox.SelectedIndex <> -1 Then
                 ' Index 0 gives -12 hours, index 12 gives 0, and index 24 gives +12.
                 Dim Offset As Integer = AdjustTimeComboBox.SelectedIndex - 12
                 Return New TimeSpan(Offset, 0, 0)

@@ -283,6 +283,9 @@ Public Class DataLogTests
             Assert.False(filter.UseSequence)
             Assert.Equal(&H54, filter.Attributes)
             Named(Of CheckBox)(filter, "AdjustTimeCheckBox").Checked = True
+            ' A zone beyond ±12 hours leaves no entry chosen, and that adds no offset.
+            Named(Of ComboBox)(filter, "AdjustTimeComboBox").SelectedIndex = -1
+            Assert.Equal(TimeSpan.Zero, filter.TimeOffset)
             Named(Of ComboBox)(filter, "AdjustTimeComboBox").SelectedIndex = 14
             Assert.Equal(TimeSpan.FromHours(2), filter.TimeOffset)
             Named(Of DateTimePicker)(filter, "StartDatePicker").Value = New Date(2024, 5, 1)
