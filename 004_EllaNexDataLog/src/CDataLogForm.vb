@@ -84,7 +84,9 @@ Public Class CDataLogForm
         Dim registryKey As RegistryKey
 
         registryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Google\Google Earth Plus")
-        Return Not registryKey Is Nothing
+        If registryKey Is Nothing Then Return False
+        registryKey.Close()
+        Return True
 
 
     End Function
@@ -156,15 +158,17 @@ Public Class CDataLogForm
     End Sub
 
     ''' <summary>
-    ''' On any load failure custom decoding is shown as disabled and the grid is not refilled.
+    ''' On any load failure custom decoding is shown as disabled and the grid is refilled without it.
     ''' </summary>
     Private Sub LoadDMDFile()
 
         Try
             mCustomDecodePoll = New CDecodePoll(EllaNex.Configuration.CCustomPoll.Load(mDMDFilePath))
         Catch er As Exception
+            mCustomDecodePoll = Nothing
             mDMDEnabled = False
             ShowFilePath(mDMDFilePath, DMDTextBox, mDMDEnabled)
+            FillLogDataGrid()
             Return
         End Try
 
@@ -402,7 +406,7 @@ Public Class CDataLogForm
 
         If Me.InvokeRequired Then
             Me.Invoke(New MethodInvoker(AddressOf CloseProgressThreadSafe))
-        Else
+        ElseIf mRetrieveProgressForm IsNot Nothing Then
             mRetrieveProgressForm.DialogResult = DialogResult.OK
             mRetrieveProgressForm.Close()
         End If
@@ -420,7 +424,7 @@ Public Class CDataLogForm
 
         If Me.InvokeRequired Then
             Me.Invoke(New StringInvoker(AddressOf ProgressMessageThreadSafe), Text)
-        Else
+        ElseIf mRetrieveProgressForm IsNot Nothing Then
             mRetrieveProgressForm.Message = Text
         End If
 
