@@ -36,7 +36,7 @@ Public Class FDataLogFilter
 
     Public ReadOnly Property TimeOffset() As TimeSpan
         Get
-            If AdjustTimeCheckBox.Checked Then
+            If AdjustTimeCheckBox.Checked AndAlso AdjustTimeComboBox.SelectedIndex >= 0 Then
                 ' The list runs GMT-12:00 to GMT+12:00, so index 12 is GMT+00:00. For example,
                 ' index 15 gives +3 hours.
                 Dim lHoursOffset As Integer = AdjustTimeComboBox.SelectedIndex - 12
