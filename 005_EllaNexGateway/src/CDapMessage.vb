@@ -81,9 +81,11 @@ Public Class CDapMessage
             Dim ByteString() As Byte = Me.mDapMessage.user_data
             Dim i As Integer
 
-            For i = 0 To ByteString.Length - 1
-                ReturnString.Append(ByteString(i).ToString("X2"))
-            Next
+            If ByteString IsNot Nothing Then
+                For i = 0 To ByteString.Length - 1
+                    ReturnString.Append(ByteString(i).ToString("X2"))
+                Next
+            End If
 
             Return ReturnString.ToString
 
