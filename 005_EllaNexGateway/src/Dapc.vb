@@ -178,6 +178,11 @@ Public Module Dapc
             End Get
             Set(ByVal Value As Byte())
                 userdata = Value
+                If Value Is Nothing Then
+                    Me.user_data_len = 0
+                Else
+                    Me.user_data_len = System.Convert.ToUInt32(Value.Length)
+                End If
             End Set
         End Property
     End Structure
