@@ -125,7 +125,7 @@ Partial Class CCurfewSetHolidayForm
         Me.HolidayMonthCalendar.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
         Me.HolidayMonthCalendar.Location = New System.Drawing.Point(0, 21)
         Me.HolidayMonthCalendar.Margin = New System.Windows.Forms.Padding(0)
-        Me.HolidayMonthCalendar.MaxDate = New Date(2020, 12, 31, 0, 0, 0, 0)
+        Me.HolidayMonthCalendar.MaxDate = System.Windows.Forms.DateTimePicker.MaximumDateTime
         Me.HolidayMonthCalendar.MaxSelectionCount = 365
         Me.HolidayMonthCalendar.MinDate = New Date(1980, 1, 1, 0, 0, 0, 0)
         Me.HolidayMonthCalendar.Name = "HolidayMonthCalendar"
