@@ -161,7 +161,8 @@ Public Class CCurfewSetHolidayForm
         Dim lDate As Date = mHolidays(Me.HolidayListBox.SelectedIndices(0))
         ' The stored 1980 year is replaced with the calendar's current year so the selection stays
         ' in the year shown.
-        Me.HolidayMonthCalendar.SelectionStart = New Date(Me.HolidayMonthCalendar.SelectionStart.Year, lDate.Month, lDate.Day)
+        Dim lYear As Integer = Me.HolidayMonthCalendar.SelectionStart.Year
+        Me.HolidayMonthCalendar.SelectionStart = New Date(lYear, lDate.Month, Math.Min(lDate.Day, Date.DaysInMonth(lYear, lDate.Month)))
 
         ' The calendar selects one contiguous range, so the end extends only over consecutive
         ' selected days and stops at the first gap. December 31 to January 1 never counts as
@@ -175,7 +176,7 @@ Public Class CCurfewSetHolidayForm
             End If
         Next L
 
-        Me.HolidayMonthCalendar.SelectionEnd = New Date(Me.HolidayMonthCalendar.SelectionStart.Year, lDate.Month, lDate.Day)
+        Me.HolidayMonthCalendar.SelectionEnd = New Date(lYear, lDate.Month, Math.Min(lDate.Day, Date.DaysInMonth(lYear, lDate.Month)))
     End Sub
 
     '// Date selection change.
@@ -271,6 +272,7 @@ Public Class CCurfewSetHolidayForm
                 If e.Index = lHoliday.Month - 1 Then
                     MessageBox.Show("The holidays for this month must be removed" & vbCr & "before the month can be deselected.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     e.NewValue = CheckState.Checked
+                    Exit For
                 End If
             Next
 

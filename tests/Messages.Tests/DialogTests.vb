@@ -118,4 +118,20 @@ Public Class DialogTests
         Assert.Equal("setholiday jan 3 3 0", Line)
         Assert.Equal(12, CTerminalCommand.CommandToBytes(Line).Length)
     End Sub
+
+    <Fact>
+    Public Sub HolidayOnFebruary29IsShownInLaterYears()
+        Using f As New CCurfewSetHolidayForm
+            f.Show()
+            Dim Calendar As MonthCalendar = C(Of MonthCalendar)(f, "HolidayMonthCalendar")
+            C(Of CheckedListBox)(f, "MonthCheckedListBox").SetItemChecked(1, True)
+            Calendar.SetDate(New Date(2020, 2, 29))
+            C(Of Button)(f, "AddButton").PerformClick()
+            ' The calendar reaches this year, and in a year without the 29th it shows the 28th.
+            Calendar.SetDate(New Date(2026, 3, 1))
+            C(Of ListBox)(f, "HolidayListBox").SelectedIndex = -1
+            C(Of ListBox)(f, "HolidayListBox").SelectedIndex = 0
+            Assert.Equal(New Date(2026, 2, 28), Calendar.SelectionStart)
+        End Using
+    End Sub
 End Class
