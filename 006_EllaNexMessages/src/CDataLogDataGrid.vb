@@ -166,6 +166,7 @@ Public Class CDataLogDataGrid
 
         Dim TerminalStatus As Boolean
         Dim TerminalError As Boolean
+        Dim AnyPollNamed As Boolean
 
         Dim DataLogEntry As CDataLogEntry
 
@@ -182,6 +183,7 @@ Public Class CDataLogDataGrid
                     ' so after an unknown poll it can still hold the previous entry's fields. The
                     ' PollName test is what keeps those fields from being counted again.
                     GetFields(DataLogEntry, DecodedFields, PollName, PollNumber, StandardDecodePoll, CustomDecodePoll)
+                    If PollName Is Nothing = False Then AnyPollNamed = True
                     If Not DecodedFields Is Nothing Then
                         If PollName Is Nothing = False Then
                             For Each DecodedField In DecodedFields
@@ -218,8 +220,8 @@ Public Class CDataLogDataGrid
         ' datagrid.
 
         ' Group by name of poll
-        If FieldTypes.Count > 0 Then
-            ' Added only when some poll had a decoded value. PollNumber gets no grid style.
+        If FieldTypes.Count > 0 Or AnyPollNamed Then
+            ' Added only when some poll was recognised. PollNumber gets no grid style.
             LogDataTable.Columns.Add("PollName", Type.GetType("System.String"))
             LogDataTable.Columns.Add("PollNumber", Type.GetType("System.Int32"))
             TextColumn = New DataGridTextBoxColumn()
