@@ -75,7 +75,7 @@ Public Class CDataLogExport
 
             objFileWriter = New StreamWriter(GpxPath)
 
-            objFileWriter.WriteLine("<?xml version=""1.0"" encoding=""ISO-8859-1""?>")
+            objFileWriter.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
             objFileWriter.WriteLine("<gpx version=""1.0""")
             objFileWriter.WriteLine("creator=""Scope - http://www.ellanex.example/""")
             objFileWriter.WriteLine("xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""http://www.topografix.com/GPX/1/0""")
@@ -101,7 +101,11 @@ Public Class CDataLogExport
                 Lon = row(LongColumn)
                 ' A time such as "date time" becomes "dateTtime", and "Z" is appended to give the
                 ' ISO 8601 UTC form that GPX expects.
-                Time = CStr(row(TimeColumn)).Replace(" "c, "T"c)
+                If (TimeColumn Is Nothing) OrElse IsDBNull(row(TimeColumn)) Then
+                    Time = ""
+                Else
+                    Time = "<time>" & CStr(row(TimeColumn)).Replace(" "c, "T"c) & "Z</time>"
+                End If
                 ' Rows with a null or empty coordinate, or one outside ±90 latitude / ±180
                 ' longitude, are skipped silently.
                 If Not (IsDBNull(Lat)) AndAlso (CStr(Lat).Length > 0) AndAlso Not (IsDBNull(Lon)) AndAlso (CStr(Lon).Length > 0) Then
@@ -110,7 +114,7 @@ Public Class CDataLogExport
                     If (Math.Abs(Latitude) <= 90) AndAlso (Math.Abs(Longitude) <= 180) Then
                         ' InvariantCulture keeps "." as the decimal separator whatever the machine
                         ' culture.
-                        objFileWriter.WriteLine(String.Format(CultureInfo.InvariantCulture, "<trkpt lat=""{0}"" lon=""{1}""><time>{2}Z</time></trkpt>", Latitude, Longitude, Time))
+                        objFileWriter.WriteLine(String.Format(CultureInfo.InvariantCulture, "<trkpt lat=""{0}"" lon=""{1}"">{2}</trkpt>", Latitude, Longitude, Time))
                     End If
                 End If
             Next
@@ -145,10 +149,10 @@ Public Class CDataLogExport
 
             objFileWriter = New StreamWriter(KmlPath)
 
-            objFileWriter.WriteLine("<?xml version=""1.0"" encoding=""ISO-8859-1""?>")
+            objFileWriter.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
             objFileWriter.WriteLine("<kml xmlns=""http://www.google.com/earth/kml/2"">")
             objFileWriter.WriteLine("  <Document>")
-            objFileWriter.WriteLine(String.Format("    <name>{0}</name>", Name))
+            objFileWriter.WriteLine(String.Format("    <name>{0}</name>", HttpUtility.HtmlEncode(Name)))
 
             ' Styles are declared only when the matching folders are written; placemarks refer to
             ' them by id through #waypoint and #track.
@@ -219,7 +223,7 @@ Public Class CDataLogExport
                 ' for every pass.
                 If Terminals.Count > 1 Then
                     objFileWriter.WriteLine("    <Folder>")
-                    objFileWriter.WriteLine(String.Format("      <name>{0}</name>", Terminal))
+                    objFileWriter.WriteLine(String.Format("      <name>{0}</name>", HttpUtility.HtmlEncode(Terminal)))
                     Tab = "  "
                 End If
 
@@ -227,7 +231,7 @@ Public Class CDataLogExport
                     objFileWriter.WriteLine(String.Format("{0}    <Folder>", Tab))
                     objFileWriter.WriteLine(String.Format("{0}      <name>Points</name>", Tab))
                     For Each row As DataRow In rowEnumerable
-                        If (TerminalColumn Is Nothing) OrElse (Terminal = CStr(row(TerminalColumn))) Then
+                        If (TerminalColumn Is Nothing) OrElse (Terminal = Convert.ToString(row(TerminalColumn))) Then
                             Dim Lat As Object = row(LatColumn)
                             Dim Lon As Object = row(LongColumn)
                             If Not (IsDBNull(Lat)) AndAlso (CStr(Lat).Length > 0) AndAlso Not (IsDBNull(Lon)) AndAlso (CStr(Lon).Length > 0) Then
@@ -246,7 +250,7 @@ Public Class CDataLogExport
                                         ' HtmlEncode escapes &, <, > and quotes so a column name
                                         ' cannot break the name attribute.
                                         objFileWriter.WriteLine(String.Format("{0}          <Data name=""{1}"">", Tab, HttpUtility.HtmlEncode(col.ColumnName)))
-                                        objFileWriter.WriteLine(String.Format("{0}            <value>{1}</value>", Tab, row(col)))
+                                        objFileWriter.WriteLine(String.Format("{0}            <value>{1}</value>", Tab, HttpUtility.HtmlEncode(Convert.ToString(row(col)))))
                                         objFileWriter.WriteLine(String.Format("{0}          </Data>", Tab))
                                     Next
                                     objFileWriter.WriteLine(String.Format("{0}        </ExtendedData>", Tab))
@@ -264,11 +268,11 @@ Public Class CDataLogExport
 
                     Dim NewTrack As Boolean = False
                     Dim TrackCount As Integer = 0
-                    Dim LastLatitude As Double
-                    Dim LastLongitude As Double
+                    Dim LastLatitude As Double = 0
+                    Dim LastLongitude As Double = 0
 
                     For Each row As DataRow In rowEnumerable
-                        If (TerminalColumn Is Nothing) OrElse (Terminal = CStr(row(TerminalColumn))) Then
+                        If (TerminalColumn Is Nothing) OrElse (Terminal = Convert.ToString(row(TerminalColumn))) Then
                             Dim Lat As Object = row(LatColumn)
                             Dim Lon As Object = row(LongColumn)
                             If Not (IsDBNull(Lat)) AndAlso (CStr(Lat).Length > 0) AndAlso Not (IsDBNull(Lon)) AndAlso (CStr(Lon).Length > 0) Then

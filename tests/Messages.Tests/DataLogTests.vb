@@ -71,6 +71,26 @@ Public Class DataLogTests
     End Sub
 
     <Fact>
+    Public Sub KmlStartsEachTerminalsTrackAfreshAndEscapesItsNames()
+        Dim Table As New DataTable
+        Table.Columns.Add("Terminal")
+        Table.Columns.Add("Latitude")
+        Table.Columns.Add("Longitude")
+        Table.Rows.Add("A&B", "51.5", "-0.12")
+        Table.Rows.Add("A&B", "51.501", "-0.12")
+        Table.Rows.Add("C", "51.502", "-0.12")
+        Table.Rows.Add("C", "51.503", "-0.12")
+        Table.Rows.Add(DBNull.Value, "51.504", "-0.12")
+        Dim Kml As String = IO.Path.Combine(IO.Path.GetTempPath(), "tracks.kml")
+        CDataLogExport.ExportKML(Kml, Table, ShowPoints:=False)
+        Dim Document As New Xml.XmlDocument
+        Document.Load(Kml)
+        ' Terminal C's track begins at its own first point, not at the last point of A&B.
+        Assert.Equal(2, Document.InnerXml.Split({"-0.12,51.501,0"}, StringSplitOptions.None).Length)
+        IO.File.Delete(Kml)
+    End Sub
+
+    <Fact>
     Public Sub ExportsWithoutPositionColumnsRefuse()
         Dim Table As New DataTable
         Table.Columns.Add("Time")
