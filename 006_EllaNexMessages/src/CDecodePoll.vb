@@ -212,6 +212,7 @@ Public Class CDecodePoll
             ' The request number takes five bits, so it ranges from 0 to 31.
             RequestID = DataBytes.GetInt(False, BitIndex, 5)
             BitIndex = BitIndex + 5
+            bits = bits + 5
         End If
 
         Dim sb As New StringBuilder
