@@ -239,6 +239,7 @@ Partial Public Class CSendMessageForm
         ' Add the click handler for the terminal insert commands
         For Each TerminalCommandCategory As ToolStripMenuItem In Me.TerminalContextMenuStrip.Items
             For Each TerminalCommand As ToolStripMenuItem In TerminalCommandCategory.DropDownItems
+                RemoveHandler TerminalCommand.Click, AddressOf TerminalAddMenuItem_Click
                 AddHandler TerminalCommand.Click, AddressOf TerminalAddMenuItem_Click
             Next
         Next
@@ -534,8 +535,11 @@ Partial Public Class CSendMessageForm
     Private Sub PollAlarmCheckBox_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollAlarmCheckBox.CheckedChanged
         ' Cannot set ack, update or immediate flags if alarm flag is set
         If Me.PollAlarmCheckBox.Checked Then
-            ' Disabling does not uncheck these boxes. Their checked state is still read when the
-            ' poll is sent.
+            ' These boxes are unchecked as well as disabled, so their flags are not sent with
+            ' the poll.
+            Me.PollAckCheckBox.Checked = False
+            Me.PollUpdateCheckBox.Checked = False
+            Me.PollImmediateCheckBox.Checked = False
             Me.PollAckCheckBox.Enabled = False
             Me.PollUpdateCheckBox.Enabled = False
             Me.PollImmediateCheckBox.Enabled = False

@@ -30,6 +30,14 @@ Public Class SendMessageFormTests
         Assert.Equal(EMessageCategory.Transparent, Submit.MessageCategory)
         Assert.Equal(2, CInt(Submit.CommandCode))
         Assert.Equal("1001", Submit.ControlStationID)
+        ' Alarm clears Ack, Update and Immediate, which cannot go with it.
+        Submit = Send("PollTabPage", "SendPollButton", Sub(f)
+                                                           AddHandler f.Load, Sub()
+                                                                                  DialogTests.C(Of CheckBox)(f, "PollAckCheckBox").Checked = True
+                                                                                  DialogTests.C(Of CheckBox)(f, "PollAlarmCheckBox").Checked = True
+                                                                              End Sub
+                                                       End Sub)
+        Assert.Equal("F0701", Submit.Payload)
     End Sub
 
     <Fact>
