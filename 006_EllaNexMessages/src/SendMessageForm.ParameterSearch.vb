@@ -38,12 +38,11 @@ Partial Public Class SendMessageForm
 		' insert point
 		StartParam = CommandText.IndexOf("<"c, InsertPoint)
 		' Find the > in the text, starting from the
-		' insert point
-		EndParam = CommandText.IndexOf(">"c, InsertPoint)
+		' < found above
+		EndParam = CommandText.IndexOf(">"c, Math.Max(StartParam, InsertPoint))
 
 		' If we've got < and >
 		If StartParam <> -1 And EndParam <> -1 Then
-			' A '>' found before the next '<' gives no selection.
 			If StartParam < EndParam Then
 				' Select that text
 				TerminalCommandTextBox.SelectionStart = StartParam
