@@ -65,6 +65,7 @@ Public Class BitEditor : Inherits System.Drawing.Design.UITypeEditor
                 Else
                     If mColumnWidth > 0 Then
                         BitEditor.BitsCheckedListBox.MultiColumn = True
+                        BitEditor.BitsCheckedListBox.ColumnWidth = mColumnWidth
                     End If
                     ' One item is added per title, so the number of titles sets how many bits are
                     ' shown and edited.
@@ -81,6 +82,7 @@ Public Class BitEditor : Inherits System.Drawing.Design.UITypeEditor
                     'This turns around and calls the designer to serialize the date in the object
                     value = BitEditor.Value
                 End If
+                BitEditor.Dispose()
             End If
         End If
         ' Returning the object received leaves the property unchanged on cancel, or when there is
