@@ -29,7 +29,7 @@ Public Class CActionEditor
             If service Is Nothing = False Then
 
                 ' Create the requested form and initialise it using the value provided by the property browser.
-                Dim form As New CActionEditorForm
+                Using form As New CActionEditorForm
                 ' A Nothing value converts to 0, and a value that can't be converted to ULong
                 ' throws InvalidCastException before the dialog opens.
                 form.Value = CType(value, ULong)
@@ -43,6 +43,7 @@ Public Class CActionEditor
                     ' Return the latest value obtained from the form.
                     value = form.Value
                 End If
+                End Using
             End If
         End If
         ' On Cancel, or when the context, instance, provider or service is missing, the incoming
