@@ -79,7 +79,7 @@ Public Class CBitEditor
 	Public Overloads Sub EditValue(ByRef value As Object)
            ' A new form is built for every edit, so its items always match this editor's
            ' settings.
-           Dim BitEditorForm As New CBitEditorForm
+           Using BitEditorForm As New CBitEditorForm
            BitEditorForm.Text = mFormTitle
 		BitEditorForm.BitEditorGroupBox.Text = mGroupTitle
 
@@ -121,6 +121,7 @@ Public Class CBitEditor
            If BitEditorForm.ShowDialog() = DialogResult.OK Then
                value = BitEditorForm.Value
            End If
+           End Using
        End Sub
 
        ''' <summary>
