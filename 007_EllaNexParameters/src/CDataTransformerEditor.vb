@@ -21,12 +21,14 @@ Public Class CDataTransformerEditor ' CDataTransformerEditor
 
         If Not (service Is Nothing) Then
 
-            Dim e As New CTransformerEditorForm         ' Create editor
+            Using e As New CTransformerEditorForm       ' Create editor
 
             ' CULng throws if value cannot be converted to an unsigned long.
             e.Value = CULng(value)                      ' Show current value
 
             If (e.ShowDialog = DialogResult.OK) Then value = e.Value                     ' Editor return value if OK
+
+            End Using
 
         End If
 
