@@ -15,11 +15,12 @@ Public Class CDaylightSavingEditor
         If Not context Is Nothing AndAlso Not context.Instance Is Nothing AndAlso Not provider Is Nothing Then
             EditorService = CType(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If Not EditorService Is Nothing Then
-                Dim FormToDisplay As New CDaylightSavingEditorForm
+                Using FormToDisplay As New CDaylightSavingEditorForm
                 ' CULng throws if the value cannot convert to an unsigned 64-bit number.
                 FormToDisplay.Value = CULng(value)
                 ' Only OK replaces the value; a cancelled dialog returns what came in.
                 If FormToDisplay.ShowDialog = DialogResult.OK Then value = FormToDisplay.Value
+                End Using
             End If
         End If
         Return value
