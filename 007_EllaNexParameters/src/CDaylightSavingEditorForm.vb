@@ -60,7 +60,7 @@ Public Class CDaylightSavingEditorForm
                 ' Unchecking raises CheckedChanged, which disables and clears every field.
                 EnableCheckBox.Checked = False
             Else
-                EnableCheckBox.Enabled = True
+                EnableCheckBox.Checked = True
 
                 ' Stored week 1..5 maps to list index 0..4, with 5 as "Last". A value outside that
                 ' range makes SelectedIndex throw ArgumentOutOfRangeException.
@@ -153,7 +153,7 @@ Public Class CDaylightSavingEditorForm
         Dim vDotNet35Version As Integer = Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\NET Framework Setup\NDP\v3.5", "Install", 0)
         If vDotNet35Version > 0 Then
             ' .NET 3.5 or greater installed
-            Dim vForm As New CTimeZoneForm()
+            Using vForm As New CTimeZoneForm()
             If vForm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Dim vAdjustmentRule As TimeZoneInfo.AdjustmentRule = vForm.SelectedAdjustment
                 If Not vAdjustmentRule Is Nothing Then
@@ -186,6 +186,7 @@ Public Class CDaylightSavingEditorForm
                     EnableCheckBox.Checked = False
                 End If
             End If
+            End Using
         Else
             ' .NET 3.5 or greater *not* installed
             If MessageBox.Show("Time zone presets requires the .NET Framework 3.5 or higher." & vbCr & "Go to the Microsoft web site to download an upgrade?", Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
