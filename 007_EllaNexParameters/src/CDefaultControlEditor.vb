@@ -11,12 +11,13 @@ Public Class CDefaultControlEditor
         If Not context Is Nothing AndAlso Not context.Instance Is Nothing AndAlso Not provider Is Nothing Then
             EditorService = CType(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If Not EditorService Is Nothing Then
-                Dim f As New CMessageControlEditorForm
+                Using f As New CMessageControlEditorForm
                 ' CULng turns a null value into 0 and throws on a negative or non-numeric value.
                 f.Value = CULng(value)
                 If f.ShowDialog = DialogResult.OK Then
                     value = f.Value
                 End If
+                End Using
             End If
         End If
         ' If the dialog is cancelled or there is no context, instance or editor service, the
