@@ -72,6 +72,9 @@ Public Class CEnhancedFeaturesParameter
     Public Function ShouldSerializeImmediateMsgControl() As Boolean
         Return Immediate <> DefaultParameter.Immediate
     End Function
+    Private Function ShouldSerializeImmediate() As Boolean
+        Return ShouldSerializeImmediateMsgControl()
+    End Function
 
 End Class
 
