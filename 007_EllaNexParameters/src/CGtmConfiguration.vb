@@ -621,7 +621,7 @@ Public Class CGtmConfiguration
         Return mGprsReset <> mDefault.GprsReset
     End Function
     Public Sub ResetGprsReset()
-        mGprsReset = mDefault.GprsReset
+        GprsReset = mDefault.GprsReset
     End Sub
 
     Private mGtmPassword As String
@@ -775,7 +775,7 @@ Public Class CGtmConfiguration
         Return mGtmMaxOpen <> mDefault.GtmMaxOpen
     End Function
     Public Sub ResetGtmMaxOpen()
-        mGtmMaxOpen = mDefault.GtmMaxOpen
+        GtmMaxOpen = mDefault.GtmMaxOpen
     End Sub
 
     Private mGtmProtocol As EGtmProtocol
