@@ -190,7 +190,7 @@ Public Class CIOEditorForm
     End Sub
 
     Private Sub IOLineEdit()
-        Dim TmpCIOLinesEditorForm As New CIOLinesEditorForm()
+        Using TmpCIOLinesEditorForm As New CIOLinesEditorForm()
         If IOLinesListView.SelectedIndices.Count = 1 Then
             Dim TmpSelectedLine As Integer = IOLinesListView.SelectedIndices.Item(0)
             ' The editor gets the whole IO_Setup1 value and returns all four lines. Only the
@@ -206,6 +206,7 @@ Public Class CIOEditorForm
 
             IOLinesListView.Focus()
         End If
+        End Using
     End Sub
 
     Private Sub IOWakeupListView_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles IOWakeupListView.GotFocus
@@ -221,7 +222,7 @@ Public Class CIOEditorForm
     End Sub
 
     Private Sub IOWakeupEdit()
-        Dim TmpCIOWakeupEditorForm As New CIOWakeupEditorForm()
+        Using TmpCIOWakeupEditorForm As New CIOWakeupEditorForm()
 
         If IOWakeupListView.SelectedIndices.Count = 1 Then
             Dim TmpSelectedWakeup As Int32 = IOWakeupListView.SelectedIndices.Item(0)
@@ -258,6 +259,7 @@ Public Class CIOEditorForm
 
             IOWakeupListView.Focus()
         End If
+        End Using
     End Sub
 
     Private Sub PollNumericUpDown_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PollNumericUpDown.ValueChanged
