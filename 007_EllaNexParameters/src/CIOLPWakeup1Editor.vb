@@ -27,13 +27,14 @@ Public Class CIOLPWakeup1Editor
             If Not (service Is Nothing) Then
                 ' Keeps the designer titles "Wake-up 1" and "Wake-up 2". The same form,
                 ' relabelled, serves CIOLPWakeup2Editor.
-                Dim form As New CIOWakeupEditorForm
+                Using form As New CIOWakeupEditorForm
                 ' Nothing converts to 0. A value not convertible to ULong throws.
                 form.Value = CType(value, ULong)
 
                 If (form.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
                     value = form.Value
                 End If
+                End Using
             End If
         End If
 
