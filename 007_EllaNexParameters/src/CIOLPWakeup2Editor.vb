@@ -24,7 +24,7 @@ Public Class CIOLPWakeup2Editor
 
             service = CType(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If Not (service Is Nothing) Then
-                Dim form As New CIOWakeupEditorForm
+                Using form As New CIOWakeupEditorForm
                 ' The form has only two slots. Relabelling them lets it edit wake-ups 3 and 4
                 ' with the same packing as 1 and 2.
                 form.Wakeup1GroupBox.Text = "Wake-up 3"
@@ -36,6 +36,7 @@ Public Class CIOLPWakeup2Editor
                 If (form.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
                     value = form.Value
                 End If
+                End Using
             End If
         End If
 
