@@ -24,13 +24,14 @@ Public Class CIOLinesSetup1Editor
 
             service = CType(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If Not (service Is Nothing) Then
-                Dim form As New CIOLinesEditorForm
+                Using form As New CIOLinesEditorForm
                 ' Nothing converts to 0. Any value not convertible to ULong throws here.
                 form.Value = CType(value, ULong)
 
                 If (form.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
                     value = form.Value
                 End If
+                End Using
             End If
         End If
 
