@@ -254,9 +254,9 @@ Public Class CLowPowerEditorForm
             If minutes = 0 Then
                 itm.SubItems.Add("None")
             Else
-                ' The duration is shown as hour 00 followed by the minute count as two digits. For
-                ' example, 45 shows as 00:45.
-                itm.SubItems.Add(String.Format("00:{0:d2}", minutes))
+                ' The duration is shown as hours and minutes, each as two digits. For example, 45
+                ' shows as 00:45 and 90 shows as 01:30.
+                itm.SubItems.Add(String.Format("{0:d2}:{1:d2}", minutes \ 60, minutes Mod 60))
             End If
 
             Select Case schedule.OffsetType
