@@ -36,6 +36,7 @@ Public Class COperationModeEditor
                 If EditorForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     value = EditorForm.Value
                 End If
+                EditorForm.Dispose()
             End If
         End If
 
