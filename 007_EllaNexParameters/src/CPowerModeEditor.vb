@@ -37,6 +37,7 @@ Public Class CPowerModeEditor
                 If EditorForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     value = EditorForm.Value
                 End If
+                EditorForm.Dispose()
             End If
         End If
 
