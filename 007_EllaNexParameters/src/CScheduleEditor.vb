@@ -18,11 +18,12 @@ Public Class CScheduleEditor
             EditorService = CType(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
 
             If Not EditorService Is Nothing Then
-                Dim scheduleEditorForm As New CScheduleEditorForm()
+                Using scheduleEditorForm As New CScheduleEditorForm()
 
-                scheduleEditorForm.Value = CULng(value)
+                    scheduleEditorForm.Value = CULng(value)
 
-                If scheduleEditorForm.ShowDialog() = DialogResult.OK Then value = scheduleEditorForm.Value
+                    If scheduleEditorForm.ShowDialog() = DialogResult.OK Then value = scheduleEditorForm.Value
+                End Using
             End If
         End If
         Return value
