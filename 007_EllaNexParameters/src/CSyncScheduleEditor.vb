@@ -27,6 +27,7 @@ Public Class CSyncScheduleEditor
                 If SyncScheduleEditorForm.ShowDialog() = DialogResult.OK Then
                     value = SyncScheduleEditorForm.Value
                 End If
+                SyncScheduleEditorForm.Dispose()
             End If
         End If
 
