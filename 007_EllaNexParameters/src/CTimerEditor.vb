@@ -11,7 +11,7 @@ Public Class CTimerEditor
         If Not context Is Nothing AndAlso Not context.Instance Is Nothing AndAlso Not provider Is Nothing Then
             service = provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService))
             If Not service Is Nothing Then
-                Dim frmTimer As New CTimerEditorForm
+                Using frmTimer As New CTimerEditorForm
                 ' The dialog works on an unsigned long, so the property value must convert
                 ' with CULng.
                 frmTimer.Value = CULng(value)
@@ -20,6 +20,7 @@ Public Class CTimerEditor
                 If frmTimer.ShowDialog = Windows.Forms.DialogResult.OK Then
                     value = frmTimer.Value
                 End If
+                End Using
             End If
         End If
 
