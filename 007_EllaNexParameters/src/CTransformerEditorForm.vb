@@ -49,6 +49,22 @@ Public Class CTransformerEditorForm
     ''' </summary>
     Private Shared FunctionIndexToId() As Integer = New Integer() {0, 1, 2, 3, 4, 5, &H10, 10, &H13, &H13, &H13, &H13}
 
+    ''' <summary>
+    ''' Maps a bvBitOp code to the FunctionComboBox index of its bit operation.
+    ''' </summary>
+    Private Shared Function BitOpToIndex(ByVal op As Integer) As Integer
+        Select Case op
+            Case 3
+                Return 8
+            Case 2
+                Return 9
+            Case 0, 1
+                Return 10
+            Case Else
+                Return 11
+        End Select
+    End Function
+
     Public Sub New()
         MyBase.New()
         InitializeComponent()
@@ -340,15 +356,20 @@ Public Class CTransformerEditorForm
         End If
 
         Dim v As New Bits.CBits(mValue)
-        ' Parameters are cleared only when the chosen function id differs from the stored one.
+        ' Parameters are cleared only when the chosen function id, or the bit operation for
+        ' id &H13, differs from the stored one.
         ' Going Back and Next again with the same function keeps what was entered. The Value
         ' setter updates mValue, so later comparisons use the new id.
-        If v(bvFunction) <> FunctionIndexToId(FunctionComboBox.SelectedIndex) Then
+        If v(bvFunction) <> FunctionIndexToId(FunctionComboBox.SelectedIndex) OrElse _
+            (v(bvFunction) = &H13 AndAlso BitOpToIndex(v(bvBitOp)) <> FunctionComboBox.SelectedIndex) Then
             v(bvModule) = SourceModuleComboBox.SelectedIndex
             v(bvPort) = SourcePortComboBox.SelectedIndex
             v(bvFunction) = FunctionIndexToId(FunctionComboBox.SelectedIndex)
             ' Clears bits 26..12 only. Bits 39..32, used by bvBitNumber, are outside this section.
             v(bvParameters) = 0
+            If FunctionComboBox.SelectedIndex = 8 Then v(bvBitOp) = 3
+            If FunctionComboBox.SelectedIndex = 9 Then v(bvBitOp) = 2
+            If FunctionComboBox.SelectedIndex = 11 Then v(bvBitOp) = 4
             ' With parameters at zero, the Debounce, Filter and Accumulate A fields fall outside
             ' their valid ranges. The setter then loads its default values for those pages.
             Value = v.Data

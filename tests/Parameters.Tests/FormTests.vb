@@ -89,6 +89,20 @@ Public Class FormTests
         Assert.Equal(0UL, CULng(Result))
     End Sub
 
+    <Fact>
+    Public Sub TransformerSwitchedToAnotherBitOperationStartsItsFieldsAfresh()
+        ' Shift left, then AND: the AND module and port start at their first entries.
+        Using Form As New CTransformerEditorForm With {.Value = &H98000000UL}
+            RunModal(Function() Form.ShowDialog(), _
+                Sub(f)
+                    Ctl(Of ComboBox)(f, "FunctionComboBox").SelectedIndex = 8
+                    Ctl(Of Button)(f, "NextButton").PerformClick()
+                    Ctl(Of Button)(f, "FinishButton").PerformClick()
+                End Sub)
+            Assert.Equal(&H9B000000UL, Form.Value)
+        End Using
+    End Sub
+
 #Region "Editor context"
     Public ReadOnly Property Container() As IContainer Implements ITypeDescriptorContext.Container
         Get
