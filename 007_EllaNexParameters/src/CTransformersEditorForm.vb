@@ -220,6 +220,8 @@ Public Class CTransformersEditorForm
 
         End If
 
+        Form.Dispose()
+
     End Sub
 
 End Class
