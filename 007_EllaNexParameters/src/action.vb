@@ -532,6 +532,10 @@ Imports EllaNex.Utilities
     Return CopyPortCount <> DefaultParameter().CopyPortCount
   End Function
 
+  Private Function ShouldSerializeCopyPortCount() As Boolean
+    Return ShouldSerializeCopyPorts()
+  End Function
+
   ''' <summary>
   ''' Codes match the alarm module list. Position is the four-bit stored code and the sixteen
   ''' members fill it, so keep the order and count in step.
