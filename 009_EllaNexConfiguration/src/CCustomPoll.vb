@@ -710,7 +710,7 @@ Public Class CCustomPoll
 
         Next
 
-        Return 0
+        Return -1
 
     End Function
 
@@ -728,7 +728,7 @@ Public Class CCustomPoll
 
         Next
 
-        Return 0
+        Return -1
 
     End Function
 
@@ -746,7 +746,7 @@ Public Class CCustomPoll
 
         Next
 
-        Return 0
+        Return -1
 
     End Function
 
