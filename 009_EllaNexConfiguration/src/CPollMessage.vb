@@ -40,6 +40,7 @@ Public Class CPollMessage
 
         Name = Value.Name
         PollNumber = Value.PollNumber
+        PollNumberEnd = Value.PollNumberEnd
         Version = Value.Version
         Priority = Value.Priority
         DestinationType = Value.DestinationType
