@@ -327,12 +327,13 @@ Public Class CParameterDefaults
         Dim Stream As Integer
         Dim Build As Integer
         Dim UserSelectable As Boolean
+        Dim Loaded As List(Of CBuildDescription)
 
-        ' Loaded only on the first call. Later calls return the same list instance, so changes
+        ' Loaded only on the first successful call. Later calls return the same list instance, so changes
         ' to it are seen by every caller.
         If mBuildDescriptions Is Nothing Then
 
-            mBuildDescriptions = New List(Of CBuildDescription)
+            Loaded = New List(Of CBuildDescription)
 
             DbConnection = New SqlCeConnection
 
@@ -358,7 +359,7 @@ Public Class CParameterDefaults
                 ' streams above 2 that text is empty, leaving a trailing space.
                 Description = New CBuildDescription(Text & " " & GetCompatibleTerminals(Stream, Build), UserSelectable, Stream, Build, GetD2SID(Stream, Build), GetPACCCapable(Stream, Build), GetExtended(Stream, Build), GetInformationManager(Stream, Build))
 
-                mBuildDescriptions.Add(Description)
+                Loaded.Add(Description)
 
             End While
 
@@ -366,6 +367,8 @@ Public Class CParameterDefaults
             DbConnection.Close()
 
             System.IO.File.Delete(File)
+
+            mBuildDescriptions = Loaded
 
         End If
 
