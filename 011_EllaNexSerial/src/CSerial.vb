@@ -343,7 +343,7 @@ Public Class CSerial
 
             Case &H8 To &HA
 
-                RaiseEvent ReceivedApplicationMessage(lPrefixCode - &H8, lMessage)
+                RaiseEvent ReceivedApplicationMessage((lPrefixCode And &HF) - &H8, lMessage)
 
         End Select
 

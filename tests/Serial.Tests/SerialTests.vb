@@ -179,9 +179,11 @@ Public Class SerialTests
         Array.Copy(lFrame, 3, lSealed, 0, 8)
         Assert.Equal("06-01-01-09-09-00-00-00", Hex(CCrypt.decrypt(lSealed, lKey, False)))
 
-        ' An encrypted message from the terminal is decrypted and cut to its stated length.
+        ' An encrypted message from the terminal, user data or application, is decrypted and cut to its stated length.
         mPeer.Send(Frame(&H83, CCrypt.encrypt(New Byte() {&H13, 5, 0, 7, 7}, lKey, False), 5))
         Assert.Equal("message 13-05-00-07-07", NextEvent())
+        mPeer.Send(Frame(&H89, CCrypt.encrypt(New Byte() {&H41, &H42}, lKey, False), 2))
+        Assert.Equal("application 1 41-42", NextEvent())
 
         mPeer.Send(Frame(&H83, CCrypt.encrypt(New Byte() {&HD4, &H18, 0}, lKey, False), 3))
         NextEvent()
