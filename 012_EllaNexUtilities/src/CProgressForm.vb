@@ -5,6 +5,8 @@ Imports System.Windows.Forms
 
 Public Class CProgressForm
 
+    Private m_MarqueeSpeed As Integer
+
     Public Sub New()
         InitializeComponent()
     End Sub
@@ -57,6 +59,9 @@ Public Class CProgressForm
     ''' </summary>
     Public Sub Marquee(ByVal Seconds As Integer)
         MarqueeTimer.Enabled = False
+        If ProgressBar.MarqueeAnimationSpeed = 0 AndAlso m_MarqueeSpeed > 0 Then
+            ProgressBar.MarqueeAnimationSpeed = m_MarqueeSpeed
+        End If
         If Seconds > 0 Then
             MarqueeTimer.Interval = Seconds * 1000
             MarqueeTimer.Enabled = True
@@ -72,6 +77,7 @@ Public Class CProgressForm
     ''' </summary>
     Private Sub MarqueeTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MarqueeTimer.Tick
         MarqueeTimer.Enabled = False
+        If ProgressBar.MarqueeAnimationSpeed <> 0 Then m_MarqueeSpeed = ProgressBar.MarqueeAnimationSpeed
         ProgressBar.MarqueeAnimationSpeed = 0
     End Sub
 End Class
