@@ -99,7 +99,14 @@ Public Class CSimulateGpsForm
         Dim timeDifference As TimeSpan = Now.Subtract(mFixedTime)
 
         'calculate distance traveled in meters
-        distance = mSpeed * timeDifference.TotalHours * 1000
+        Dim metersPerUnit As Double = 1000
+        Select Case SpeedComboBox.SelectedIndex
+            Case 1
+                metersPerUnit = 1609.344
+            Case 2
+                metersPerUnit = 1852
+        End Select
+        distance = mSpeed * timeDifference.TotalHours * metersPerUnit
 
         ' Heading 0 is north and grows clockwise. Sin gives the east component and cos the north
         ' one, so 90 moves due east.
@@ -186,6 +193,7 @@ Public Class CSimulateGpsForm
         g = Graphics.FromImage(mapBitmap)
         DrawMap(g, width, height)
         DrawSatelliteLimits(g, width, height)
+        g.Dispose()
         MapPictureBox.Image = mapBitmap
 
     End Sub
@@ -200,7 +208,9 @@ Public Class CSimulateGpsForm
 
             Dim file As System.IO.Stream = assm.GetManifestResourceStream(Me.GetType, "WorldMap.gif")
             ' load the image from file
-            worldMap = New Bitmap(file)
+            Using loaded As New Bitmap(file)
+                worldMap = New Bitmap(loaded)
+            End Using
             file.Close()
         End If
 
@@ -446,7 +456,7 @@ Public Class CSimulateGpsForm
                                    Longitude.LongOrdinal, _
                                    SpeedInKnots, _
                                    IIf(SpeedInKnots < 0.1, _
-                                       String.Empty, String.Format("{0:000.00}", mHeading))}
+                                       String.Empty, String.Format(ic, "{0:000.00}", mHeading))}
         ' InvariantCulture keeps '.' as the decimal point whatever the user's locale.
         Return String.Format(ic, sFormat, objects)
     End Function
@@ -559,6 +569,7 @@ Public Class CSimulateGpsForm
     Private Sub SpeedNumericUpDown_ValueChanged(ByVal sender As Object, _
                                                 ByVal e As System.EventArgs) _
                                                 Handles SpeedNumericUpDown.ValueChanged
+        UpdateAdjustedPosition(False)
         mSpeed = SpeedNumericUpDown.Value
         If Not mUpdateSpeed Then
             mUpdateSpeed = True
@@ -588,6 +599,7 @@ Public Class CSimulateGpsForm
     Private Sub HeadingNumericUpDown_ValueChanged(ByVal sender As Object, _
                                                   ByVal e As System.EventArgs) _
                                                   Handles HeadingNumericUpDown.ValueChanged
+        UpdateAdjustedPosition(False)
         mHeading = HeadingNumericUpDown.Value
         ' Without the flag, checking a button would run HeadingRadioButton_CheckedChanged and
         ' overwrite a typed heading such as 100 with 90.
