@@ -84,8 +84,15 @@ Public Class FSimulateGps
         ' Calculate distance travelled since last Fixed update
         Dim ElapsedTime As System.TimeSpan = Now.Subtract(mFixedTime) 'Time since last fixed position
         Dim DistanceMeters As Double                'Distance since last fixed position
-        ' mSpeed is taken as km/h here. For example, 100 for 36 s (0.01 h) gives 1000 m.
-        DistanceMeters = mSpeed * ElapsedTime.TotalHours * 1000
+        ' mSpeed is in the unit picked in SpeedComboBox and is turned into km/h here. For example, 100 km/h for 36 s (0.01 h) gives 1000 m.
+        Dim SpeedKmh As Double = mSpeed
+        Select Case SpeedComboBox.SelectedIndex
+            Case 1 'MPH
+                SpeedKmh = mSpeed * 1.609344
+            Case 2 'knots
+                SpeedKmh = mSpeed * 1.852
+        End Select
+        DistanceMeters = SpeedKmh * ElapsedTime.TotalHours * 1000
         ' Calculate the X and Y components of the distance travelled from the heading
         Dim XMeters As Double
         Dim YMeters As Double
@@ -154,6 +161,7 @@ Public Class FSimulateGps
         Dim g As Graphics = Graphics.FromImage(mMap)
         DrawMap(g, MapWidth, MapHeight)
         DrawSatelliteLimits(g, MapWidth, MapHeight)
+        g.Dispose()
         MapPictureBox.Image = mMap
     End Sub
 
