@@ -347,9 +347,8 @@ Public Class TerminalInstallerForm
         ' comm port
         MyPort = MyKey.GetValue("Port", "COM1").ToString()
         Dim MyIndex As Integer
-        ' FindString is a case-insensitive prefix match, so the first item starting with the
-        ' stored text is selected.
-        MyIndex = PortComboBox.FindString(MyPort)
+        ' FindStringExact takes the first item equal to the stored text, ignoring case.
+        MyIndex = PortComboBox.FindStringExact(MyPort)
         If MyIndex = -1 Then
             PortComboBox.SelectedIndex = PortComboBox.FindString("COM1")
         Else
