@@ -29,6 +29,7 @@ Partial Public Class CCommandConsoleForm
     Private mReadThread As Thread
     Private mInMailSlot As CMailSlot
     Private mOutMailSlot As CMailSlot
+    Private ReadOnly mOutMailSlotLock As New Object
 
     'Variable Declarations
     Private mSuppressExitWarning As Boolean
@@ -112,6 +113,7 @@ Partial Public Class CCommandConsoleForm
             Dim InstallRegKey As RegistryKey = Registry.LocalMachine.OpenSubKey(CCommandConsoleForm.INSTALLKEY)
             If Not InstallRegKey Is Nothing Then
                 Dim InstallPath As String = CStr(InstallRegKey.GetValue("Install Directory", String.Empty))
+                InstallRegKey.Close()
                 If InstallPath.Length > 0 Then
                     CurrentPath = System.IO.Path.Combine(InstallPath, "Firmware")
                 End If
@@ -153,15 +155,14 @@ Partial Public Class CCommandConsoleForm
     Private Sub SaveRegistrySettings()
         'Save CommandConsole registry values only
         Dim SubKey As RegistryKey = Registry.CurrentUser.CreateSubKey(REGKEY)
-        ' Size and log file are stored only in the Normal state, so a maximized or minimized size
-        ' is never restored as the normal size.
+        ' Size is stored only in the Normal state, so a maximized or minimized size is never
+        ' restored as the normal size.
         If Me.WindowState = FormWindowState.Normal Then
             SubKey.SetValue("Width", Me.Size.Width)
             SubKey.SetValue("Height", Me.Size.Height)
-
-            If Not mLogFilename Is Nothing Then
-                SubKey.SetValue("LogFile", mLogFilename)
-            End If
+        End If
+        If Not mLogFilename Is Nothing Then
+            SubKey.SetValue("LogFile", mLogFilename)
         End If
         SubKey.Close()
     End Sub
@@ -174,6 +175,7 @@ Partial Public Class CCommandConsoleForm
         If Not InstallRegKey Is Nothing Then
             Dim InstallString As String
             InstallString = CStr(InstallRegKey.GetValue("Install Directory", String.Empty))
+            InstallRegKey.Close()
 
             If InstallString.Length > 0 Then
                 ' This is plain concatenation, so the install directory value must end with a path
@@ -267,6 +269,7 @@ Partial Public Class CCommandConsoleForm
         ' The default of 4 matches the one in LoadRegistrySettings, so the host and the menu start
         ' with the same timestamp mode.
         Dim Timestamp As Integer = CInt(SubKey.GetValue("Timestamp", 4))
+        SubKey.Close()
         Args += String.Format(" -t{0}", Timestamp)
 
         Return Args
@@ -657,12 +660,14 @@ Partial Public Class CCommandConsoleForm
             ' is tried once more on the slot reopened, which reaches a client that has taken the
             ' slot over since; if that fails too, the slot is dropped, and CheckMailSlot opens a
             ' new one when the next mailslot message arrives.
-            If Not mOutMailSlot Is Nothing Then
-                If Not mOutMailSlot.SendMessageWithRetry(Line) Then
-                    mOutMailSlot.Close()
-                    mOutMailSlot = Nothing
+            SyncLock mOutMailSlotLock
+                If Not mOutMailSlot Is Nothing Then
+                    If Not mOutMailSlot.SendMessageWithRetry(Line) Then
+                        mOutMailSlot.Close()
+                        mOutMailSlot = Nothing
+                    End If
                 End If
-            End If
+            End SyncLock
 
             LogOutputThreadSafe(Line)
         Loop
@@ -746,9 +751,12 @@ Partial Public Class CCommandConsoleForm
     Private Sub CloseMailSlots()
         ' OpenMailSlots must have run first, because mInMailSlot is used without a Nothing check.
         mInMailSlot.Close()
-        If Not mOutMailSlot Is Nothing Then
-            mOutMailSlot.Close()
-        End If
+        SyncLock mOutMailSlotLock
+            If Not mOutMailSlot Is Nothing Then
+                mOutMailSlot.Close()
+                mOutMailSlot = Nothing
+            End If
+        End SyncLock
     End Sub
 
     Private Sub CheckMailSlot()
@@ -757,18 +765,20 @@ Partial Public Class CCommandConsoleForm
             Dim Text As String = mInMailSlot.GetMessage
 
             If Not Text Is Nothing Then
-                If mOutMailSlot Is Nothing Then
-                    ' The first mailslot message from a client opens the reply slot. A lone CR is
-                    ' sent as a probe, and the slot is kept only if that send succeeds.
-                    Dim TempMailSlot As New CMailSlot(MAILSLOTOUTNAME)
-                    TempMailSlot.Open()
-                    'Send a CR to the client
-                    If TempMailSlot.SendMessage(vbCr) Then
-                        mOutMailSlot = TempMailSlot
-                    Else
-                        TempMailSlot.Close()
+                SyncLock mOutMailSlotLock
+                    If mOutMailSlot Is Nothing Then
+                        ' The first mailslot message from a client opens the reply slot. A lone CR is
+                        ' sent as a probe, and the slot is kept only if that send succeeds.
+                        Dim TempMailSlot As New CMailSlot(MAILSLOTOUTNAME)
+                        TempMailSlot.Open()
+                        'Send a CR to the client
+                        If TempMailSlot.SendMessage(vbCr) Then
+                            mOutMailSlot = TempMailSlot
+                        Else
+                            TempMailSlot.Close()
+                        End If
                     End If
-                End If
+                End SyncLock
 
                 ExecuteCommand(Text)
                 ' Brings the console to the front so the user sees the relayed command run.
