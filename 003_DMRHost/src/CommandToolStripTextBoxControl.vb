@@ -295,9 +295,9 @@ Public Class CommandToolStripTextBoxControl
         ' Find next parameter.
 
         parameterStart = commandText.IndexOf("<"c, InsertPoint)
-        ' Both brackets are searched from the same point, so a '>' before the next '<' means
-        ' no match. For "a> <b>" from 0, start is 3 and end is 1, so nothing is selected.
-        parameterEnd = commandText.IndexOf(">"c, InsertPoint)
+        ' The '>' is searched from the '<', so for "a> <b>" from 0, start is 3 and end is 5.
+        If parameterStart = -1 Then Return False
+        parameterEnd = commandText.IndexOf(">"c, parameterStart)
 
         ' Determine whether a parameter was found.
 

@@ -75,6 +75,7 @@ Partial Public Class DMRHost
             InstallRegKey = Registry.LocalMachine.OpenSubKey(INSTALLKEY)
             If Not InstallRegKey Is Nothing Then
                 InstallPath = CStr(InstallRegKey.GetValue("Install Directory", String.Empty))
+                InstallRegKey.Close()
                 If InstallPath.Length > 0 Then
                     Path = System.IO.Path.Combine(InstallPath, "Firmware")
                 End If
