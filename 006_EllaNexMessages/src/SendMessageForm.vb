@@ -70,7 +70,7 @@ Partial Public Class CSendMessageForm
         End If
 
         OpenBracketIndex = TerminalCommand.IndexOf("<"c, InsertPoint)
-        CloseBracketIndex = TerminalCommand.IndexOf(">"c, InsertPoint)
+        CloseBracketIndex = TerminalCommand.IndexOf(">"c, Math.Max(OpenBracketIndex, InsertPoint))
 
         If (OpenBracketIndex <> -1) AndAlso (CloseBracketIndex <> -1) AndAlso (OpenBracketIndex < CloseBracketIndex) Then
             TerminalCommandTextBox.SelectionStart = OpenBracketIndex
