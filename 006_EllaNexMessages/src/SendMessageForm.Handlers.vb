@@ -287,6 +287,7 @@ Partial Public Class SendMessageForm
             ' Each top-level item must be a ToolStripMenuItem, because the loop variable's type
             ' forces that cast. Only second-level items get the click handler.
             For Each menuitem In submenu.DropDownItems
+                RemoveHandler menuitem.Click, AddressOf TerminalAddMenuItem_Click
                 AddHandler menuitem.Click, AddressOf TerminalAddMenuItem_Click
             Next
         Next
@@ -610,6 +611,9 @@ Partial Public Class SendMessageForm
 
     Private Sub PollAlarmCheckBox_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles PollAlarmCheckBox.CheckedChanged
         If PollAlarmCheckBox.Checked Then
+            PollAckCheckBox.Checked = False
+            PollUpdateCheckBox.Checked = False
+            PollImmediateCheckBox.Checked = False
             PollAckCheckBox.Enabled = False
             PollUpdateCheckBox.Enabled = False
             PollImmediateCheckBox.Enabled = False
