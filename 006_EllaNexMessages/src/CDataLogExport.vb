@@ -81,7 +81,7 @@ Public Class CDataLogExport
             objFileWriter.WriteLine("xmlns:xsi=""http://www.w3.org/2001/XMLSchema-instance"" xmlns=""http://www.topografix.com/GPX/1/0""")
             objFileWriter.WriteLine("xsi:schemaLocation=""http://www.topografix.com/GPX/1/0 http://www.topografix.com/GPX/1/0/gpx.xsd"">")
             objFileWriter.WriteLine("<trk>")
-            objFileWriter.WriteLine(String.Format("<name>{0}</name>", Path.GetFileNameWithoutExtension(GpxPath)))
+            objFileWriter.WriteLine(String.Format("<name>{0}</name>", HttpUtility.HtmlEncode(Path.GetFileNameWithoutExtension(GpxPath))))
             objFileWriter.WriteLine("<trkseg>")
 
             ' write data rows
