@@ -53,6 +53,7 @@ Module ParametersExample
         Dim d As Form = CType(Activator.CreateInstance(CType(CType(sender, Button).Tag, Type)), Form)
         CallByName(d, "Parameters", CallType.Set, mParameters)
         d.ShowDialog()
+        d.Dispose()
         mGrid.Refresh()
     End Sub
 

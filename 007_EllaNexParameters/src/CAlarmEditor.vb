@@ -33,6 +33,7 @@ Public Class CAlarmEditor
 				value = lAlarmEditorForm.Value
 
 			End If
+			lAlarmEditorForm.Dispose()
 		End If
 
 		' Return the new value to the property grid if you picked a new one.

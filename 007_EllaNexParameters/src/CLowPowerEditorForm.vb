@@ -176,6 +176,7 @@ Public Class CLowPowerEditorForm
             ' Focus goes back to the list so its GotFocus handler enables the Edit button again.
             OperationModeListView.Focus()
         End If
+        frmOperationModeEditor.Dispose()
     End Sub
 
     Private Sub ScheduleListRefresh()
@@ -341,6 +342,7 @@ Public Class CLowPowerEditorForm
                     mTemporaryParameters.Parameter(CParameters.EParm.SyncSchedule) = frmSyncSchedule.Value()
                     ScheduleListRefresh()
                 End If
+                frmSyncSchedule.Dispose()
             Else
                 Dim frmSchedule As New CScheduleEditorForm
                 Dim index As Integer
@@ -354,6 +356,7 @@ Public Class CLowPowerEditorForm
                     mTemporaryParameters.Parameter(CParameters.EParm.Schedule0Period + index) = frmSchedule.Value()
                     ScheduleListRefresh()
                 End If
+                frmSchedule.Dispose()
             End If
             ScheduleListView.Focus()
         End If
@@ -383,6 +386,7 @@ Public Class CLowPowerEditorForm
             mTemporaryParameters.Parameter(CParameters.EParm.ScheduleOffsetSecs) = frmScheduleOffsetEditor.ScheduleOffset
             ScheduleOffsetRefresh()
         End If
+        frmScheduleOffsetEditor.Dispose()
     End Sub
 
     Private Sub ViewSchedulesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewSchedulesButton.Click
@@ -397,6 +401,7 @@ Public Class CLowPowerEditorForm
         If mISN <> 0 Then form.ISN = mISN
         form.ShowDialog()
         mISN = form.ISN
+        form.Dispose()
     End Sub
 
     Private Sub PowerModeListRefresh()
@@ -462,6 +467,7 @@ Public Class CLowPowerEditorForm
             End If
             PowerModeListView.Focus()
         End If
+        frmPowerModeEditor.Dispose()
     End Sub
 
 End Class
