@@ -202,7 +202,7 @@ Public Class CScheduleViewerForm
     End Sub
 
     Private Function AdjustTimeSpan() As TimeSpan
-        If AdjustTimeCheckBox.Checked Then
+        If AdjustTimeCheckBox.Checked AndAlso AdjustTimeComboBox.SelectedIndex >= 0 Then
             ' Index 14 gives +2 hours and index 0 gives -12 hours.
             Return New TimeSpan(AdjustTimeComboBox.SelectedIndex - 12, 0, 0)
         Else
