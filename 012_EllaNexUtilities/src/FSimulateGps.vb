@@ -172,7 +172,9 @@ Public Class FSimulateGps
             ' The resource name is resolved in this form's namespace. The image is loaded once and
             ' kept for later calls.
             Dim MapStream As Stream = ThisAssembly.GetManifestResourceStream(Me.GetType(), "WorldMap.gif")
-            mWorldMap = New Bitmap(MapStream)
+            Using Loaded As New Bitmap(MapStream)
+                mWorldMap = New Bitmap(Loaded)
+            End Using
             MapStream.Close()
         End If
         g.DrawImage(mWorldMap, 0, 0, Width, Height)
@@ -459,6 +461,7 @@ Public Class FSimulateGps
     End Sub
 
     Private Sub SpeedNumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SpeedNumericUpDown.ValueChanged
+        UpdateAdjustedPosition(False)
         mSpeed = SpeedNumericUpDown.Value
         If Not mUpdateSpeed Then
             mUpdateSpeed = True
@@ -473,6 +476,7 @@ Public Class FSimulateGps
     End Sub
 
     Private Sub HeadingNumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles HeadingNumericUpDown.ValueChanged
+        UpdateAdjustedPosition(False)
         mHeading = HeadingNumericUpDown.Value
         If Not mUpdateHeading Then
             ' Keeps the radio handler from snapping the box to a multiple of 45, for example
