@@ -643,22 +643,22 @@ Public Class TerminalInstallerForm
     Private Function GetMatchingFiles(ByVal Product As String, ByVal [Variant] As String, ByVal HardwareVersion As Integer, ByVal HardwareRevision As Integer, ByVal ModelCode As Integer) As DataTable
 
         Dim OleDbDataSet As Data.DataSet
-        Dim MyString As String = "SELECT * FROM [Products$] WHERE Product='{0}'"
+        Dim MyQuery As String = "SELECT * FROM [Products$] WHERE Product='{0}'"
         ' Worked patterns: version 0x1A with revision 0 gives LIKE '%0x1A%', and with revision 3
         ' gives '%0x1A.3%'. Model code 0x2F gives '%DCC02F%', and model code 0 matches the literal
         ' text DCCXXX.
         If HardwareRevision = 0 Then
-            MyString += " AND [Hardware Versions] LIKE '%0x{2:X2}%'"
+            MyQuery += " AND [Hardware Versions] LIKE '%0x{2:X2}%'"
         Else
-            MyString += " AND [Hardware Versions] LIKE '%0x{2:X2}.{3}%'"
+            MyQuery += " AND [Hardware Versions] LIKE '%0x{2:X2}.{3}%'"
         End If
         If [Variant] IsNot Nothing Then
-            MyString += " AND Variant='{1}'"
+            MyQuery += " AND Variant='{1}'"
         End If
         If ModelCode = 0 Then
-            MyString += " AND [Model Codes] LIKE '%DCCXXX%'"
+            MyQuery += " AND [Model Codes] LIKE '%DCCXXX%'"
         Else
-            MyString += " AND [Model Codes] LIKE '%DCC{4:X3}%'"
+            MyQuery += " AND [Model Codes] LIKE '%DCC{4:X3}%'"
         End If
 
         ' run the SQL command
@@ -666,7 +666,7 @@ Public Class TerminalInstallerForm
             ' Arguments in order are {0} product, {1} variant, {2} hardware version, {3} revision,
             ' {4} model code. Quotes are doubled so names containing an apostrophe stay inside the
             ' SQL literal.
-            OleDbDataSet = QueryConfigurationFile(String.Format(MyString, If(Product, "").Replace("'", "''"), If([Variant], "").Replace("'", "''"), HardwareVersion, HardwareRevision, ModelCode))
+            OleDbDataSet = QueryConfigurationFile(String.Format(MyQuery, If(Product, "").Replace("'", "''"), If([Variant], "").Replace("'", "''"), HardwareVersion, HardwareRevision, ModelCode))
             If OleDbDataSet Is Nothing Then
                 Return Nothing
             Else
@@ -837,11 +837,11 @@ Public Class TerminalInstallerForm
     ''' </summary>
     Private Function GetIntegerOption(ByVal OptionString As String, ByVal DefaultValue As Integer) As Integer
 
-        Dim MyString As String = GetOption(OptionString)
+        Dim MyOptionValue As String = GetOption(OptionString)
         GetIntegerOption = DefaultValue
-        If MyString IsNot Nothing Then
+        If MyOptionValue IsNot Nothing Then
             Try
-                GetIntegerOption = Integer.Parse(MyString)
+                GetIntegerOption = Integer.Parse(MyOptionValue)
             Catch ex As Exception
             End Try
         End If
@@ -1067,9 +1067,9 @@ Public Class TerminalInstallerForm
     End Sub
 
     Private Delegate Sub UpdateFileStateInvoker(ByVal Filename As String, ByVal State As EFileState)
-    Private Sub mLoadConfigFiles_OnFileState(ByVal File As String, ByVal State As EFileState) Handles mLoadConfigFiles.OnFileState
+    Private Sub mLoadConfigFiles_OnFileState(ByVal Filename As String, ByVal State As EFileState) Handles mLoadConfigFiles.OnFileState
 
-        UpdateFileStateThreadSafe(File, State)
+        UpdateFileStateThreadSafe(Filename, State)
 
     End Sub
 
@@ -1450,19 +1450,19 @@ Public Class TerminalInstallerForm
 
     Private Sub WriteCSV()
 
-        Dim MyString As String = ""
+        Dim MyUserName As String = ""
         Try
             ' If the user or domain lookup throws, the field is left empty or holds just the user
             ' name.
-            MyString = Environment.UserName
-            MyString = Environment.UserDomainName + "\" + MyString
+            MyUserName = Environment.UserName
+            MyUserName = Environment.UserDomainName + "\" + MyUserName
         Catch ex As Exception
         End Try
 
         ' Hex fields use at least two digits, so version 26 is written as "0x1A" and model code
         ' 300 as "0x12C". Free-text fields have their commas removed so they stay in one column.
         Dim MyText As New StringBuilder(String.Format("{0:yyyy-MM-dd HH:mm:ss},{1},{2},{3},{4},{5},{6},0x{7:X2},0x{8:X2},{9},{10},{11}", _
-        Now, SystemInformation.ComputerName, MyString, RemoveCommas(mConfigVersion), RemoveCommas(mProduct), RemoveCommas(mVariant), mISN, mHardwareVersion, mModelCode, mInstallWarn, RemoveCommas(mTestName), mTestFail))
+        Now, SystemInformation.ComputerName, MyUserName, RemoveCommas(mConfigVersion), RemoveCommas(mProduct), RemoveCommas(mVariant), mISN, mHardwareVersion, mModelCode, mInstallWarn, RemoveCommas(mTestName), mTestFail))
         For i As Integer = 0 To MAXINSTALLFILE
             Dim MyFile As CInstallFile
             MyFile = mInstallFile(i)
@@ -1728,10 +1728,10 @@ Public Class TerminalInstallerForm
     Private Function GetMatchingTests(ByVal Test As String) As DataTable
 
         Dim OleDbDataSet As Data.DataSet
-        Dim MyString As String = String.Format("SELECT * FROM [Tests$] WHERE Test='{0}'", If(Test, "").Replace("'", "''"))
+        Dim MyQuery As String = String.Format("SELECT * FROM [Tests$] WHERE Test='{0}'", If(Test, "").Replace("'", "''"))
 
         ' run the SQL command
-        OleDbDataSet = QueryConfigurationFile(MyString)
+        OleDbDataSet = QueryConfigurationFile(MyQuery)
         If OleDbDataSet Is Nothing Then
             Return Nothing
         Else
@@ -1956,9 +1956,9 @@ Public Class TerminalInstallerForm
         ' Only required tests are counted, so optional tests never hold up or fail completion.
         ' Idle counts as unfinished, which means a required manual test waits for the operator or
         ' the timeout.
-        For Each Test In [Enum].GetValues(GetType(ETest))
-            If mTestEnable(Test) = ETestEnable.Required Then
-                Select Case mTestState(Test)
+        For Each MyTest As ETest In [Enum].GetValues(GetType(ETest))
+            If mTestEnable(MyTest) = ETestEnable.Required Then
+                Select Case mTestState(MyTest)
                     Case ETestState.Idle, ETestState.InProgress
                         AllComplete = False
                     Case ETestState.Failed
