@@ -189,8 +189,8 @@ Partial Public Class CCommandConsoleForm
 
     Private Sub GetRegistrySettings(ByRef Connect As Boolean, ByRef Remote As Boolean, ByRef PortNumber As Integer, ByRef Baud As Integer, ByRef Host As String, ByRef TcpPort As Integer)
         Dim Port As String
-        Dim Baud2 As String
-        Dim TcpPort2 As String
+        Dim BaudText As String
+        Dim TcpPortText As String
         Dim Number As String
 
         'Load Command Console Settings
@@ -212,24 +212,24 @@ Partial Public Class CCommandConsoleForm
         End If
 
         'Get baud
-        Baud2 = SubKey.GetValue("Baud", String.Empty).ToString
+        BaudText = SubKey.GetValue("Baud", String.Empty).ToString
         ' An empty baud defaults to 9600, and an empty TCP port defaults to 0. Connect defaults to
         ' True.
-        If Baud2.Length = 0 Then
+        If BaudText.Length = 0 Then
             Baud = 9600
         Else
-            Baud = CInt(Baud2)
+            Baud = CInt(BaudText)
         End If
 
         'Get host name
         Host = SubKey.GetValue("Host", String.Empty).ToString
 
         'Get TCP port
-        TcpPort2 = SubKey.GetValue("TcpPort", String.Empty).ToString
-        If TcpPort2.Length = 0 Then
+        TcpPortText = SubKey.GetValue("TcpPort", String.Empty).ToString
+        If TcpPortText.Length = 0 Then
             TcpPort = 0
         Else
-            TcpPort = CInt(TcpPort2)
+            TcpPort = CInt(TcpPortText)
         End If
 
         'Get remote flag
@@ -330,8 +330,8 @@ Partial Public Class CCommandConsoleForm
     Private Sub OpenScriptToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScriptRunToolStripMenuItem.Click
         If ScriptOpenFileDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Dim Filename As String = ScriptOpenFileDialog.FileName
-            Dim FilePath As String = CMailSlot.GetShortPath(Filename)
-            ExecuteCommand(String.Format("fopen {0}", FilePath), False)
+            Dim ShortFilePath As String = CMailSlot.GetShortPath(Filename)
+            ExecuteCommand(String.Format("fopen {0}", ShortFilePath), False)
 
             Dim SubKey As RegistryKey = Registry.CurrentUser.CreateSubKey(REGKEY)
             ' Stores the folder of the script, which LoadRegistrySettings restores into the open
@@ -343,20 +343,20 @@ Partial Public Class CCommandConsoleForm
     End Sub
 
     Private Sub StopScriptToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScriptStopToolStripMenuItem.Click
-        ExecuteCommand(String.Format("fclose 0"), False)
+        ExecuteCommand("fclose 0", False)
     End Sub
 
     Private Sub StartLogToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartLogToolStripMenuItem.Click
-        Dim Start As New CStartLogForm
-        Start.LogFilename = mLogFilename
-        If Start.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        Dim StartLogForm As New CStartLogForm
+        StartLogForm.LogFilename = mLogFilename
+        If StartLogForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim LogStream As FileStream = Nothing
             Try
                 ' The old log keeps running until this new file opens. On failure the new stream
                 ' is closed and the current log writer is left as it was.
-                LogStream = New FileStream(Start.LogFilename, Start.LogFileMode)
+                LogStream = New FileStream(StartLogForm.LogFilename, StartLogForm.LogFileMode)
                 ' Existing text is written first, so the writer appends new lines after it.
-                If Start.SaveHistory Then
+                If StartLogForm.SaveHistory Then
                     'Save the log contents to a stream
                     LogTextBox.SaveFile(LogStream, RichTextBoxStreamType.PlainText)
                 End If
@@ -375,7 +375,7 @@ Partial Public Class CCommandConsoleForm
             End If
             mLogWriter = New StreamWriter(LogStream)
 
-            mLogFilename = Start.LogFilename
+            mLogFilename = StartLogForm.LogFilename
             LogToolStripStatusLabel.Text = String.Format("Logging to {0}", Path.GetFileName(mLogFilename))
             LogToolStripStatusLabel.Visible = True
 
@@ -403,8 +403,8 @@ Partial Public Class CCommandConsoleForm
     Private Sub CurrentDirectoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ScriptCurrentDirectoryToolStripMenuItem.Click
         If DirectoryFolderBrowserDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Dim DirPath As String = DirectoryFolderBrowserDialog.SelectedPath
-            Dim DirName As String = CMailSlot.GetShortPath(DirPath)
-            ExecuteCommand(String.Format("cd {0}", DirName), False)
+            Dim ShortDirPath As String = CMailSlot.GetShortPath(DirPath)
+            ExecuteCommand(String.Format("cd {0}", ShortDirPath), False)
 
             Dim SubKey As RegistryKey = Registry.CurrentUser.CreateSubKey(REGKEY)
             SubKey.SetValue("CurrentPath", DirPath)

@@ -43,11 +43,11 @@ Public Class CommandToolStripTextBoxControl
             If Me.ForeColor.Equals(Color.Silver) Then
                 Return Nothing
             End If
-            Dim I As Integer = Me.Text.IndexOf(" "c)
-            If I = -1 Then
+            Dim SpaceIndex As Integer = Me.Text.IndexOf(" "c)
+            If SpaceIndex = -1 Then
                 Return Me.Text
             End If
-            Return Me.Text.Substring(0, I)
+            Return Me.Text.Substring(0, SpaceIndex)
         End Get
     End Property
 
@@ -106,9 +106,9 @@ Public Class CommandToolStripTextBoxControl
                 Else
                     CommandRoot = Me.Text
                 End If
-                Dim I As Integer
-                I = CommandRoot.IndexOf(" "c)
-                If I = -1 Then
+                Dim SpaceIndex As Integer
+                SpaceIndex = CommandRoot.IndexOf(" "c)
+                If SpaceIndex = -1 Then
                     Dim Handled As Boolean = False
                     If mAutoComplete Then
                         RaiseEvent CommandStarted(CommandRoot, Handled)
@@ -197,19 +197,19 @@ Public Class CommandToolStripTextBoxControl
     End Function
 
     Private Function SelectNextParameter(ByVal InsertPoint As Integer) As Boolean
-        Dim I1, I0 As Integer
-        Dim stTemp As String = Me.Text
+        Dim ParameterEnd, ParameterStart As Integer
+        Dim CommandText As String = Me.Text
         If InsertPoint < 0 Then InsertPoint = 0
         ' Clamped because IndexOf throws when the start is past the end.
-        If InsertPoint > stTemp.Length Then InsertPoint = stTemp.Length
+        If InsertPoint > CommandText.Length Then InsertPoint = CommandText.Length
 
-        I0 = stTemp.IndexOf("<"c, InsertPoint)
-        If I0 = -1 Then Return False
-        I1 = stTemp.IndexOf(">"c, I0)
+        ParameterStart = CommandText.IndexOf("<"c, InsertPoint)
+        If ParameterStart = -1 Then Return False
+        ParameterEnd = CommandText.IndexOf(">"c, ParameterStart)
         ' For example, in "a <x>" from 0, this selects start 2, length 3.
-        If I0 <> -1 AndAlso I1 <> -1 AndAlso I0 < I1 Then
-            Me.SelectionStart = I0
-            Me.SelectionLength = I1 - I0 + 1
+        If ParameterStart <> -1 AndAlso ParameterEnd <> -1 AndAlso ParameterStart < ParameterEnd Then
+            Me.SelectionStart = ParameterStart
+            Me.SelectionLength = ParameterEnd - ParameterStart + 1
             Return True
         End If
         Return False
