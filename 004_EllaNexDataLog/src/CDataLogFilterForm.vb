@@ -245,6 +245,6 @@ Public Class CDataLogFilterForm
     Private Sub ForceNumericValidation(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SequenceEndNumericUpDown.Validated, SequenceStartNumericUpDown.Validated
         Dim MyNumericUpDown As NumericUpDown = sender
         ' Reading Value commits any typed text before the properties read it.
-        Dim x As Double = MyNumericUpDown.Value
+        Dim CommittedValue As Double = MyNumericUpDown.Value
     End Sub
 End Class

@@ -307,11 +307,11 @@ Public Class CDataLogForm
     ''' The current path is used as the starting file name. Nothing is returned on cancel, so the
     ''' caller keeps the existing file.
     ''' </summary>
-    Private Function GetFilePath(ByVal Description As String, ByVal Extension As String, ByVal InitialDirectory As String) As String
+    Private Function GetFilePath(ByVal Description As String, ByVal Extension As String, ByVal InitialFilePath As String) As String
 
         Dim dialog As New OpenFileDialog
 
-        If Not InitialDirectory Is Nothing Then dialog.FileName = InitialDirectory
+        If Not InitialFilePath Is Nothing Then dialog.FileName = InitialFilePath
         dialog.Filter = String.Format("{0} files (*.{1})|*.{1}|All files (*.*)|*.*", Description, Extension)
 
         If dialog.ShowDialog(Me) <> DialogResult.OK Then
@@ -535,19 +535,19 @@ Public Class CDataLogForm
         If GoogleMapExists() Then
 
             Try
-                Dim filePath As String
-                Dim fileName As String
+                Dim kmlFilePath As String
+                Dim tempFilePath As String
 
                 ' GetTempFileName creates an empty .tmp file. Moving it to a .kml name keeps the
                 ' name unique, and the move throws if that .kml already exists.
-                fileName = System.IO.Path.GetTempFileName
-                filePath = System.IO.Path.Combine(System.IO.Path.GetTempPath, System.IO.Path.GetFileNameWithoutExtension(fileName) & ".kml")
-                System.IO.File.Move(fileName, filePath)
+                tempFilePath = System.IO.Path.GetTempFileName
+                kmlFilePath = System.IO.Path.Combine(System.IO.Path.GetTempPath, System.IO.Path.GetFileNameWithoutExtension(tempFilePath) & ".kml")
+                System.IO.File.Move(tempFilePath, kmlFilePath)
 
-                Messages.CDataLogExport.ExportKML(filePath, mDataTable, "Data Log", Nothing, True, True)
+                Messages.CDataLogExport.ExportKML(kmlFilePath, mDataTable, "Data Log", Nothing, True, True)
 
                 ' Opens the file with whatever program is associated with .kml.
-                EllaNex.Utilities.ShellExecute.ShellExecute(filePath)
+                EllaNex.Utilities.ShellExecute.ShellExecute(kmlFilePath)
 
             Catch er As Exception
                 MessageBox.Show("An error occured while attempting to view in Google Earth:" & vbCr & vbCr & er.Message, "Data Log", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -78,7 +78,7 @@ Public Class FDataLogFilter
                 Return Convert.ToUInt32(SequenceEndNumericUpDown.Value)
             Else
                 ' UInteger.MaxValue means no upper sequence limit.
-                Return Convert.ToUInt32(4294967295L)
+                Return UInteger.MaxValue
             End If
         End Get
     End Property
