@@ -196,16 +196,16 @@ Public Class CDapSubmit
 	Friend Sub UpdateValidFields(ByVal Protocol As EProtocol, ByVal UTCTime As DateTime)
         ' Validity counts from the deferred delivery time when set, else from the estimated
         ' gateway time.
-        Dim MyNow As DateTime = DeferredDeliveryTime
+        Dim MyBaseTime As DateTime = DeferredDeliveryTime
 
-        If MyNow = Nothing Then MyNow = UTCTime
+        If MyBaseTime = Nothing Then MyBaseTime = UTCTime
 
 		Select Case Protocol
 			Case EProtocol.DAP
 				' An explicit validity time wins over lifetime. Example: lifetime 30 with base
 				' 10:00 gives validity 10:30.
 				If mSubmit.rq.lifetime <> Dapc.LifetimeNone AndAlso mSubmit.rq.validity_time.Date = Nothing Then
-                    mSubmit.rq.validity_time.Date = MyNow.AddMinutes(mSubmit.rq.lifetime)
+                    mSubmit.rq.validity_time.Date = MyBaseTime.AddMinutes(mSubmit.rq.lifetime)
                 End If
                 mSubmit.rq.lifetime = Dapc.LifetimeNone
 
@@ -213,7 +213,7 @@ Public Class CDapSubmit
                 ' An explicit lifetime wins. Example: validity 10:30 with base 10:00:20 is 29.67
                 ' minutes, rounded up to 30.
                 If mSubmit.rq.lifetime = Dapc.LifetimeNone AndAlso mSubmit.rq.validity_time.Date <> Nothing Then
-                    Dim Span As Double = Math.Ceiling(mSubmit.rq.validity_time.Date.Subtract(MyNow).TotalMinutes)
+                    Dim Span As Double = Math.Ceiling(mSubmit.rq.validity_time.Date.Subtract(MyBaseTime).TotalMinutes)
                     ' A span outside 1 to 32767, including a validity time already past, leaves
                     ' lifetime 0.
                     If Span > 0 AndAlso Span < 32768 Then

@@ -78,12 +78,12 @@ Public Class CDapMessage
         Get
             ' Two upper-case hex digits per byte, for example bytes 10 and 255 give "0AFF".
             Dim ReturnString As New StringBuilder
-            Dim ByteString() As Byte = Me.mDapMessage.user_data
+            Dim DataBytes() As Byte = Me.mDapMessage.user_data
             Dim i As Integer
 
-            If ByteString IsNot Nothing Then
-                For i = 0 To ByteString.Length - 1
-                    ReturnString.Append(ByteString(i).ToString("X2"))
+            If DataBytes IsNot Nothing Then
+                For i = 0 To DataBytes.Length - 1
+                    ReturnString.Append(DataBytes(i).ToString("X2"))
                 Next
             End If
 

@@ -48,58 +48,58 @@ Public Class CDapSession
 
 		' Validity fields must be final before the structures are copied to unmanaged memory
 		' below.
-		For Each DapSubmitEvent As CDapSubmit In DapSubmits
-			DapSubmitEvent.UpdateValidFields(mProtocol, UTCTime)
+		For Each DapSubmit As CDapSubmit In DapSubmits
+			DapSubmit.UpdateValidFields(mProtocol, UTCTime)
 		Next
 
-		Dim Submit0 As CDapSubmit
-		Dim Submit1 As CDapSubmit
-		Dim ptr As IntPtr
+		Dim ThisSubmit As CDapSubmit
+		Dim NextSubmit As CDapSubmit
+		Dim NextPtr As IntPtr
 
 		Try
 			' Built from the tail back. Each copy taken by StructureToPtr must already hold its
 			' own next pointer, so item i+1 is linked before it is copied.
 			For i As Integer = DapSubmits.Count - 2 To 0 Step -1
-				Submit0 = DapSubmits(i)
-				Submit1 = DapSubmits(i + 1)
-				ptr = Marshal.AllocHGlobal(Marshal.SizeOf(Submit1.mSubmit))
-				Marshal.StructureToPtr(Submit1.mSubmit, ptr, False)
-				Submit0.mSubmit.next = ptr
+				ThisSubmit = DapSubmits(i)
+				NextSubmit = DapSubmits(i + 1)
+				NextPtr = Marshal.AllocHGlobal(Marshal.SizeOf(NextSubmit.mSubmit))
+				Marshal.StructureToPtr(NextSubmit.mSubmit, NextPtr, False)
+				ThisSubmit.mSubmit.next = NextPtr
 			Next
 
-			Submit0 = DapSubmits(0)
+			ThisSubmit = DapSubmits(0)
 			' Only the head is passed; the native call follows the next chain.
-			result = Dapc.DAP_submit_message_exec(SessionPointer, Submit0.mSubmit)
+			result = Dapc.DAP_submit_message_exec(SessionPointer, ThisSubmit.mSubmit)
 
 			' With no gateway timestamp the estimate is stored; otherwise the gateway time resyncs
 			' the clock offset.
-			If Submit0.mSubmit.rs.timestamp.Date = Nothing Then
-				Submit0.mSubmit.rs.timestamp.Date = UTCTime
+			If ThisSubmit.mSubmit.rs.timestamp.Date = Nothing Then
+				ThisSubmit.mSubmit.rs.timestamp.Date = UTCTime
 			Else
-				UTCTime = Submit0.mSubmit.rs.timestamp.Date
+				UTCTime = ThisSubmit.mSubmit.rs.timestamp.Date
 			End If
 		Finally ' Undo all the messy pointer stuff
 			' Also walked from the tail. Reading back item i+1 overwrites its next field, so a
 			' forward walk would skip every item after the second.
 			For i As Integer = DapSubmits.Count - 2 To 0 Step -1
-				Submit0 = DapSubmits(i)
-				Submit1 = DapSubmits(i + 1)
-				ptr = Submit0.mSubmit.next
-				If Not (ptr = Nothing) Then
-					Submit1.mSubmit = Marshal.PtrToStructure(ptr, GetType(Dapc.DAP_submit_message))
-					Marshal.FreeHGlobal(ptr)
-					Submit1.mSubmit.next = Nothing
+				ThisSubmit = DapSubmits(i)
+				NextSubmit = DapSubmits(i + 1)
+				NextPtr = ThisSubmit.mSubmit.next
+				If Not (NextPtr = Nothing) Then
+					NextSubmit.mSubmit = Marshal.PtrToStructure(NextPtr, GetType(Dapc.DAP_submit_message))
+					Marshal.FreeHGlobal(NextPtr)
+					NextSubmit.mSubmit.next = Nothing
 
-					If Submit1.mSubmit.rs.timestamp.Date = Nothing Then
-						Submit1.mSubmit.rs.timestamp.Date = UTCTime
+					If NextSubmit.mSubmit.rs.timestamp.Date = Nothing Then
+						NextSubmit.mSubmit.rs.timestamp.Date = UTCTime
 					Else
-						UTCTime = Submit1.mSubmit.rs.timestamp.Date
+						UTCTime = NextSubmit.mSubmit.rs.timestamp.Date
 					End If
 				End If
 			Next
-			Submit0 = DapSubmits(0)
+			ThisSubmit = DapSubmits(0)
 			' Cleared so the head keeps no pointer to a freed block.
-			Submit0.mSubmit.next = Nothing
+			ThisSubmit.mSubmit.next = Nothing
 		End Try
 		Return result
 	End Function

@@ -164,17 +164,17 @@ Public Module Dapc
 
         Public Property user_data() As Byte()
             Get
-                Dim i As Integer
-                Dim rc() As Byte = Nothing
+                Dim dataLength As Integer
+                Dim dataCopy() As Byte = Nothing
                 ' Convert.ToInt32 throws OverflowException when user_data_len exceeds
                 ' Int32.MaxValue. A length above 2048 makes Array.Copy throw ArgumentException.
-                i = System.Convert.ToInt32(Me.user_data_len)
+                dataLength = System.Convert.ToInt32(Me.user_data_len)
                 ' Zero length returns Nothing rather than an empty array.
-                If i > 0 Then
-                    ReDim rc(i - 1)
-                    System.Array.Copy(userdata, rc, i)
+                If dataLength > 0 Then
+                    ReDim dataCopy(dataLength - 1)
+                    System.Array.Copy(userdata, dataCopy, dataLength)
                 End If
-                Return rc
+                Return dataCopy
             End Get
             Set(ByVal Value As Byte())
                 userdata = Value
