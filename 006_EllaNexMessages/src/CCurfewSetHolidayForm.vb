@@ -20,7 +20,7 @@ Public Class CCurfewSetHolidayForm
     '// Months.
     Public ReadOnly Property Months() As Integer
         Get
-            Dim Index As Integer
+            Dim lMonthIndex As Integer
             Dim lBase As Integer
             Dim lrc As Integer
 
@@ -30,8 +30,8 @@ Public Class CCurfewSetHolidayForm
                 ' Bit L is the L-th month from the base quarter's first month. With base 3, bits
                 ' 0-5 map to October through March, hence Mod 12. Relies on GetBaseMonth returning
                 ' 0 to 3.
-                Index = (lBase * 3 + L) Mod 12
-                If Me.MonthCheckedListBox.GetItemChecked(Index) Then lrc = lrc Or (1 << L)
+                lMonthIndex = (lBase * 3 + L) Mod 12
+                If Me.MonthCheckedListBox.GetItemChecked(lMonthIndex) Then lrc = lrc Or (1 << L)
             Next L
             Return lrc
         End Get
@@ -44,15 +44,15 @@ Public Class CCurfewSetHolidayForm
             ' are unchecked, a list index no longer equals the bit number.
             Dim lrc As New List(Of Integer)
             Dim lBase As Integer = GetBaseMonth()
-            Dim Index As Integer
+            Dim lMonthIndex As Integer
             For L = 0 To 5
-                Index = (lBase * 3 + L) Mod 12
-                If Me.MonthCheckedListBox.GetItemChecked(Index) Then
+                lMonthIndex = (lBase * 3 + L) Mod 12
+                If Me.MonthCheckedListBox.GetItemChecked(lMonthIndex) Then
                     Dim lDays As Integer = 0
                     For Each lDay In mHolidays
                         ' Bit d-1 marks day d. Holidays on January 1 and 31 give 1 Or (1 << 30) =
                         ' &H40000001.
-                        If Index = lDay.Month - 1 Then lDays = lDays Or (1 << (lDay.Day - 1))
+                        If lMonthIndex = lDay.Month - 1 Then lDays = lDays Or (1 << (lDay.Day - 1))
                     Next
                     lrc.Add(lDays)
                 End If
@@ -67,20 +67,20 @@ Public Class CCurfewSetHolidayForm
     ''' checked months don't fit such a pair.
     ''' </summary>
     Private Function GetBaseMonth() As Integer
-        Dim Index As Integer
-        Dim lOK(3) As Boolean
+        Dim lMonthIndex As Integer
+        Dim lQuarterChecked(3) As Boolean
 
-        For L1 = 0 To 3
-            For L2 = 0 To 2
-                If Me.MonthCheckedListBox.GetItemChecked(Index) Then lOK(L1) = True
-                Index += 1
-            Next L2
-        Next L1
+        For lQuarter = 0 To 3
+            For lMonthInQuarter = 0 To 2
+                If Me.MonthCheckedListBox.GetItemChecked(lMonthIndex) Then lQuarterChecked(lQuarter) = True
+                lMonthIndex += 1
+            Next lMonthInQuarter
+        Next lQuarter
 
-        If lOK(0) AndAlso Not lOK(2) AndAlso Not lOK(3) Then Return 0
-        If lOK(1) AndAlso Not lOK(0) AndAlso Not lOK(3) Then Return 1
-        If lOK(2) AndAlso Not lOK(0) AndAlso Not lOK(1) Then Return 2
-        If lOK(3) AndAlso Not lOK(1) AndAlso Not lOK(2) Then Return 3
+        If lQuarterChecked(0) AndAlso Not lQuarterChecked(2) AndAlso Not lQuarterChecked(3) Then Return 0
+        If lQuarterChecked(1) AndAlso Not lQuarterChecked(0) AndAlso Not lQuarterChecked(3) Then Return 1
+        If lQuarterChecked(2) AndAlso Not lQuarterChecked(0) AndAlso Not lQuarterChecked(1) Then Return 2
+        If lQuarterChecked(3) AndAlso Not lQuarterChecked(1) AndAlso Not lQuarterChecked(2) Then Return 3
         Return -1
     End Function
 
@@ -105,14 +105,14 @@ Public Class CCurfewSetHolidayForm
         Dim lError As Boolean
         Dim lUpdate As Boolean
 
-        Dim L1 As Date = Me.HolidayMonthCalendar.SelectionStart
-        Do While L1 <= Me.HolidayMonthCalendar.SelectionEnd
+        Dim lDay As Date = Me.HolidayMonthCalendar.SelectionStart
+        Do While lDay <= Me.HolidayMonthCalendar.SelectionEnd
             ' Holidays are kept in 1980, a leap year, so equality compares only month and day and
             ' February 29 stays valid.
-            Dim L2 As New Date(1980, L1.Month, L1.Day)
+            Dim lHoliday As New Date(1980, lDay.Month, lDay.Day)
             Dim lFound As Boolean = False
             For Each lItem In mHolidays
-                If L2 = lItem Then
+                If lHoliday = lItem Then
                     lFound = True
                     Exit For
                 End If
@@ -120,14 +120,14 @@ Public Class CCurfewSetHolidayForm
             ' Dates already present are skipped silently. Dates in unchecked months produce one
             ' message after the loop.
             If Not lFound Then
-                If Me.MonthCheckedListBox.GetItemChecked(L2.Month - 1) Then
+                If Me.MonthCheckedListBox.GetItemChecked(lHoliday.Month - 1) Then
                     lUpdate = True
-                    mHolidays.Add(L2)
+                    mHolidays.Add(lHoliday)
                 Else
                     lError = True
                 End If
             End If
-            L1 = L1.AddDays(1)
+            lDay = lDay.AddDays(1)
         Loop
 
         If lError Then MessageBox.Show("The month must be enabled before this date can be added.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -190,21 +190,21 @@ Public Class CCurfewSetHolidayForm
         mDisableUpdate = True
 
         '// Use the calendar cursor. 
-        Dim L1 As Date = Me.HolidayMonthCalendar.SelectionStart
+        Dim lDay As Date = Me.HolidayMonthCalendar.SelectionStart
         ' Each selection change raises SelectedIndexChanged, and mDisableUpdate stops it from
         ' resetting the calendar range read here. Every earlier selection is cleared first.
         Me.HolidayListBox.SelectedIndex = -1
-        Do While L1 <= Me.HolidayMonthCalendar.SelectionEnd
+        Do While lDay <= Me.HolidayMonthCalendar.SelectionEnd
             '// Standardize the year to 1980.
-            Dim L2 As New Date(1980, L1.Month, L1.Day)
-            For L3 = 0 To mHolidays.Count - 1
-                If L2 = mHolidays(L3) Then
+            Dim lHoliday As New Date(1980, lDay.Month, lDay.Day)
+            For lHolidayIndex = 0 To mHolidays.Count - 1
+                If lHoliday = mHolidays(lHolidayIndex) Then
                     '// If a match is found, select the item.
-                    Me.HolidayListBox.SetSelected(L3, True)
+                    Me.HolidayListBox.SetSelected(lHolidayIndex, True)
                     Exit For
                 End If
-            Next L3
-            L1 = L1.AddDays(1)
+            Next lHolidayIndex
+            lDay = lDay.AddDays(1)
         Loop
 
         '// Enable updating.

@@ -311,7 +311,6 @@ Public Class CDataLogDataGrid
         ' Fills data table with contents of data log.
         '---------------------------------------------------------------------------------------
         Dim i As Integer
-        Dim PollFields As New Collection
         ' To find which running counters were used we'll use a bit array...
         Dim CounterBitArray As New BitArray(256)
         Dim LogDataRow As DataRow

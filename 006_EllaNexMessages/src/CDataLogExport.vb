@@ -266,7 +266,7 @@ Public Class CDataLogExport
                     objFileWriter.WriteLine(String.Format("{0}    <Folder>", Tab))
                     objFileWriter.WriteLine(String.Format("{0}      <name>Tracks</name>", Tab))
 
-                    Dim NewTrack As Boolean = False
+                    Dim TrackOpen As Boolean = False
                     Dim TrackCount As Integer = 0
                     Dim LastLatitude As Double = 0
                     Dim LastLongitude As Double = 0
@@ -288,8 +288,8 @@ Public Class CDataLogExport
                                     ' track, so jumps and standstills split the line into separate
                                     ' Track placemarks.
                                     If (Distance > 0.02) AndAlso (Distance < 10) Then
-                                        If Not NewTrack Then
-                                            NewTrack = True
+                                        If Not TrackOpen Then
+                                            TrackOpen = True
                                             TrackCount += 1
                                             objFileWriter.WriteLine(String.Format("{0}      <Placemark>", Tab))
                                             objFileWriter.WriteLine(String.Format("{0}        <name>Track {1}</name>", Tab, TrackCount))
@@ -303,8 +303,8 @@ Public Class CDataLogExport
                                         End If
                                         objFileWriter.WriteLine(String.Format(CultureInfo.InvariantCulture, "{0}            {1},{2},0", Tab, Longitude, Latitude))
                                     Else
-                                        If NewTrack Then
-                                            NewTrack = False
+                                        If TrackOpen Then
+                                            TrackOpen = False
                                             objFileWriter.WriteLine(String.Format("{0}          </coordinates>", Tab))
                                             objFileWriter.WriteLine(String.Format("{0}        </LineString>", Tab))
                                             objFileWriter.WriteLine(String.Format("{0}      </Placemark>", Tab))
@@ -321,7 +321,7 @@ Public Class CDataLogExport
 
                     ' A track still open when the rows run out must be closed here to keep the KML
                     ' well formed.
-                    If NewTrack Then
+                    If TrackOpen Then
                         objFileWriter.WriteLine(String.Format("{0}          </coordinates>", Tab))
                         objFileWriter.WriteLine(String.Format("{0}        </LineString>", Tab))
                         objFileWriter.WriteLine(String.Format("{0}      </Placemark>", Tab))
@@ -383,8 +383,7 @@ Public Class CDataLogExport
 
         Dim a As Double = Math.Sin(dLat / 2) * Math.Sin(dLat / 2) + Math.Cos(lat1) * Math.Cos(lat2) * Math.Sin(dLon / 2) * Math.Sin(dLon / 2)
         Dim c As Double = 2 * Math.Atan2(Math.Sqrt(a), Math.Sqrt(1 - a))
-        Dim d As Double = 6371 * c
-        Return d
+        Return 6371 * c
     End Function
 
 End Class

@@ -47,18 +47,18 @@ Public Class CDataLogPollQueryForm
 
     Public ReadOnly Property StartTime() As UInt32
         Get
-            Dim compare_time As DateTime
+            Dim start_time As DateTime
 
-            compare_time = StartDatePicker.Value.Date
-            compare_time = compare_time.Add(StartTimePicker.Value.TimeOfDay)
+            start_time = StartDatePicker.Value.Date
+            start_time = start_time.Add(StartTimePicker.Value.TimeOfDay)
             ' Index 12 is GMT+00:00, so this shifts the entered local time to UTC; GMT-05:00
             ' (index 7) adds 5 hours. A result before 1980-01-01 gives negative seconds, and
             ' Convert.ToUInt32 then throws.
-            compare_time = compare_time.AddHours(12 - AdjustTimeComboBox.SelectedIndex)
+            start_time = start_time.AddHours(12 - AdjustTimeComboBox.SelectedIndex)
 
             Dim origin As New DateTime(1980, 1, 1)
 
-            Return Convert.ToUInt32(compare_time.Subtract(origin).TotalSeconds)
+            Return Convert.ToUInt32(start_time.Subtract(origin).TotalSeconds)
         End Get
     End Property
 

@@ -24,11 +24,11 @@ Public Class CDecodePoll
     End Sub
 
     Private Sub LoadResource(ByVal ResourceName As String)
-        Dim ass As Assembly = System.Reflection.Assembly.GetExecutingAssembly
+        Dim ExecutingAssembly As Assembly = System.Reflection.Assembly.GetExecutingAssembly
         ' The resource name is looked up in the namespace of this class.
-        Dim s As System.IO.Stream = ass.GetManifestResourceStream(Me.GetType, ResourceName)
-        mCustomPoll = CCustomPoll.Load(s, "resource")
-        s.Close()
+        Dim ResourceStream As System.IO.Stream = ExecutingAssembly.GetManifestResourceStream(Me.GetType, ResourceName)
+        mCustomPoll = CCustomPoll.Load(ResourceStream, "resource")
+        ResourceStream.Close()
         mStolenBits = mCustomPoll.GetNumberOfStolenBits
     End Sub
 
@@ -89,8 +89,8 @@ Public Class CDecodePoll
     Private Function DecodePoll(ByVal PollMessage As CPollMessage, ByVal ControlWord As Int32, ByVal DestinationAddress As Int32, ByVal MessageDescriptor As Int32, ByVal UserData As String, ByVal AppResponseFlag As Boolean) As Collection
         Dim Fields As New Collection
         Dim bits As Int32, phrasebits As Int32, BitIndex As Int32
-        Dim db As Double
-        Dim lg As Int64
+        Dim ScaledValue As Double
+        Dim RawValue As Int64
         Dim bytes() As Byte = CUtilities.HexToBytes(UserData)
         Dim bBytes As New CBytes
 
@@ -124,53 +124,53 @@ Public Class CDecodePoll
 
         BitIndex = 0
         For Each field As CPollField In PollMessage.PollFields
-            lg = bBytes.GetValue(field.Signed, BitIndex, field.Size)
+            RawValue = bBytes.GetValue(field.Signed, BitIndex, field.Size)
             ' A raw value of 250 with multiplier 1, divisor 10 and offset -5 gives 20.
-            db = (lg * field.OutputMultiplier) / field.OutputDivisor + field.OutputOffset
-            Dim dsf As New CDecodedField
-            dsf.Name = field.Name
-            dsf.Units = field.Units
+            ScaledValue = (RawValue * field.OutputMultiplier) / field.OutputDivisor + field.OutputOffset
+            Dim DecodedField As New CDecodedField
+            DecodedField.Name = field.Name
+            DecodedField.Units = field.Units
             ' A value out of range for the target type stores "Error" instead. The field is still
             ' added and its bits still skipped, so later fields stay aligned.
             Try
                 Select Case field.Type
                     Case EFieldType.None
-                        dsf.Value = Nothing
+                        DecodedField.Value = Nothing
                     Case EFieldType.Boolean
-                        dsf.Value = CBool(db)
+                        DecodedField.Value = CBool(ScaledValue)
                     Case EFieldType.Number
-                        dsf.Value = CByte(db)
+                        DecodedField.Value = CByte(ScaledValue)
                     Case EFieldType.SignedNumber
                         If field.Signed Then
-                            dsf.Value = CShort(db)
+                            DecodedField.Value = CShort(ScaledValue)
                         Else
-                            dsf.Value = CUShort(db)
+                            DecodedField.Value = CUShort(ScaledValue)
                         End If
                     Case EFieldType.LongNumber
                         If field.Signed Then
-                            dsf.Value = CInt(db)
+                            DecodedField.Value = CInt(ScaledValue)
                         Else
-                            dsf.Value = CUInt(db)
+                            DecodedField.Value = CUInt(ScaledValue)
                         End If
                     Case EFieldType.VeryLongNumber
                         If field.Signed Then
-                            dsf.Value = CLng(db)
+                            DecodedField.Value = CLng(ScaledValue)
                         Else
-                            dsf.Value = CULng(db)
+                            DecodedField.Value = CULng(ScaledValue)
                         End If
                     Case EFieldType.FloatingPoint
                         Dim FixedFormat As String = String.Format("F{0}", field.Scale)
                         ' Rounds to Scale places through text, with the invariant culture so the
                         ' decimal point parses on any locale. Scale 2 turns 3.14159 into 3.14.
-                        dsf.Value = Decimal.Parse(db.ToString(FixedFormat, System.Globalization.CultureInfo.InvariantCulture), System.Globalization.CultureInfo.InvariantCulture)
+                        DecodedField.Value = Decimal.Parse(ScaledValue.ToString(FixedFormat, System.Globalization.CultureInfo.InvariantCulture), System.Globalization.CultureInfo.InvariantCulture)
                     Case EFieldType.Void
-                        dsf.Value = db
+                        DecodedField.Value = ScaledValue
                     Case Else
                 End Select
             Catch ex As Exception
-                dsf.Value = "Error"
+                DecodedField.Value = "Error"
             End Try
-            Fields.Add(dsf)
+            Fields.Add(DecodedField)
             BitIndex = BitIndex + field.Size
         Next
         '
@@ -178,17 +178,17 @@ Public Class CDecodePoll
         '
         phrasebits = bits - BitIndex
         If phrasebits > 0 Then
-            Dim dsf As New CDecodedField
+            Dim DecodedField As New CDecodedField
             Dim requestID As Int32
-            dsf.Name = "Phrase"
-            dsf.Value = DecodeReturnText(bBytes, BitIndex, , requestID)
-            Fields.Add(dsf)
+            DecodedField.Name = "Phrase"
+            DecodedField.Value = DecodeReturnText(bBytes, BitIndex, , requestID)
+            Fields.Add(DecodedField)
             ' A request number of 0 adds no RequestID field.
             If requestID <> 0 Then
-                dsf = New CDecodedField
-                dsf.Name = "RequestID"
-                dsf.Value = requestID
-                Fields.Add(dsf)
+                DecodedField = New CDecodedField
+                DecodedField.Name = "RequestID"
+                DecodedField.Value = requestID
+                Fields.Add(DecodedField)
             End If
         End If
 
@@ -198,7 +198,7 @@ Public Class CDecodePoll
     Public Function DecodeReturnText(ByVal DataBytes As CBytes, ByVal BitIndex As Int32, Optional ByVal MaxBits As Int32 = 0, Optional ByRef RequestID As Int32 = Nothing) As String
         ' The phrase number is just wide enough for the dictionary size.
         Dim PhraseBits As Int32 = CBytes.GetBitCount(mCustomPoll.TextDictionary.ReturnPhrases.Count)
-        Dim bits As Int32 = 0 + PhraseBits
+        Dim bits As Int32 = PhraseBits
 
         If MaxBits > 0 AndAlso bits > MaxBits Then Return String.Empty
         ' Phrase numbers are stored one-based. A 0, or a number past the dictionary, yields an
@@ -207,8 +207,8 @@ Public Class CDecodePoll
         BitIndex = BitIndex + PhraseBits
 
         If PhraseNumber < 0 OrElse PhraseNumber >= mCustomPoll.TextDictionary.ReturnPhrases.Count Then Return String.Empty
-        Dim rp As CReturnPhrase = mCustomPoll.TextDictionary.ReturnPhrases.Item(PhraseNumber)
-        If rp.RequestID Then
+        Dim ReturnPhrase As CReturnPhrase = mCustomPoll.TextDictionary.ReturnPhrases.Item(PhraseNumber)
+        If ReturnPhrase.RequestID Then
             ' The request number takes five bits, so it ranges from 0 to 31.
             RequestID = DataBytes.GetInt(False, BitIndex, 5)
             BitIndex = BitIndex + 5
@@ -216,11 +216,11 @@ Public Class CDecodePoll
         End If
 
         Dim sb As New StringBuilder
-        For Each PhraseField As CPhraseField In rp.PhraseFields
+        For Each PhraseField As CPhraseField In ReturnPhrase.PhraseFields
             If TypeOf PhraseField Is CTextPhraseField Then
                 ' Add the text and continue!
-                Dim Text As CTextPhraseField = DirectCast(PhraseField, CTextPhraseField)
-                sb.Append(Text.Text)
+                Dim TextPhrase As CTextPhraseField = DirectCast(PhraseField, CTextPhraseField)
+                sb.Append(TextPhrase.Text)
             ElseIf TypeOf PhraseField Is CSymbolPhraseField Then
                 ' Get all symbols in the field
                 Dim SymbolPhrase As CSymbolPhraseField = DirectCast(PhraseField, CSymbolPhraseField)

@@ -629,30 +629,30 @@ Partial Public Class CSendMessageForm
     End Sub
 
     Private Sub AddCommand(ByVal Command As String)
-        Dim Text As String = Me.TerminalCommandTextBox.Text
+        Dim CommandText As String = Me.TerminalCommandTextBox.Text
         ' The insertion point is the end of the selection, so selected text is kept, not replaced.
         ' A point past the end (Mono's select-all on Focus counts CR LF twice) is the end.
-        Dim SelectionStart As Integer = Math.Min(Text.Length, Me.TerminalCommandTextBox.SelectionStart + Me.TerminalCommandTextBox.SelectionLength)
-        Dim NewLine As Integer = Text.IndexOf(vbCrLf, SelectionStart)
+        Dim InsertPoint As Integer = Math.Min(CommandText.Length, Me.TerminalCommandTextBox.SelectionStart + Me.TerminalCommandTextBox.SelectionLength)
+        Dim NextLineBreak As Integer = CommandText.IndexOf(vbCrLf, InsertPoint)
         Dim LineBreakBefore As Integer = -1
         ' LastIndexOf searches the three characters ending at the cursor for a CRLF, which is true
         ' when the cursor sits at the start of a line. For example, in "A" CRLF "B" with the
         ' cursor at 3, the CRLF at 1 is found and the command is inserted before "B". With the
         ' cursor in the first three characters, the command goes after the current line instead.
-        If SelectionStart >= 3 Then LineBreakBefore = Text.LastIndexOf(vbCrLf, SelectionStart, 3)
+        If InsertPoint >= 3 Then LineBreakBefore = CommandText.LastIndexOf(vbCrLf, InsertPoint, 3)
         If LineBreakBefore < 0 Then
             ' Not in a terminal dialog, insert at start of next line or end to text
-            If NewLine < 0 Then
+            If NextLineBreak < 0 Then
                 ' No complete lines after cursor
-                SelectionStart = Text.Length
+                InsertPoint = CommandText.Length
             Else
                 ' At start of next line after cursor
-                SelectionStart = NewLine + 2
+                InsertPoint = NextLineBreak + 2
             End If
         End If
-        Me.TerminalCommandTextBox.Text = Text.Insert(SelectionStart, Command & vbCrLf)
+        Me.TerminalCommandTextBox.Text = CommandText.Insert(InsertPoint, Command & vbCrLf)
         ' The parameter search starts where the command was inserted.
-        SelectNextParameter(SelectionStart)
+        SelectNextParameter(InsertPoint)
     End Sub
 
     Private Function TerminalErrorMessage() As String
@@ -688,15 +688,15 @@ Partial Public Class CSendMessageForm
 
 #End Region
 
-    Private Sub UpdateUserSize(ByVal Size As Integer)
-        If Size <= DPLUSMAXSIZE Then
+    Private Sub UpdateUserSize(ByVal ByteCount As Integer)
+        If ByteCount <= DPLUSMAXSIZE Then
             Me.UserSizeLabel.ForeColor = Color.Black
-        ElseIf Size <= GPRSMAXSIZE Then
+        ElseIf ByteCount <= GPRSMAXSIZE Then
             Me.UserSizeLabel.ForeColor = Color.Blue
         Else
             Me.UserSizeLabel.ForeColor = Color.Red
         End If
-        Me.UserSizeLabel.Text = String.Format("{0} bytes", Size)
+        Me.UserSizeLabel.Text = String.Format("{0} bytes", ByteCount)
     End Sub
 
     Private Sub UserAsciiTextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles UserAsciiTextBox.KeyPress

@@ -84,12 +84,12 @@ Public Class CDataLogInfoQueryForm
 
     Public ReadOnly Property Mask() As Integer
         Get
-            Static Index() As Integer = {1, 2, 7, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20}
+            Static LogTypeBit() As Integer = {1, 2, 7, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20}
             Dim Result As Integer = 0
 
             For I As Integer = 1 To LogTypeCheckedListBox.Items.Count - 1
                 If LogTypeCheckedListBox.GetItemChecked(I) Then
-                    Result = Result Or (1 << Index(I - 1))
+                    Result = Result Or (1 << LogTypeBit(I - 1))
                 End If
             Next
 

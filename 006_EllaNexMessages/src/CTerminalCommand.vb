@@ -31,12 +31,12 @@ Public Class CTerminalCommand
                 If Bytes IsNot Nothing Then
                     HexList.Add(BytesToHexString(Bytes))
                 End If
-            Catch x As IndexOutOfRangeException
+            Catch ex As IndexOutOfRangeException
                 ' A Word index past the end of the split line throws IndexOutOfRangeException,
                 ' which is why that exception is reported as missing parameters.
                 ErrorList.Add(String.Format("Too few parameters. Line {0:d}:""{1:s}""", LineNumber, CommandLine))
-            Catch x As Exception
-                ErrorList.Add(String.Format("{1:s} Line {0:d}:""{2:s}""", LineNumber, x.Message, CommandLine))
+            Catch ex As Exception
+                ErrorList.Add(String.Format("{1:s} Line {0:d}:""{2:s}""", LineNumber, ex.Message, CommandLine))
             End Try
         Next
 
@@ -75,15 +75,10 @@ Public Class CTerminalCommand
                     ' The bytes after hex are sent exactly as given, so "# hex" with nothing after
                     ' it yields an empty message, written as 00FF.
                     If Word(1) = "hex" Then
-                        Dim low As Integer
-                        Dim high As Integer
                         Dim i As Integer
                         Dim B(Word.Length - 3) As Byte
 
-                        low = 2
-                        high = Word.Length - 1
-
-                        For i = low To high
+                        For i = 2 To Word.Length - 1
                             B(i - 2) = Byte.Parse(Word(i), Globalization.NumberStyles.AllowHexSpecifier)
                         Next
                         Return B
@@ -827,7 +822,6 @@ Public Class CTerminalCommand
                     B(2) = 0
                     B(3) = 0
                     B(3) = Byte.Parse(Word(1), Globalization.NumberStyles.AllowHexSpecifier)
-                    Dim length As Integer = Word.Length
                     ' The value is every word after the index, rejoined with single spaces. It may
                     ' contain spaces, but never leading, trailing or repeated ones, since those
                     ' were collapsed above. Without a value the line fails as too few parameters.
@@ -1003,15 +997,15 @@ Public Class CTerminalCommand
                     B(7) = 0
                     ' Entry positions in these tables are the byte values, and HexToCommand
                     ' repeats both tables, so the order must match there.
-                    Dim cAliases() As String = {"none", "new", "del", "en", "dis", "set", "get"}
-                    Dim aAliases() As String = {"none", "wracs", "rdacs", "wrao", "rdao", "cksm", "size", "ver", "lock"}
+                    Dim CommandAliases() As String = {"none", "new", "del", "en", "dis", "set", "get"}
+                    Dim AttributeAliases() As String = {"none", "wracs", "rdacs", "wrao", "rdao", "cksm", "size", "ver", "lock"}
                     B(3) = Byte.Parse(Word(1), Globalization.NumberStyles.AllowHexSpecifier)
-                    B(4) = AliasToByte(Word(2), cAliases)
+                    B(4) = AliasToByte(Word(2), CommandAliases)
                     ' Only en, dis, set, get and numeric commands above 2 take an attribute word,
                     ' and only set (5) also takes a 16-bit value at byte 6. none, new and del
                     ' leave bytes 5 to 7 zero.
                     If B(4) > 2 Then
-                        B(5) = AliasToByte(Word(3), aAliases)
+                        B(5) = AliasToByte(Word(3), AttributeAliases)
                         If B(4) = 5 Then
                             ShortToBytes(UInt16.Parse(Word(4), Globalization.NumberStyles.AllowHexSpecifier), B, 6)
                         End If
@@ -1026,14 +1020,14 @@ Public Class CTerminalCommand
                     ' typing 0, which parses as hex. The unnamed type entries hold their own index
                     ' in hex, so "8" or "0e" gives the same byte whether matched as an alias or
                     ' parsed.
-                    Dim m() As String = {"", "s", "g", "sg"}
-                    Dim t() As String = {"0", "1", "2", "stat", "cfg", "umsg", "port", "swdl", "8", "iam", _
+                    Dim ModeAliases() As String = {"", "s", "g", "sg"}
+                    Dim TypeAliases() As String = {"0", "1", "2", "stat", "cfg", "umsg", "port", "swdl", "8", "iam", _
                       "fdisk", "advcfg", "log", "upgrde", "0e", "dbg"}
-                    B(0) = AliasToByte(Word(2), t)
+                    B(0) = AliasToByte(Word(2), TypeAliases)
                     ' The first word picks the top two bits of byte 1 and the third word the low
                     ' six, so "s" with subcommand 6 gives (1 << 6) Or 6 = 0x46. Subcommand bits
                     ' above 0x3F are dropped.
-                    B(1) = ((AliasToByte(Word(1), m) And 3) << 6) Or (Byte.Parse(Word(3), Globalization.NumberStyles.AllowHexSpecifier) And 63)
+                    B(1) = ((AliasToByte(Word(1), ModeAliases) And 3) << 6) Or (Byte.Parse(Word(3), Globalization.NumberStyles.AllowHexSpecifier) And 63)
                     ' Payload words from the fifth on land at byte 3 onward, while byte 2 stays
                     ' zero. "sendmsg s cfg 6 1 2" has six words and gives five bytes: 04 46 00 01
                     ' 02.
@@ -1067,7 +1061,7 @@ Public Class CTerminalCommand
             ' The count taken here shows whether any branch below produced a line. An
             ' IndexOutOfRangeException from a short message is swallowed so the fallback below
             ' runs instead, and no partial line is ever added.
-            Dim index As Integer = CommandList.Count
+            Dim CountBefore As Integer = CommandList.Count
             Try
                 Select Case Msg(0)
                     Case 3 'getstat
@@ -1170,8 +1164,8 @@ Public Class CTerminalCommand
                     Case 10 'fdfileopen, fdfileclose, fdfilerdat, fdfilewrat, fdfilerd, fdfilewr, fdfileseek, fdfileerase, fdfilestat, fdfilectrl
                         Select Case Msg(1)
                             Case &H40 'fdfileopen
-                                Dim cAliases() As String = {"rd", "wr"}
-                                CommandList.Add(String.Format("fdfileopen {0:x} {1}", Msg(3), ByteToAlias(Msg(4), cAliases)))
+                                Dim [alias]() As String = {"rd", "wr"}
+                                CommandList.Add(String.Format("fdfileopen {0:x} {1}", Msg(3), ByteToAlias(Msg(4), [alias])))
                             Case &H41 'fdfileclose
                                 CommandList.Add(String.Format("fdfileclose {0:x}", Msg(3)))
                             Case &H82 'fdfilerdat
@@ -1201,9 +1195,9 @@ Public Class CTerminalCommand
                             Case &H88 'fdfilestat
                                 CommandList.Add(String.Format("fdfilestat {0:x}", Msg(3)))
                             Case &H49 'fdfilectrl
-                                Dim cAliases() As String = {"none", "new", "del", "en", "dis", "set", "get"}
-                                Dim aAliases() As String = {"none", "wracs", "rdacs", "wrao", "rdao", "cksm", "size", "ver", "lock"}
-                                Dim f As String
+                                Dim CommandAliases() As String = {"none", "new", "del", "en", "dis", "set", "get"}
+                                Dim AttributeAliases() As String = {"none", "wracs", "rdacs", "wrao", "rdao", "cksm", "size", "ver", "lock"}
+                                Dim FormatSpec As String
                                 ' Commands 1 and 2 print no attribute, and 3, 4 and 6 print one.
                                 ' Every other value, including 0 (none) and 5 (set), prints both
                                 ' attribute and value. Those extra words on a none line are
@@ -1211,13 +1205,13 @@ Public Class CTerminalCommand
                                 ' only for commands above 2.
                                 Select Case Msg(4)
                                     Case 1, 2 'new, del
-                                        f = "fdfilectrl {0:x} {1}"
+                                        FormatSpec = "fdfilectrl {0:x} {1}"
                                     Case 3, 4, 6 'en, dis, get
-                                        f = "fdfilectrl {0:x} {1} {2}"
+                                        FormatSpec = "fdfilectrl {0:x} {1} {2}"
                                     Case Else
-                                        f = "fdfilectrl {0:x} {1} {2} {3:x}"
+                                        FormatSpec = "fdfilectrl {0:x} {1} {2} {3:x}"
                                 End Select
-                                CommandList.Add(String.Format(f, Msg(3), ByteToAlias(Msg(4), cAliases), ByteToAlias(Msg(5), aAliases), BytesToShort(Msg, 6)))
+                                CommandList.Add(String.Format(FormatSpec, Msg(3), ByteToAlias(Msg(4), CommandAliases), ByteToAlias(Msg(5), AttributeAliases), BytesToShort(Msg, 6)))
                         End Select
                     Case &HB
                         Select Case Msg(1)
@@ -1233,8 +1227,7 @@ Public Class CTerminalCommand
                                 CommandList.Add(s.ToString)
                             Case &H41 'setmodcfg
                                 Dim [alias]() As String = {"dis", "rd", "wr", "1wr"}
-                                Dim formatspec As String = "setmodcfg {0:x} {1} {2:x} {3:x} {4:x} {5:x}"
-                                CommandList.Add(String.Format(formatspec, Msg(3), ByteToAlias(Msg(4), [alias]), Msg(5), Msg(6), BytesToShort(Msg, 7), Msg(9)))
+                                CommandList.Add(String.Format("setmodcfg {0:x} {1} {2:x} {3:x} {4:x} {5:x}", Msg(3), ByteToAlias(Msg(4), [alias]), Msg(5), Msg(6), BytesToShort(Msg, 7), Msg(9)))
                             Case &H42 'setgeocfg
                                 Dim s As New StringBuilder
                                 s.Append(String.Format("setgeocfg {0:x} {1:x} {2:x}", Msg(3), Msg(4), Msg(5)))
@@ -1248,9 +1241,9 @@ Public Class CTerminalCommand
                             Case &H46 'setkeyvalue
                                 ' Everything from byte 4 to the end is the text, so a four-byte
                                 ' message gives an empty value.
-                                Dim s(Msg.Length - 5) As Byte
-                                Array.Copy(Msg, 4, s, 0, Msg.Length - 4)
-                                CommandList.Add(String.Format("setkeyvalue {0:x} {1:s}", Msg(3), BytesToString(s)))
+                                Dim ValueBytes(Msg.Length - 5) As Byte
+                                Array.Copy(Msg, 4, ValueBytes, 0, Msg.Length - 4)
+                                CommandList.Add(String.Format("setkeyvalue {0:x} {1:s}", Msg(3), BytesToString(ValueBytes)))
                             Case &H47 'setholiday
                                 Dim [alias]() As String = {"jan", "apr", "jul", "oct"}
                                 Dim s As New StringBuilder
@@ -1269,11 +1262,11 @@ Public Class CTerminalCommand
                             Case &H82 'getgeocfg
                                 CommandList.Add(String.Format("getgeocfg {0:x}", Msg(3)))
                             Case &H83 'getgeoinit
-                                CommandList.Add(String.Format("getgeoinit"))
+                                CommandList.Add("getgeoinit")
                             Case &H86 'getkeyvalue
-                                Dim s(Msg.Length - 5) As Byte
-                                Array.Copy(Msg, 4, s, 0, Msg.Length - 4)
-                                CommandList.Add(String.Format("getkeyvalue {0:x} {1:s}", Msg(3), BytesToString(s)))
+                                Dim KeyBytes(Msg.Length - 5) As Byte
+                                Array.Copy(Msg, 4, KeyBytes, 0, Msg.Length - 4)
+                                CommandList.Add(String.Format("getkeyvalue {0:x} {1:s}", Msg(3), BytesToString(KeyBytes)))
                             Case &H87 'getholiday
                                 Dim [alias]() As String = {"jan", "apr", "jul", "oct"}
                                 CommandList.Add(String.Format("getholiday {0} {1:x}", ByteToAlias((Msg(3) >> 6) And 3, [alias]), Msg(3) And 63))
@@ -1292,13 +1285,13 @@ Public Class CTerminalCommand
                                 Next
                                 CommandList.Add(s.ToString())
                             Case &H94 'logpollstatus
-                                CommandList.Add(String.Format("logpollstatus"))
+                                CommandList.Add("logpollstatus")
                             Case &H95 'logstatstatus
-                                CommandList.Add(String.Format("logstatstatus"))
+                                CommandList.Add("logstatstatus")
                             Case &H96 'loginfostatus
-                                CommandList.Add(String.Format("loginfostatus"))
+                                CommandList.Add("loginfostatus")
                             Case &H97 'logerrstatus
-                                CommandList.Add(String.Format("logerrstatus"))
+                                CommandList.Add("logerrstatus")
                             Case &HD4 'logpollquery
                                 ' Splits the field the encoder packed, so &H4010 gives skip 2 and
                                 ' interval &H10.
@@ -1350,35 +1343,35 @@ Public Class CTerminalCommand
 
                                 CommandList.Add(s)
                             Case &H82 'lognext1
-                                CommandList.Add(String.Format("lognext1"))
+                                CommandList.Add("lognext1")
                             Case &H92 'lognext
-                                CommandList.Add(String.Format("lognext"))
+                                CommandList.Add("lognext")
                             Case &H93 'lognextblock
-                                CommandList.Add(String.Format("lognextblock"))
+                                CommandList.Add("lognextblock")
                         End Select
                 End Select
-            Catch x As IndexOutOfRangeException
+            Catch ex As IndexOutOfRangeException
             End Try
             ' If nothing was added for this message, it is shown as a generic sendmsg line. That
             ' happens when its type or subcommand is unknown, or when it was too short for its
             ' layout. CommandToBytes turns that line back into the same bytes except byte 2, which
             ' is never shown and is re-sent as zero. Example: 04 86 00 is too short for getprm and
             ' comes out as "sendmsg g cfg 06".
-            If index = CommandList.Count Then
+            If CountBefore = CommandList.Count Then
                 ' Index 0 is printed as "0" because no word can be empty; the encoder parses it
                 ' back as hex 0.
-                Dim m() As String = {"0", "s", "g", "sg"}
+                Dim ModeAliases() As String = {"0", "s", "g", "sg"}
                 ' Unnamed types are printed as two-digit hex, which AliasToByte parses back to the
                 ' same index.
-                Dim t() As String = {"00", "01", "02", "stat", "cfg", "umsg", "port", "swdl", "08", "iam", _
+                Dim TypeAliases() As String = {"00", "01", "02", "stat", "cfg", "umsg", "port", "swdl", "08", "iam", _
                     "fdisk", "advcfg", "log", "upgrde", "0e", "dbg"}
 
                 Dim s As New StringBuilder
                 s.Append("sendmsg ")
                 ' Msg(1) >> 6 is always 0 to 3, so it always maps to a name.
-                s.Append(ByteToAlias(Msg(1) >> 6, m))
+                s.Append(ByteToAlias(Msg(1) >> 6, ModeAliases))
                 s.Append(" ")
-                s.Append(ByteToAlias(Msg(0), t))
+                s.Append(ByteToAlias(Msg(0), TypeAliases))
                 s.Append(" ")
                 s.Append((Msg(1) And 63).ToString("x2"))
                 For i = 3 To Msg.Length - 1
@@ -1398,9 +1391,9 @@ Public Class CTerminalCommand
     ''' CommandToBytes expects.
     ''' </summary>
     Public Shared Function BuildCommandWithDialog(ByVal Parent As System.Windows.Forms.Form, ByVal Command As String) As String
-        Dim c As Integer = Command.IndexOf(" "c)
-        If c > 0 Then
-            Command = Command.Substring(0, c)
+        Dim SpaceIndex As Integer = Command.IndexOf(" "c)
+        If SpaceIndex > 0 Then
+            Command = Command.Substring(0, SpaceIndex)
         End If
         Select Case Command
             Case "logquery", "logstatus"
@@ -1456,10 +1449,10 @@ Public Class CTerminalCommand
                 If f.ShowDialog(Parent) = System.Windows.Forms.DialogResult.OK Then
                     Dim commandstr As String
                     commandstr = String.Format("setholiday {0:s} {1:x}", f.MonthBase, f.Months)
-                    Dim d As List(Of Integer) = f.Days
-                    If d IsNot Nothing Then
-                        For Each i As UInt32 In d
-                            commandstr = commandstr & String.Format(" {0:x}", i)
+                    Dim Days As List(Of Integer) = f.Days
+                    If Days IsNot Nothing Then
+                        For Each DayMask As UInt32 In Days
+                            commandstr = commandstr & String.Format(" {0:x}", DayMask)
                         Next
                     End If
                     Return commandstr
@@ -1506,25 +1499,25 @@ Public Class CTerminalCommand
     ''' <summary>
     ''' An empty list gives a zero-length array, not Nothing.
     ''' </summary>
-    Private Shared Function ArraylistToStrings(ByVal Array As ArrayList) As String()
+    Private Shared Function ArraylistToStrings(ByVal Items As ArrayList) As String()
         Dim i As Integer
-        Dim Strings(Array.Count - 1) As String
+        Dim Strings(Items.Count - 1) As String
 
-        For i = 0 To Array.Count - 1
-            Strings(i) = Array.Item(i)
+        For i = 0 To Items.Count - 1
+            Strings(i) = Items.Item(i)
         Next
 
         Return Strings
     End Function
 
-    Private Shared Function ArraylistToString(ByVal Array As ArrayList) As String
+    Private Shared Function ArraylistToString(ByVal Items As ArrayList) As String
         Dim i As Integer
         Dim sb As New StringBuilder
 
-        For i = 0 To Array.Count - 1
+        For i = 0 To Items.Count - 1
             ' Entries are joined with a bare CR.
             If i <> 0 Then sb.Append(vbCr)
-            sb.Append(Array.Item(i))
+            sb.Append(Items.Item(i))
         Next
 
         Return sb.ToString()
@@ -1568,41 +1561,41 @@ Public Class CTerminalCommand
     Private Shared Function DapHexStringToBytes(ByVal HexString As String) As ArrayList
         Dim B() As Byte
         Dim ByteList As ArrayList = New ArrayList
-        Dim s As Integer = 0
-        Dim l As Integer
+        Dim Position As Integer = 0
+        Dim ByteCount As Integer
 
-        Dim c As Integer
+        Dim Checksum As Integer
         Dim i As Integer
 
         HexString = HexString.Replace(" ", String.Empty).Replace(vbCr, String.Empty).Replace(vbLf, String.Empty)
         Try
-            While s < HexString.Length
+            While Position < HexString.Length
                 'message length is first byte -- read at least 1 byte
-                l = Byte.Parse(HexString.Substring(s, 2), Globalization.NumberStyles.AllowHexSpecifier)
-                s += 2
+                ByteCount = Byte.Parse(HexString.Substring(Position, 2), Globalization.NumberStyles.AllowHexSpecifier)
+                Position += 2
 
-                ReDim B(l - 1)
+                ReDim B(ByteCount - 1)
 
                 'checksum starts with length
-                c = l
+                Checksum = ByteCount
 
-                For i = 0 To l - 1
+                For i = 0 To ByteCount - 1
                     'read data bytes
-                    B(i) = Byte.Parse(HexString.Substring(s, 2), Globalization.NumberStyles.AllowHexSpecifier)
-                    s += 2
+                    B(i) = Byte.Parse(HexString.Substring(Position, 2), Globalization.NumberStyles.AllowHexSpecifier)
+                    Position += 2
                     'accumulate checksum as we go
-                    c += B(i)
+                    Checksum += B(i)
                 Next i
 
                 'mask the low byte of the checksum
-                c = Not (c) And &HFF
+                Checksum = Not (Checksum) And &HFF
 
                 'verify checksum -- read 1 byte
-                If c <> Byte.Parse(HexString.Substring(s, 2), Globalization.NumberStyles.AllowHexSpecifier) Then
+                If Checksum <> Byte.Parse(HexString.Substring(Position, 2), Globalization.NumberStyles.AllowHexSpecifier) Then
                     Throw New CTerminalCommandException("checksum error")
                 End If
                 ' Moves past the two checksum digits so the next length field lines up.
-                s += 2
+                Position += 2
 
                 'all is well, add the message
                 ByteList.Add(B)
@@ -1610,9 +1603,9 @@ Public Class CTerminalCommand
             End While
         Catch ex As ArgumentOutOfRangeException
             ' A Substring past the end means the string stopped before the declared byte count.
-            Throw New CTerminalCommandException(String.Format("byte count 0x{0:x} exceeds length of string", l))
+            Throw New CTerminalCommandException(String.Format("byte count 0x{0:x} exceeds length of string", ByteCount))
         Catch ex As FormatException
-            Throw New CTerminalCommandException(String.Format("non-hexadecimal characters ""{1:s}""", (ByteList.Count + 1), HexString.Substring(s, 2)))
+            Throw New CTerminalCommandException(String.Format("non-hexadecimal characters ""{1:s}""", (ByteList.Count + 1), HexString.Substring(Position, 2)))
         End Try
 
         Return ByteList
@@ -1625,28 +1618,27 @@ Public Class CTerminalCommand
     Private Shared Function DapiHexStringToBytes(ByVal HexString As String) As ArrayList
         Dim B() As Byte
         Dim ByteList As ArrayList = New ArrayList
-        Dim s As Integer
-        Dim c As Integer
+        Dim ByteCount As Integer
 
         Dim i As Integer
 
         HexString = HexString.Replace(" ", String.Empty).Replace(vbCr, String.Empty).Replace(vbLf, String.Empty)
 
         Try
-            For Each q As String In HexString.Split(","c)
+            For Each MessageHex As String In HexString.Split(","c)
                 'how many bytes in the message? An odd trailing digit rounds up and fails below.
-                HexString = q
-                c = (HexString.Length + 1) \ 2
-                ReDim B(c - 1)
+                HexString = MessageHex
+                ByteCount = (HexString.Length + 1) \ 2
+                ReDim B(ByteCount - 1)
 
-                For i = 0 To c - 1
+                For i = 0 To ByteCount - 1
                     B(i) = Byte.Parse(HexString.Substring(i * 2, 2), Globalization.NumberStyles.AllowHexSpecifier)
                 Next i
                 ByteList.Add(B)
             Next
-        Catch x As ArgumentOutOfRangeException
+        Catch ex As ArgumentOutOfRangeException
             Throw (New CTerminalCommandException("odd number of hex digits"))
-        Catch x As FormatException
+        Catch ex As FormatException
             Throw New CTerminalCommandException(String.Format("non-hexadecimal characters ""{1:s}""", (ByteList.Count + 1), HexString.Substring(i * 2, 2)))
         End Try
 

@@ -292,9 +292,6 @@ Partial Public Class CSendMessageForm
             Next
 
             If IsSymbolField Then
-                Dim SymbolPhraseField As CSymbolPhraseField
-
-                SymbolPhraseField = mSymbolPhraseFields.Item(0)
                 TextSymbol = mCustomPoll.TextDictionary.GetTextSymbol(mSymbolPhraseFields.Item(mSymbolPhraseFieldIndex).SymbolUID)
 
             End If
@@ -328,7 +325,7 @@ Partial Public Class CSendMessageForm
     Private Sub InitSymbol()
         Dim TextSymbol As CTextSymbol
         Dim SymbolPhraseField As CSymbolPhraseField
-        Dim w As Integer
+        Dim ColumnWidth As Integer
 
         SymbolPhraseField = mSymbolPhraseFields.Item(mSymbolPhraseFieldIndex)
         TextSymbol = mCustomPoll.TextDictionary.GetTextSymbol(SymbolPhraseField.SymbolUID)
@@ -336,7 +333,7 @@ Partial Public Class CSendMessageForm
         PromptLabel.Text = SymbolPhraseField.Prompt + ":"
 
         SymbolListBox.Items.Clear()
-        w = 40
+        ColumnWidth = 40
         ' List positions must match TextSymbol.Symbols positions, because SelectedIndex is stored
         ' as the symbol index. "¬" is shown as "Space" but keeps its slot. Column width is never
         ' below 40.
@@ -347,9 +344,9 @@ Partial Public Class CSendMessageForm
                 SymbolListBox.Items.Add(Symbol)
             End If
 
-            w = Math.Max(w, TextRenderer.MeasureText(Symbol, SymbolListBox.Font).Width)
+            ColumnWidth = Math.Max(ColumnWidth, TextRenderer.MeasureText(Symbol, SymbolListBox.Font).Width)
         Next
-        SymbolListBox.ColumnWidth = w
+        SymbolListBox.ColumnWidth = ColumnWidth
     End Sub
 
     Private Sub NextButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NextButton.Click
@@ -508,24 +505,24 @@ Partial Public Class CSendMessageForm
         BackButton.Visible = True
         BackButton.Enabled = True
 
-        Dim b As Button
+        Dim ForwardButton As Button
 
         ' On the last symbol field Send replaces Next. Send is enabled by the last field's count
         ' alone, because earlier fields could only be left once their MinSymbols was reached.
         If mSymbolPhraseFieldIndex >= mSymbolPhraseFields.Count - 1 Then
             NextButton.Visible = False
             SendTextButton.Visible = True
-            b = SendTextButton
+            ForwardButton = SendTextButton
         Else
             NextButton.Visible = True
             SendTextButton.Visible = False
-            b = NextButton
+            ForwardButton = NextButton
         End If
 
         If mSymbolIndices.Item(mSymbolPhraseFieldIndex).Count < SymbolPhraseField.MinSymbols Then
-            b.Enabled = False
+            ForwardButton.Enabled = False
         Else
-            b.Enabled = True
+            ForwardButton.Enabled = True
         End If
 
         SymbolListBox.Focus()
@@ -591,7 +588,7 @@ Public Class CSpikeMessages
         Dim LineIndex As Integer
         Dim CurrentSectionNumber As Integer
 
-        Dim Bits() As String
+        Dim Fields() As String
         Dim Contents As String
         Dim Code As Integer
 
@@ -607,10 +604,10 @@ Public Class CSpikeMessages
         ' Starts at 1, so the first line of the file is always skipped. Only lines with exactly
         ' five comma-separated fields are used, so a text containing a comma drops its line.
         For LineIndex = 1 To UBound(Lines)
-            Bits = Split(Lines(LineIndex), ",")
-            If Bits.Length = 5 Then
+            Fields = Split(Lines(LineIndex), ",")
+            If Fields.Length = 5 Then
                 Try
-                    Code = Integer.Parse(Bits(0))
+                    Code = Integer.Parse(Fields(0))
 
                     ' A code-1 line starts a new section, and sections count from 1. Lines before
                     ' the first code-1 line belong to section 0 and are never loaded for
@@ -624,7 +621,7 @@ Public Class CSpikeMessages
                         ' Entries are keyed by their code. A repeated code in the same section
                         ' makes Collection.Add throw, and the empty Catch drops it, so the first
                         ' text for a code wins. An unparsable code is skipped the same way.
-                        mSpikeMessages.Add(New CSpikeMessage(Code, Bits(Language + 1)), Code.ToString)
+                        mSpikeMessages.Add(New CSpikeMessage(Code, Fields(Language + 1)), Code.ToString)
                     End If
                 Catch
                 End Try
