@@ -260,7 +260,7 @@ Public Class ActionEditorForm
         ByVal PortComboBox As ComboBox)
         ' The old port index is carried over to the new module's list; with no earlier selection
         ' the first port is chosen.
-        Dim Value As Integer = PortComboBox.SelectedIndex
+        Dim PortIndex As Integer = PortComboBox.SelectedIndex
 
 
         ' delete contents
@@ -272,8 +272,8 @@ Public Class ActionEditorForm
         If [Module] <> -1 Then
             PortComboBox.Items.AddRange(CPortDescription.PortDescription([Module]))
         End If
-        If Value >= 0 Then
-            PortComboBox.SelectedIndex = Value
+        If PortIndex >= 0 Then
+            PortComboBox.SelectedIndex = PortIndex
         Else
             PortComboBox.SelectedIndex = 0
         End If

@@ -13,26 +13,26 @@ Public Class BitEditorForm
     ''' </summary>
     Public Property Value() As ULong
         Get
-            Dim ulNumbit As Decimal = 0
+            Dim Accumulator As Decimal = 0
             ' Builds the value from the highest bit down, doubling at each step. For example, with
             ' items (All), 0, 1, 2 and only "0" and "2" checked, the result is 5. With no bit
             ' items the loop is skipped and 0 is returned.
             For i = BitsCheckedListBox.Items.Count - 2 To 0 Step -1
-                ulNumbit = ulNumbit * 2
+                Accumulator = Accumulator * 2
                 If BitsCheckedListBox.GetItemChecked(i + 1) Then
-                    ulNumbit = ulNumbit + 1
+                    Accumulator = Accumulator + 1
                 End If
             Next i
-            Return Convert.ToUInt64(ulNumbit)
+            Return Convert.ToUInt64(Accumulator)
         End Get
         Set(ByVal Value As ULong)
             'Set each bit to represent the number.
-            Dim ulNumbit As Decimal = CDec(Value)
+            Dim Remaining As Decimal = CDec(Value)
             For i = 0 To BitsCheckedListBox.Items.Count - 2
                 ' Each call raises ItemCheck, which keeps "(All)" in step. Bits above the last
                 ' item are dropped.
-                BitsCheckedListBox.SetItemChecked(i + 1, (ulNumbit Mod 2) <> 0)
-                ulNumbit = Decimal.Floor(ulNumbit / 2)
+                BitsCheckedListBox.SetItemChecked(i + 1, (Remaining Mod 2) <> 0)
+                Remaining = Decimal.Floor(Remaining / 2)
             Next
         End Set
     End Property

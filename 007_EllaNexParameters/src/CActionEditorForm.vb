@@ -18,7 +18,7 @@ Partial Public Class CActionEditorForm
 
     End Sub 'New
 
-    Private Sub ActionEditorForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CActionEditorForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ActionTabControl.Appearance = TabAppearance.Buttons
         ' The tab headers are moved 21 pixels above the visible area and the form shrinks by the
         ' same 21, so pages change only through Next and Back.

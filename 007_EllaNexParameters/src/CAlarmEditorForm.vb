@@ -15,7 +15,7 @@ Public Class CAlarmEditorForm
 
   End Sub
 
-  Private Sub AlarmEditorForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub CAlarmEditorForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     AlarmTabControl.Appearance = TabAppearance.Buttons
     ' Buttons appearance and a -21 offset push the tab headers out of view, so the pages change

@@ -416,16 +416,15 @@ Public Class CBooleanTypeConverter
 
 #Region "CBooleanTypeConverter - TypeConverter"
     Public Overrides Function ConvertFrom(ByVal context As ITypeDescriptorContext, ByVal culture As CultureInfo, ByVal value As Object) As Object
-        Dim r As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf r Is CExpandableParameter Then
-            Dim r2 As CExpandableParameter = CType(r, CExpandableParameter)
+        If TypeOf result Is CExpandableParameter Then
             ' Rewraps the raw bits so the result is a CBooleanParameter with its Enabled
             ' field.
-            r = New CBooleanParameter(r2.Data)
+            result = New CBooleanParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return r
+        Return result
     End Function
 #End Region
 
@@ -436,14 +435,13 @@ Public Class CTimeIntervalTypeConverter
 
 #Region "CTimeIntervalTypeConverter - TypeConverter"
     Public Overrides Function ConvertFrom(ByVal context As ITypeDescriptorContext, ByVal culture As CultureInfo, ByVal value As Object) As Object
-        Dim r As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf r Is CExpandableParameter Then
-            Dim r2 As CExpandableParameter = CType(r, CExpandableParameter)
-            r = New CTimeIntervalParameter(r2.Data)
+        If TypeOf result Is CExpandableParameter Then
+            result = New CTimeIntervalParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return r
+        Return result
     End Function
 #End Region
 
@@ -503,14 +501,13 @@ Public Class CIntegerTypeConverter
 
 #Region "CIntegerTypeConverter - TypeConverter"
     Public Overrides Function ConvertFrom(ByVal context As ITypeDescriptorContext, ByVal culture As CultureInfo, ByVal value As Object) As Object
-        Dim r As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf r Is CExpandableParameter Then
-            Dim r2 As CExpandableParameter = CType(r, CExpandableParameter)
-            r = New CIntegerParameter(r2.Data)
+        If TypeOf result Is CExpandableParameter Then
+            result = New CIntegerParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return r
+        Return result
     End Function
 #End Region
 
@@ -548,21 +545,21 @@ Public Class CDegreesParameter : Inherits CIntegerParameter
             ' The inherited Decimal counts arc-seconds. Floor keeps minutes and seconds
             ' non-negative, so -3723 gives -2 degrees, 57 minutes and 57 seconds, which sums
             ' to -1.034167.
-            Dim r As Integer = CInt(Math.Floor(MyBase.Decimal / 3600))
-            Dim r2 As Integer = CInt(Math.Floor((MyBase.Decimal - r * 3600) / 60))
-            Dim r3 As Integer = CInt(Math.Floor(CDec(MyBase.Decimal - r * 3600 - r2 * 60)))
+            Dim WholeDegrees As Integer = CInt(Math.Floor(MyBase.Decimal / 3600))
+            Dim Minutes As Integer = CInt(Math.Floor((MyBase.Decimal - WholeDegrees * 3600) / 60))
+            Dim Seconds As Integer = MyBase.Decimal - WholeDegrees * 3600 - Minutes * 60
             ' 3723 arc-seconds gives 1 + 1/60 + 3/3600 = 1.034167 degrees.
-            Return r + r2 / 60 + r3 / 3600
+            Return WholeDegrees + Minutes / 60 + Seconds / 3600
         End Get
         Set(ByVal Value As Double)
-            Dim n1, n2, n3 As Integer
-            ' CInt rounds to the nearest integer rather than truncating, so n2 and n3 may come
-            ' out negative. The sum still gives Value in whole arc-seconds: for 1.7, n1 = 2
-            ' and n2 = -18, storing 7200 - 1080 = 6120.
-            n1 = CInt(Value)
-            n2 = CInt((Value - n1) * 60)
-            n3 = CInt((Value - n1 - n2 / 60) * 3600)
-            MyBase.Decimal = n1 * 3600 + n2 * 60 + n3
+            Dim WholeDegrees, Minutes, Seconds As Integer
+            ' CInt rounds to the nearest integer rather than truncating, so Minutes and Seconds
+            ' may come out negative. The sum still gives Value in whole arc-seconds: for 1.7,
+            ' WholeDegrees = 2 and Minutes = -18, storing 7200 - 1080 = 6120.
+            WholeDegrees = CInt(Value)
+            Minutes = CInt((Value - WholeDegrees) * 60)
+            Seconds = CInt((Value - WholeDegrees - Minutes / 60) * 3600)
+            MyBase.Decimal = WholeDegrees * 3600 + Minutes * 60 + Seconds
         End Set
     End Property
     Public Function ShouldSerializeDegrees() As Boolean
@@ -577,14 +574,13 @@ Public Class CDegreesTypeConverter : Inherits CExpandableParameterTypeConverter
 
 
     Public Overrides Function ConvertFrom(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal culture As System.Globalization.CultureInfo, ByVal value As Object) As Object
-        Dim r As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf r Is CExpandableParameter Then
-            Dim r2 As CExpandableParameter = CType(r, CExpandableParameter)
-            r = New CDegreesParameter(r2.Data)
+        If TypeOf result Is CExpandableParameter Then
+            result = New CDegreesParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return r
+        Return result
     End Function
 #End Region
 
@@ -645,14 +641,13 @@ Public Class CTextTypeConverter
 
 #Region "CTextTypeConverter - TypeConverter"
     Public Overrides Function ConvertFrom(ByVal context As ITypeDescriptorContext, ByVal culture As CultureInfo, ByVal value As Object) As Object
-        Dim r As Object = MyBase.ConvertFrom(context, culture, value)
+        Dim result As Object = MyBase.ConvertFrom(context, culture, value)
 
-        If TypeOf r Is CExpandableParameter Then
-            Dim r2 As CExpandableParameter = CType(r, CExpandableParameter)
-            r = New CTextParameter(r2.Data)
+        If TypeOf result Is CExpandableParameter Then
+            result = New CTextParameter(CType(result, CExpandableParameter).Data)
         End If
 
-        Return r
+        Return result
     End Function
 #End Region
 
@@ -669,22 +664,20 @@ Public Class CEnumDescriptionTypeConverter : Inherits EnumConverter
     Public Shared Function GetEnumDescription(ByVal EnumConstant As [Enum]) As String
         ' EnumConstant must be a named member, because a value without a field of its own
         ' yields no FieldInfo.
-        Dim r As FieldInfo = EnumConstant.GetType().GetField(EnumConstant.ToString())
-        Dim attributes() As Object = r.GetCustomAttributes(GetType(DescriptionAttribute), False)
-        Dim attributes1() As DescriptionAttribute = DirectCast(attributes, DescriptionAttribute())
-        If attributes1.Length > 0 Then
-            Return attributes1(0).Description
+        Dim field As FieldInfo = EnumConstant.GetType().GetField(EnumConstant.ToString())
+        Dim descriptions() As DescriptionAttribute = DirectCast(field.GetCustomAttributes(GetType(DescriptionAttribute), False), DescriptionAttribute())
+        If descriptions.Length > 0 Then
+            Return descriptions(0).Description
         Else
             Return EnumConstant.ToString().Replace("_"c, " "c)
         End If
     End Function
 
     Public Shared Function GetEnumDescription(ByVal Value As System.Type, ByVal Name As String) As String
-        Dim r As FieldInfo = Value.GetField(Name)
-        Dim attributes() As Object = r.GetCustomAttributes(GetType(DescriptionAttribute), False)
-        Dim attributes1() As DescriptionAttribute = DirectCast(attributes, DescriptionAttribute())
-        If attributes1.Length > 0 Then
-            Return attributes1(0).Description
+        Dim field As FieldInfo = Value.GetField(Name)
+        Dim descriptions() As DescriptionAttribute = DirectCast(field.GetCustomAttributes(GetType(DescriptionAttribute), False), DescriptionAttribute())
+        If descriptions.Length > 0 Then
+            Return descriptions(0).Description
         Else
             ' This overload returns the name unchanged, underscores included.
             Return Name
@@ -693,20 +686,20 @@ Public Class CEnumDescriptionTypeConverter : Inherits EnumConverter
 
     Public Shared Function GetEnumValue(ByVal Value As System.Type, ByVal Description As String) As Object
 
-        Dim result As FieldInfo() = Value.GetFields()
-        Dim f As FieldInfo
+        Dim fields As FieldInfo() = Value.GetFields()
+        Dim field As FieldInfo
         Dim attributes() As Object
-        Dim attribs() As DescriptionAttribute
-        For Each f In result
-            attributes = f.GetCustomAttributes(GetType(DescriptionAttribute), False)
-            attribs = DirectCast(attributes, DescriptionAttribute())
+        Dim descriptions() As DescriptionAttribute
+        For Each field In fields
+            attributes = field.GetCustomAttributes(GetType(DescriptionAttribute), False)
+            descriptions = DirectCast(attributes, DescriptionAttribute())
             ' Either a matching Description or an exact field name returns the enum value, and
             ' the first match found wins.
-            If attribs.Length > 0 AndAlso attribs(0).Description = Description Then
-                Return f.GetValue(f.Name)
+            If descriptions.Length > 0 AndAlso descriptions(0).Description = Description Then
+                Return field.GetValue(field.Name)
             End If
-            If f.Name = Description Then
-                Return f.GetValue(f.Name)
+            If field.Name = Description Then
+                Return field.GetValue(field.Name)
             End If
         Next
 

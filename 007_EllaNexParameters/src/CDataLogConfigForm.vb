@@ -40,7 +40,7 @@ Public Class CDataLogConfigForm
         End Set
     End Property
 
-    Private Sub DataLogDialog_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub CDataLogConfigForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         BitMaskListRefresh()
 
         Dim dataLogconfig As CDataLogConfigParameter
@@ -100,12 +100,6 @@ Public Class CDataLogConfigForm
     ''' </summary>
     Private Sub BitMaskListRefresh()
         Dim listItem As ListViewItem
-        Dim lastItem As ListViewItem = Nothing
-        Dim lastindex As Integer = -1
-
-        If MaskListView.SelectedIndices.Count = 1 Then
-            lastindex = MaskListView.SelectedIndices(0)
-        End If
 
         ' Clearing the list also drops the selection, so after an edit no row is selected.
         MaskListView.Items.Clear()
@@ -267,8 +261,7 @@ Public Class CDataLogConfigForm
         ' The age limit in seconds is hours times 3600, plus minutes times 60, plus seconds, plus
         ' days times 86400. For example, 1 day and 03:46:40 give 100000. DaysNumericUpDown.Value
         ' is Decimal, so CInt converts the whole sum. Even 100 days (8640000 s) fits an Integer.
-        Dim age As Integer = CInt((time.Hour * 60 * 60) + ((time.Minute) * 60) + time.Second + DaysNumericUpDown.Value * (24 * 60 * 60))
-        dataLogConfig.UploadAgeLimit = age
+        dataLogConfig.UploadAgeLimit = CInt((time.Hour * 60 * 60) + ((time.Minute) * 60) + time.Second + DaysNumericUpDown.Value * (24 * 60 * 60))
 
         ' Each parameter is written to the caller's object only when it differs, so unchanged
         ' parameters are never assigned.

@@ -24,7 +24,7 @@ Public Class CGPSControlForm
         End Set
     End Property
 
-    Private Sub CGPSControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CGPSControlForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim LGPSParameter As New CGPSDataLifetimeParameter(mTemporaryParameters, CParameters.EParm.GpsDataLifetime)
         Dim LConfigParameter As CGPSConfigParameter
 

@@ -152,23 +152,23 @@ Public Class CGtmConfiguration
     ' Write a properties String to a Stream.
     Public Sub Save(ByVal Filename As String, Optional ByVal Encrypt As Boolean = False)
 
-        Dim s As TextWriter = Nothing
+        Dim Writer As TextWriter = Nothing
         Try
 
             If Encrypt Then
-                s = New CryptStreamWriter(Filename)
+                Writer = New CryptStreamWriter(Filename)
             Else
-                s = New StreamWriter(Filename)
+                Writer = New StreamWriter(Filename)
             End If
             ' The dirty flag is cleared only after the whole configuration has been written. If
             ' writing fails, the object stays dirty.
-            Save(s)
+            Save(Writer)
             mDirty = False
 
         Finally
             ' The writer is closed even when writing fails, which releases the file. A partly
             ' written file may remain on disk.
-            If s IsNot Nothing Then s.Close()
+            If Writer IsNot Nothing Then Writer.Close()
         End Try
     End Sub
 
@@ -267,7 +267,7 @@ Public Class CGtmConfiguration
     End Function
 
     ' Read properties from Stream.
-    Private Shared Function Load(ByVal s As TextReader) As CGtmConfiguration
+    Private Shared Function Load(ByVal Reader As TextReader) As CGtmConfiguration
 
         ' The pattern is not anchored, so it matches the first run of upper-case letters, digits
         ' and underscores followed by '='. Lines with no '=' or without such a key are skipped.
@@ -276,73 +276,74 @@ Public Class CGtmConfiguration
         Dim PropertyMatch As New Regex("(?<key>[A-Z0-9_]+)=(?<value>.*)")
 
         Dim LineStr As String
-        Dim m As Match
+        Dim LineMatch As Match
+        Dim BandMatch As Match
 
         ' Loading starts from the defaults, so any key missing from the text keeps its default
         ' value, for example HOST_PORT_1 stays 30000. Keys not listed below are ignored.
-        Dim tp As New CGtmConfiguration(True, False)
+        Dim Loaded As New CGtmConfiguration(True, False)
 
         Dim I, AllowedBand, PreferredBand As Integer
 
         ' Read file line by line.
-        While s.Peek() >= 0
+        While Reader.Peek() >= 0
 
-            LineStr = s.ReadLine()
-            m = PropertyMatch.Match(LineStr)
-            If m.Success AndAlso m.Groups("key").Captures.Count = 1 AndAlso m.Groups("value").Captures.Count = 1 Then
+            LineStr = Reader.ReadLine()
+            LineMatch = PropertyMatch.Match(LineStr)
+            If LineMatch.Success AndAlso LineMatch.Groups("key").Captures.Count = 1 AndAlso LineMatch.Groups("value").Captures.Count = 1 Then
 
-                Dim KeyTxt As String = m.Groups("key").Captures(0).Value
+                Dim KeyTxt As String = LineMatch.Groups("key").Captures(0).Value
                 ' The value is trimmed, so "APN= internet " stores "internet".
-                Dim ValueTxt As String = m.Groups("value").Captures(0).Value.Trim()
+                Dim ValueTxt As String = LineMatch.Groups("value").Captures(0).Value.Trim()
 
                 Try
                     Select Case KeyTxt
                         Case "APN"
-                            tp.Apn = ValueTxt
+                            Loaded.Apn = ValueTxt
 
                         Case "APN_USER_NAME"
-                            tp.ApnUserName = ValueTxt
+                            Loaded.ApnUserName = ValueTxt
 
                         Case "APN_PASSWORD"
-                            tp.ApnPassword = ValueTxt
+                            Loaded.ApnPassword = ValueTxt
 
                         Case "AUTH_MODE"
-                            tp.AuthenticationMode = Integer.Parse(ValueTxt)
+                            Loaded.AuthenticationMode = Integer.Parse(ValueTxt)
 
                         Case "DNS_1"
-                            tp.DNS1 = ValueTxt
+                            Loaded.DNS1 = ValueTxt
 
                         Case "DNS_2"
-                            tp.DNS2 = ValueTxt
+                            Loaded.DNS2 = ValueTxt
 
                         Case "HOST_IP_1"
-                            tp.HostIp1 = ValueTxt
+                            Loaded.HostIp1 = ValueTxt
 
                         Case "HOST_PORT_1"
                             ' A blank port is stored as 0. Blank values for the other numeric keys
                             ' fail to parse and are reported as "Number not valid".
                             If ValueTxt.Length > 0 Then
-                                tp.HostPort1 = Integer.Parse(ValueTxt)
+                                Loaded.HostPort1 = Integer.Parse(ValueTxt)
                             Else
-                                tp.HostPort1 = 0
+                                Loaded.HostPort1 = 0
                             End If
 
                         Case "HOST_IP_2"
-                            tp.HostIp2 = ValueTxt
+                            Loaded.HostIp2 = ValueTxt
 
                         Case "HOST_PORT_2"
                             If ValueTxt.Length > 0 Then
-                                tp.HostPort2 = Integer.Parse(ValueTxt)
+                                Loaded.HostPort2 = Integer.Parse(ValueTxt)
                             Else
-                                tp.HostPort2 = 0
+                                Loaded.HostPort2 = 0
                             End If
 
                         Case "GTM_PROTOCOL"
                             Select Case ValueTxt
                                 Case "UDP"
-                                    tp.GtmProtocol = EGtmProtocol.UDP
+                                    Loaded.GtmProtocol = EGtmProtocol.UDP
                                 Case "TCP"
-                                    tp.GtmProtocol = EGtmProtocol.TCP
+                                    Loaded.GtmProtocol = EGtmProtocol.TCP
                                 ' Protocol names are matched case-sensitively and exactly as Save
                                 ' writes them.
                                 Case Else
@@ -351,62 +352,62 @@ Public Class CGtmConfiguration
 
 
                         Case "GTM_UDP_KEEP_ALIVE"
-                            tp.GtmUdpKeepAlive = Integer.Parse(ValueTxt)
+                            Loaded.GtmUdpKeepAlive = Integer.Parse(ValueTxt)
 
                         Case "GTM_TCP_KEEP_ALIVE"
-                            tp.GtmTcpKeepAlive = Integer.Parse(ValueTxt)
+                            Loaded.GtmTcpKeepAlive = Integer.Parse(ValueTxt)
 
                         Case "GTM_MAX_TX"
-                            tp.GtmMaxTx = Integer.Parse(ValueTxt)
+                            Loaded.GtmMaxTx = Integer.Parse(ValueTxt)
 
                         Case "GTM_RESPONSE_TIMEOUT"
-                            tp.GtmResponseTimeout = Integer.Parse(ValueTxt)
+                            Loaded.GtmResponseTimeout = Integer.Parse(ValueTxt)
 
                         Case "GTM_PASSWORD"
-                            tp.GtmPassword = ValueTxt
+                            Loaded.GtmPassword = ValueTxt
 
                         Case "GTM_WAIT"
-                            tp.GtmWait = Integer.Parse(ValueTxt)
+                            Loaded.GtmWait = Integer.Parse(ValueTxt)
 
                         Case "GTM_RESET"
-                            tp.GtmReset = Integer.Parse(ValueTxt)
+                            Loaded.GtmReset = Integer.Parse(ValueTxt)
 
                         Case "GTM_MAX_OPEN"
-                            tp.GtmMaxOpen = Integer.Parse(ValueTxt)
+                            Loaded.GtmMaxOpen = Integer.Parse(ValueTxt)
                         Case "GPRS_RESET"
-                            tp.GprsReset = Integer.Parse(ValueTxt)
+                            Loaded.GprsReset = Integer.Parse(ValueTxt)
                         Case "MODEM_INIT_AT"
 
                             ' If the command text does not have this exact form, both band
                             ' settings silently keep their defaults.
                             Dim CommandRe As New Regex("AT\^SCFG=radio/band,(?<preferred>\d+),(?<allowed>\d+)")
 
-                            m = CommandRe.Match(ValueTxt)
-                            If m.Success AndAlso m.Groups("preferred").Captures.Count = 1 AndAlso m.Groups("allowed").Captures.Count = 1 Then
-                                PreferredBand = Integer.Parse(m.Groups("preferred").Captures(0).Value)
-                                AllowedBand = Integer.Parse(m.Groups("allowed").Captures(0).Value)
+                            BandMatch = CommandRe.Match(ValueTxt)
+                            If BandMatch.Success AndAlso BandMatch.Groups("preferred").Captures.Count = 1 AndAlso BandMatch.Groups("allowed").Captures.Count = 1 Then
+                                PreferredBand = Integer.Parse(BandMatch.Groups("preferred").Captures(0).Value)
+                                AllowedBand = Integer.Parse(BandMatch.Groups("allowed").Captures(0).Value)
                                 ' This reverse-maps command numbers to enum indexes. The table's
                                 ' entries are distinct, so at most one index matches each number.
                                 ' A number not in the table leaves the default band in place.
                                 For I = 0 To BandValues.Length - 1
                                     If PreferredBand = BandValues(I) Then
-                                        tp.PreferredBands = I
+                                        Loaded.PreferredBands = I
                                     End If
                                     If AllowedBand = BandValues(I) Then
-                                        tp.AllowedBands = I
+                                        Loaded.AllowedBands = I
                                     End If
                                 Next
                             End If
                     End Select
                     ' Every property setter marks the object dirty, so the flag is cleared after
                     ' each line. A freshly loaded configuration then reports no unsaved changes.
-                    tp.mDirty = False
+                    Loaded.mDirty = False
                 Catch ex As System.FormatException
                     Throw New System.Exception("Number not valid: " & LineStr)
                 End Try
             End If
         End While
-        Return tp
+        Return Loaded
     End Function
 
     ' change notification

@@ -28,7 +28,7 @@ Public Class CLowPowerEditorForm
 
     'PRIVATE SUBS
 
-    Private Sub CLowPowerForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub CLowPowerEditorForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Every refresh reads mTemporaryParameters, so Parameters must be set before the form is
         ' shown.
         OperationModeListRefresh()
@@ -93,7 +93,6 @@ Public Class CLowPowerEditorForm
         If mOriginalParameters.IsWritable(CParameters.EParm.SyncSchedule) Then
             mOriginalParameters.Parameter(CParameters.EParm.SyncSchedule) = mTemporaryParameters.Parameter(CParameters.EParm.SyncSchedule)
         End If
-        DialogResult = DialogResult.OK
         DialogResult = Windows.Forms.DialogResult.OK
         Close()
     End Sub

@@ -5,7 +5,7 @@ Public Class CScheduleViewerForm
     Private mParameters As CParameters
     Private mISN As Integer
     Private mSortColumn As Integer
-    Private mSortDirection As Boolean
+    Private mSortDescending As Boolean
 
     Private Sub CScheduleViewerForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The start defaults to midnight of today's UTC date.
@@ -157,7 +157,7 @@ Public Class CScheduleViewerForm
         Dim EndTime As Date
         Dim RemainingSeconds As Integer
         Dim TotalSeconds As Integer
-        Dim FirstTime As Date
+        Dim WakeTime As Date
 
         Dim Times As New List(Of Date)
 
@@ -169,18 +169,18 @@ Public Class CScheduleViewerForm
         ReferenceTime = New Date(1980, 1, 1).AddSeconds(OffsetSeconds)
         TotalSeconds = (StartTime - ReferenceTime).TotalSeconds
         RemainingSeconds = TotalSeconds Mod (PeriodMinutes * 60)
-        FirstTime = StartTime.AddSeconds(-RemainingSeconds)
+        WakeTime = StartTime.AddSeconds(-RemainingSeconds)
         ' The start time is listed only when it lies exactly on the grid. Otherwise the first
         ' entry is the next slot after it.
         If RemainingSeconds = 0 Then
-            Times.Add(FirstTime)
+            Times.Add(WakeTime)
         End If
         ' The end is exclusive and lies Days whole days after the start.
         EndTime = StartTime.AddDays(Days)
         Do
-            FirstTime = FirstTime.AddMinutes(PeriodMinutes)
-            If FirstTime >= EndTime Then Exit Do
-            Times.Add(FirstTime)
+            WakeTime = WakeTime.AddMinutes(PeriodMinutes)
+            If WakeTime >= EndTime Then Exit Do
+            Times.Add(WakeTime)
         Loop
         Return Times
     End Function
@@ -284,27 +284,27 @@ Public Class CScheduleViewerForm
         ByVal e As System.Windows.Forms.ColumnClickEventArgs) _
         Handles ScheduleListView.ColumnClick
 
-        Dim sd As Boolean
+        Dim Descending As Boolean
         ' Clicking the sorted column again reverses the order. A different column always starts
         ' ascending.
         If e.Column = mSortColumn Then
-            sd = Not mSortDirection
+            Descending = Not mSortDescending
         Else
-            sd = False
+            Descending = False
         End If
-        SortSchedules(e.Column, sd)
+        SortSchedules(e.Column, Descending)
     End Sub
-    Private Sub SortSchedules(ByVal SortColumn As Integer, ByVal SortDirection As Boolean)
+    Private Sub SortSchedules(ByVal SortColumn As Integer, ByVal Descending As Boolean)
         ' Create an instance of a ListView column sorter and assign it 
         ' to the ListView control.
-        ScheduleListView.ListViewItemSorter = New ListViewItemComparer(SortColumn, SortDirection)
+        ScheduleListView.ListViewItemSorter = New ListViewItemComparer(SortColumn, Descending)
         mSortColumn = SortColumn
-        mSortDirection = SortDirection
+        mSortDescending = Descending
         For ColumnIndex As Integer = 0 To ScheduleListView.Columns.Count - 1
             If ColumnIndex = SortColumn Then
                 ' Descending shows image 1, ascending shows image 2, and unsorted columns show the
                 ' blank image 0.
-                If SortDirection Then
+                If Descending Then
                     ScheduleListView.Columns(ColumnIndex).ImageIndex = 1
                 Else
                     ScheduleListView.Columns(ColumnIndex).ImageIndex = 2

@@ -12,7 +12,7 @@ Public Class CTimerEditorForm
 
     End Sub
 
-    Private Sub TimerEditorForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CTimerEditorForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         TimerTabControl.Appearance = TabAppearance.Buttons
         ' Button appearance plus moving the control up 21 pixels hides the tab headers, so pages

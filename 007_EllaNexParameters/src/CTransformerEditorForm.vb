@@ -76,7 +76,7 @@ Public Class CTransformerEditorForm
         ORModuleComboBox.Items.AddRange(Configuration.CPortDescription.ModuleDescription)
     End Sub
 
-    Private Sub FTransformer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CTransformerEditorForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Hide tabs
         TransformerTabControl.Appearance = TabAppearance.Buttons
         ' Button appearance plus moving the control 21 pixels up hides the tab strip. Pages are
@@ -89,206 +89,206 @@ Public Class CTransformerEditorForm
         Get
             ' Starts from zero, so every field not written for the chosen function, including bits
             ' 39..32, is 0.
-            Dim v As New Bits.CBits(Convert.ToUInt64(0))
+            Dim TransformerBits As New Bits.CBits(Convert.ToUInt64(0))
             ' For None, module and port stay 0.
             If FunctionComboBox.SelectedIndex <> 0 Then
-                v(bvModule) = SourceModuleComboBox.SelectedIndex
-                v(bvPort) = SourcePortComboBox.SelectedIndex
+                TransformerBits(bvModule) = SourceModuleComboBox.SelectedIndex
+                TransformerBits(bvPort) = SourcePortComboBox.SelectedIndex
             End If
             Select Case FunctionComboBox.SelectedIndex
                 Case 0 ' None
-                    v(bvFunction) = 0
+                    TransformerBits(bvFunction) = 0
                 Case 1 ' Latch
-                    v(bvFunction) = 1
-                    v(bvLatchRising) = CInt(LatchRisingCheckBox.Checked)
-                    v(bvLatchFalling) = CInt(LatchFallingCheckBox.Checked)
-                    v(bvLatchRelease) = CInt(LatchReleaseCheckBox.Checked)
+                    TransformerBits(bvFunction) = 1
+                    TransformerBits(bvLatchRising) = CInt(LatchRisingCheckBox.Checked)
+                    TransformerBits(bvLatchFalling) = CInt(LatchFallingCheckBox.Checked)
+                    TransformerBits(bvLatchRelease) = CInt(LatchReleaseCheckBox.Checked)
                 Case 2 ' Debounce
-                    v(bvFunction) = 2
-                    v(bvDebounceA) = CType(DebounceANumericUpDown.Value, Integer)
-                    v(bvDebounceB) = DebounceBComboBox.SelectedIndex
+                    TransformerBits(bvFunction) = 2
+                    TransformerBits(bvDebounceA) = CType(DebounceANumericUpDown.Value, Integer)
+                    TransformerBits(bvDebounceB) = DebounceBComboBox.SelectedIndex
                     ' The 4-bit field stores the percentage minus 85, so 85..100 maps to 0..15.
                     ' For example, 92% is stored as 7. The controls' Minimum of 85 and default
                     ' Maximum of 100 keep the value inside the field.
-                    v(bvDebounceN0) = CType(DebounceN0NumericUpDown.Value, Integer) - 85
-                    v(bvDebounceN1) = CType(DebounceN1NumericUpDown.Value, Integer) - 85
+                    TransformerBits(bvDebounceN0) = CType(DebounceN0NumericUpDown.Value, Integer) - 85
+                    TransformerBits(bvDebounceN1) = CType(DebounceN1NumericUpDown.Value, Integer) - 85
                 Case 3 ' Filter
-                    v(bvFunction) = 3
-                    v(bvResponseA) = CType(FilterANumericUpDown.Value, Integer)
-                    v(bvReserved) = 0
-                    v(bvResponseB) = FilterBComboBox.SelectedIndex
+                    TransformerBits(bvFunction) = 3
+                    TransformerBits(bvResponseA) = CType(FilterANumericUpDown.Value, Integer)
+                    TransformerBits(bvReserved) = 0
+                    TransformerBits(bvResponseB) = FilterBComboBox.SelectedIndex
                 Case 4 ' Validate
-                    v(bvFunction) = 4
-                    v(bvValidateSigned) = CInt(ValidateSignedCheckBox.Checked)
-                    v(bvValidateUpper) = CType(ValidateUpperNumericUpDown.Value, Integer)
-                    v(bvValidateLower) = CType(ValidateLowerNumericUpDown.Value, Integer)
-                    v(bvValidatePolarity) = CInt(ValidatePolarity1RadioButton.Checked)
+                    TransformerBits(bvFunction) = 4
+                    TransformerBits(bvValidateSigned) = CInt(ValidateSignedCheckBox.Checked)
+                    TransformerBits(bvValidateUpper) = CType(ValidateUpperNumericUpDown.Value, Integer)
+                    TransformerBits(bvValidateLower) = CType(ValidateLowerNumericUpDown.Value, Integer)
+                    TransformerBits(bvValidatePolarity) = CInt(ValidatePolarity1RadioButton.Checked)
                 Case 5 ' Convert
-                    v(bvFunction) = 5
-                    v(bvConvertType) = ConvertTypeComboBox.SelectedIndex
-                    v(bvConvertSigned) = CInt(ConvertSignedCheckBox.Checked)
-                    v(bvConvertValue) = CType(ConvertValueNumericUpDown.Value, Integer)
+                    TransformerBits(bvFunction) = 5
+                    TransformerBits(bvConvertType) = ConvertTypeComboBox.SelectedIndex
+                    TransformerBits(bvConvertSigned) = CInt(ConvertSignedCheckBox.Checked)
+                    TransformerBits(bvConvertValue) = CType(ConvertValueNumericUpDown.Value, Integer)
                 Case 6 ' Copy
-                    v(bvFunction) = 16
-                    v(bvCopyActive) = CInt(CopyActiveCheckBox.Checked)
-                    v(bvCopyModule) = CopyModuleComboBox.SelectedIndex
-                    v(bvCopyPort) = CopyPortComboBox.SelectedIndex
+                    TransformerBits(bvFunction) = 16
+                    TransformerBits(bvCopyActive) = CInt(CopyActiveCheckBox.Checked)
+                    TransformerBits(bvCopyModule) = CopyModuleComboBox.SelectedIndex
+                    TransformerBits(bvCopyPort) = CopyPortComboBox.SelectedIndex
                 Case 7 ' Accumulate
-                    v(bvFunction) = 10
-                    v(bvAccumulateA) = CType(AccumulateANumericUpDown.Value, Integer)
-                    v(bvAccumulateB) = AccumulateBComboBox.SelectedIndex
+                    TransformerBits(bvFunction) = 10
+                    TransformerBits(bvAccumulateA) = CType(AccumulateANumericUpDown.Value, Integer)
+                    TransformerBits(bvAccumulateB) = AccumulateBComboBox.SelectedIndex
                     ' If no option is checked, the mode field stays 0, the same as write.
                     If AccumulateWriteRadioButton.Checked Then
-                        v(bvAccumulateMode) = 0
+                        TransformerBits(bvAccumulateMode) = 0
                     ElseIf AccumulateReadRadioButton.Checked Then
-                        v(bvAccumulateMode) = 1
+                        TransformerBits(bvAccumulateMode) = 1
                     ElseIf AccumulatePeriodicRadioButton.Checked Then
-                        v(bvAccumulateMode) = 2
+                        TransformerBits(bvAccumulateMode) = 2
                     End If
-                    v(bvAccumulateReserved) = 0
+                    TransformerBits(bvAccumulateReserved) = 0
                     If AccumulateAllowOverflowCheckBox.Checked Then
-                        v(bvAccumulateOverflow) = 1
+                        TransformerBits(bvAccumulateOverflow) = 1
                     Else
-                        v(bvAccumulateOverflow) = 0
+                        TransformerBits(bvAccumulateOverflow) = 0
                     End If
                     If AccumulateResetOnReadCheckBox.Checked Then
-                        v(bvAccumulateReset) = 1
+                        TransformerBits(bvAccumulateReset) = 1
                     Else
-                        v(bvAccumulateReset) = 0
+                        TransformerBits(bvAccumulateReset) = 0
                     End If
                 Case 8 ' Bit AND
-                    v(bvFunction) = &H13
+                    TransformerBits(bvFunction) = &H13
                     ' bvBitOp codes: 0 and 1 are shift left and right, which is the
                     ' DirectionComboBox index. 2 is OR, 3 is AND, and 4..7 are the swap choices.
                     ' The setter decodes the same codes.
-                    v(bvBitOp) = 3
-                    v(bvBitOpModule) = AndModuleComboBox.SelectedIndex
-                    v(bvBitOpPort) = AndPortComboBox.SelectedIndex
+                    TransformerBits(bvBitOp) = 3
+                    TransformerBits(bvBitOpModule) = AndModuleComboBox.SelectedIndex
+                    TransformerBits(bvBitOpPort) = AndPortComboBox.SelectedIndex
                 Case 9 ' Bit OR
-                    v(bvFunction) = &H13
-                    v(bvBitOp) = 2
-                    v(bvBitOpModule) = ORModuleComboBox.SelectedIndex
-                    v(bvBitOpPort) = ORPortComboBox.SelectedIndex
+                    TransformerBits(bvFunction) = &H13
+                    TransformerBits(bvBitOp) = 2
+                    TransformerBits(bvBitOpModule) = ORModuleComboBox.SelectedIndex
+                    TransformerBits(bvBitOpPort) = ORPortComboBox.SelectedIndex
                 Case 10 ' Bit Shift
-                    v(bvFunction) = &H13
-                    v(bvBitOp) = DirectionComboBox.SelectedIndex
+                    TransformerBits(bvFunction) = &H13
+                    TransformerBits(bvBitOp) = DirectionComboBox.SelectedIndex
                     ' The shift count goes in bits 39..32, outside the shared parameter section.
                     ' It is limited to 0..32 by BitsNumericUpDown.
-                    v(bvBitNumber) = CType(BitsNumericUpDown.Value, Integer)
+                    TransformerBits(bvBitNumber) = CType(BitsNumericUpDown.Value, Integer)
                 Case 11 ' Bit Swap
-                    v(bvFunction) = &H13
+                    TransformerBits(bvFunction) = &H13
                     If Swap4RadioButton.Checked Then
-                        v(bvBitOp) = 4
+                        TransformerBits(bvBitOp) = 4
                     ElseIf Swap5RadioButton.Checked Then
-                        v(bvBitOp) = 5
+                        TransformerBits(bvBitOp) = 5
                     ElseIf Swap6RadioButton.Checked Then
-                        v(bvBitOp) = 6
+                        TransformerBits(bvBitOp) = 6
                     ElseIf Swap7RadioButton.Checked Then
-                        v(bvBitOp) = 7
+                        TransformerBits(bvBitOp) = 7
                     End If
             End Select
-            Return v.Data
+            Return TransformerBits.Data
         End Get
         Set(ByVal Value As UInt64)
             ' Kept so NextButton_Click can tell whether the chosen function changed since the last
             ' load.
             mValue = Value
-            Dim val As New Bits.CBits(Value)         ' Create a bit value object
+            Dim TransformerBits As New Bits.CBits(Value)         ' Create a bit value object
             ' Module is set before port because the module's SelectedIndexChanged handler refills
             ' the port list. The port index is only valid after that refill.
-            SourceModuleComboBox.SelectedIndex = val(bvModule)
-            SourcePortComboBox.SelectedIndex = val(bvPort)
+            SourceModuleComboBox.SelectedIndex = TransformerBits(bvModule)
+            SourcePortComboBox.SelectedIndex = TransformerBits(bvPort)
             ' Setting FunctionComboBox fires its handler. For None (0), that handler clears the
             ' source selection just loaded.
-            Select Case val(bvFunction)
+            Select Case TransformerBits(bvFunction)
                 Case 0 ' Pass
                     FunctionComboBox.SelectedIndex = 0
                 Case 1 ' Latch
                     FunctionComboBox.SelectedIndex = 1
-                    LatchRisingCheckBox.Checked = (val(bvLatchRising) = 1)
-                    LatchFallingCheckBox.Checked = (val(bvLatchFalling) = 1)
-                    LatchReleaseCheckBox.Checked = (val(bvLatchRelease) = 1)
+                    LatchRisingCheckBox.Checked = (TransformerBits(bvLatchRising) = 1)
+                    LatchFallingCheckBox.Checked = (TransformerBits(bvLatchFalling) = 1)
+                    LatchReleaseCheckBox.Checked = (TransformerBits(bvLatchRelease) = 1)
                 Case 2 ' Debounce
                     FunctionComboBox.SelectedIndex = 2
-                    Dim v As Integer = val(bvDebounceA)
+                    Dim DebounceA As Integer = TransformerBits(bvDebounceA)
                     ' An A outside 1..15 means the parameters were never set. The page loads
                     ' defaults of A = 1, scale index 2 and 100% stability. This shows as 1 × 10^1
                     ' = 10 secs.
-                    If v < 1 OrElse v > 15 Then
+                    If DebounceA < 1 OrElse DebounceA > 15 Then
                         ' Error
                         DebounceANumericUpDown.Value = 1
                         DebounceBComboBox.SelectedIndex = 2
                         DebounceN0NumericUpDown.Value = 100
                         DebounceN1NumericUpDown.Value = 100
                     Else
-                        DebounceANumericUpDown.Value = v
-                        DebounceBComboBox.SelectedIndex = val(bvDebounceB)
-                        DebounceN0NumericUpDown.Value = val(bvDebounceN0) + 85
-                        DebounceN1NumericUpDown.Value = val(bvDebounceN1) + 85
+                        DebounceANumericUpDown.Value = DebounceA
+                        DebounceBComboBox.SelectedIndex = TransformerBits(bvDebounceB)
+                        DebounceN0NumericUpDown.Value = TransformerBits(bvDebounceN0) + 85
+                        DebounceN1NumericUpDown.Value = TransformerBits(bvDebounceN1) + 85
                     End If
                 Case 3 ' Filter
                     FunctionComboBox.SelectedIndex = 3
-                    Dim v As Integer = val(bvResponseA)
+                    Dim ResponseA As Integer = TransformerBits(bvResponseA)
                     ' A must be 100..999, matching FilterANumericUpDown. Out-of-range values load
                     ' 100 × index 2, which shows as 100 × 10^-1 = 10 secs.
-                    If v < 100 OrElse v > 999 Then
+                    If ResponseA < 100 OrElse ResponseA > 999 Then
                         ' Error
                         FilterANumericUpDown.Value = 100
                         FilterBComboBox.SelectedIndex = 2
                     Else
-                        FilterANumericUpDown.Value = v
-                        FilterBComboBox.SelectedIndex = val(bvResponseB)
+                        FilterANumericUpDown.Value = ResponseA
+                        FilterBComboBox.SelectedIndex = TransformerBits(bvResponseB)
                     End If
                 Case 4 ' Validate
                     FunctionComboBox.SelectedIndex = 4
-                    If val(bvValidateSigned) = 1 Then
+                    If TransformerBits(bvValidateSigned) = 1 Then
                         ValidateSignedCheckBox.Checked = True
                         ' Checked is set before Value so CheckedChanged has already moved the
                         ' limits to -32..31. NumericUpDown throws when Value is outside
                         ' Minimum..Maximum, so a negative limit would fail if the order were
                         ' swapped.
-                        ValidateUpperNumericUpDown.Value = val.getSigned(bvValidateUpper)
-                        ValidateLowerNumericUpDown.Value = val.getSigned(bvValidateLower)
+                        ValidateUpperNumericUpDown.Value = TransformerBits.getSigned(bvValidateUpper)
+                        ValidateLowerNumericUpDown.Value = TransformerBits.getSigned(bvValidateLower)
                     Else
                         ValidateSignedCheckBox.Checked = False
-                        ValidateUpperNumericUpDown.Value = val(bvValidateUpper)
-                        ValidateLowerNumericUpDown.Value = val(bvValidateLower)
+                        ValidateUpperNumericUpDown.Value = TransformerBits(bvValidateUpper)
+                        ValidateLowerNumericUpDown.Value = TransformerBits(bvValidateLower)
                     End If
-                    ValidatePolarity0RadioButton.Checked = (val(bvValidatePolarity) = 0)
-                    ValidatePolarity1RadioButton.Checked = (val(bvValidatePolarity) = 1)
+                    ValidatePolarity0RadioButton.Checked = (TransformerBits(bvValidatePolarity) = 0)
+                    ValidatePolarity1RadioButton.Checked = (TransformerBits(bvValidatePolarity) = 1)
                 Case 5 ' Convert
                     FunctionComboBox.SelectedIndex = 5
-                    ConvertTypeComboBox.SelectedIndex = val(bvConvertType)
-                    If val(bvConvertSigned) = 1 Then
+                    ConvertTypeComboBox.SelectedIndex = TransformerBits(bvConvertType)
+                    If TransformerBits(bvConvertSigned) = 1 Then
                         ConvertSignedCheckBox.Checked = True
                         ' Same ordering as Validate: the checkbox sets the range to -2048..2047
                         ' before a possibly negative value is assigned.
-                        ConvertValueNumericUpDown.Value = val.getSigned(bvConvertValue)
+                        ConvertValueNumericUpDown.Value = TransformerBits.getSigned(bvConvertValue)
                     Else
                         ConvertSignedCheckBox.Checked = False
-                        ConvertValueNumericUpDown.Value = val(bvConvertValue)
+                        ConvertValueNumericUpDown.Value = TransformerBits(bvConvertValue)
                     End If
                 Case &H10 ' Copy
                     FunctionComboBox.SelectedIndex = 6
-                    CopyActiveCheckBox.Checked = (val(bvCopyActive) = 1)
-                    CopyModuleComboBox.SelectedIndex = val(bvCopyModule)
-                    CopyPortComboBox.SelectedIndex = val(bvCopyPort)
+                    CopyActiveCheckBox.Checked = (TransformerBits(bvCopyActive) = 1)
+                    CopyModuleComboBox.SelectedIndex = TransformerBits(bvCopyModule)
+                    CopyPortComboBox.SelectedIndex = TransformerBits(bvCopyPort)
                 Case 10 ' Accumulate
                     FunctionComboBox.SelectedIndex = 7
-                    Dim v As Integer = val(bvAccumulateA)
-                    If v < 1 OrElse v > 15 Then
+                    Dim AccumulateA As Integer = TransformerBits(bvAccumulateA)
+                    If AccumulateA < 1 OrElse AccumulateA > 15 Then
                         ' Error
                         AccumulateANumericUpDown.Value = 1
                         AccumulateBComboBox.SelectedIndex = 2
                     Else
-                        AccumulateANumericUpDown.Value = v
-                        AccumulateBComboBox.SelectedIndex = val(bvAccumulateB)
+                        AccumulateANumericUpDown.Value = AccumulateA
+                        AccumulateBComboBox.SelectedIndex = TransformerBits(bvAccumulateB)
                     End If
                     ' Disabled first. Checking the periodic option below fires its CheckedChanged
                     ' handler, which enables them again.
                     AccumulateANumericUpDown.Enabled = False
                     AccumulateBComboBox.Enabled = False
-                    Select Case val(bvAccumulateMode)
+                    Select Case TransformerBits(bvAccumulateMode)
                         Case 0
                             AccumulateWriteRadioButton.Checked = True
                         Case 1
@@ -296,8 +296,8 @@ Public Class CTransformerEditorForm
                         Case 2
                             AccumulatePeriodicRadioButton.Checked = True
                     End Select
-                    AccumulateAllowOverflowCheckBox.Checked = (val(bvAccumulateOverflow) = 1)
-                    AccumulateResetOnReadCheckBox.Checked = (val(bvAccumulateReset) = 1)
+                    AccumulateAllowOverflowCheckBox.Checked = (TransformerBits(bvAccumulateOverflow) = 1)
+                    AccumulateResetOnReadCheckBox.Checked = (TransformerBits(bvAccumulateReset) = 1)
                 Case &H13 ' Bit Ops
                     ' All bit operations share function id &H13. If the combo already shows a
                     ' bit-op entry, that entry wins. This happens when NextButton_Click reloads
@@ -305,32 +305,32 @@ Public Class CTransformerEditorForm
                     ' selected (-1). Otherwise a reset value of 0 would always turn AND, OR or
                     ' Swap into Shift.
                     If FunctionComboBox.SelectedIndex = 8 OrElse _
-                        (FunctionComboBox.SelectedIndex = -1 AndAlso val(bvBitOp) = 3) Then
+                        (FunctionComboBox.SelectedIndex = -1 AndAlso TransformerBits(bvBitOp) = 3) Then
                         ' Bit AND
                         FunctionComboBox.SelectedIndex = 8
-                        AndModuleComboBox.SelectedIndex = val(bvBitOpModule)
-                        AndPortComboBox.SelectedIndex = val(bvBitOpPort)
+                        AndModuleComboBox.SelectedIndex = TransformerBits(bvBitOpModule)
+                        AndPortComboBox.SelectedIndex = TransformerBits(bvBitOpPort)
                     ElseIf FunctionComboBox.SelectedIndex = 9 OrElse _
-                        (FunctionComboBox.SelectedIndex = -1 AndAlso val(bvBitOp) = 2) Then
+                        (FunctionComboBox.SelectedIndex = -1 AndAlso TransformerBits(bvBitOp) = 2) Then
                         ' Bit OR
                         FunctionComboBox.SelectedIndex = 9
-                        ORModuleComboBox.SelectedIndex = val(bvBitOpModule)
-                        ORPortComboBox.SelectedIndex = val(bvBitOpPort)
+                        ORModuleComboBox.SelectedIndex = TransformerBits(bvBitOpModule)
+                        ORPortComboBox.SelectedIndex = TransformerBits(bvBitOpPort)
                     ElseIf FunctionComboBox.SelectedIndex = 10 OrElse _
                         (FunctionComboBox.SelectedIndex = -1 AndAlso _
-                            (val(bvBitOp) = 1 OrElse val(bvBitOp) = 0)) Then
+                            (TransformerBits(bvBitOp) = 1 OrElse TransformerBits(bvBitOp) = 0)) Then
                         ' Bit Shift
                         FunctionComboBox.SelectedIndex = 10
-                        DirectionComboBox.SelectedIndex = val(bvBitOp)
+                        DirectionComboBox.SelectedIndex = TransformerBits(bvBitOp)
                         ' The 8-bit field can hold up to 255, but the control's Maximum is 32.
-                        BitsNumericUpDown.Value = Math.Min(32, val(bvBitNumber))
+                        BitsNumericUpDown.Value = Math.Min(32, TransformerBits(bvBitNumber))
                     ElseIf FunctionComboBox.SelectedIndex = 11 OrElse _
                         (FunctionComboBox.SelectedIndex = -1 AndAlso _
-                            (val(bvBitOp) = 4 OrElse val(bvBitOp) = 5 _
-                                OrElse val(bvBitOp) = 6 OrElse val(bvBitOp) = 7)) Then
+                            (TransformerBits(bvBitOp) = 4 OrElse TransformerBits(bvBitOp) = 5 _
+                                OrElse TransformerBits(bvBitOp) = 6 OrElse TransformerBits(bvBitOp) = 7)) Then
                         ' Bit Swap
                         FunctionComboBox.SelectedIndex = 11
-                        Select Case val(bvBitOp)
+                        Select Case TransformerBits(bvBitOp)
                             Case 4
                                 Swap4RadioButton.Checked = True
                             Case 5
@@ -355,24 +355,24 @@ Public Class CTransformerEditorForm
             Return
         End If
 
-        Dim v As New Bits.CBits(mValue)
+        Dim TransformerBits As New Bits.CBits(mValue)
         ' Parameters are cleared only when the chosen function id, or the bit operation for
         ' id &H13, differs from the stored one.
         ' Going Back and Next again with the same function keeps what was entered. The Value
         ' setter updates mValue, so later comparisons use the new id.
-        If v(bvFunction) <> FunctionIndexToId(FunctionComboBox.SelectedIndex) OrElse _
-            (v(bvFunction) = &H13 AndAlso BitOpToIndex(v(bvBitOp)) <> FunctionComboBox.SelectedIndex) Then
-            v(bvModule) = SourceModuleComboBox.SelectedIndex
-            v(bvPort) = SourcePortComboBox.SelectedIndex
-            v(bvFunction) = FunctionIndexToId(FunctionComboBox.SelectedIndex)
+        If TransformerBits(bvFunction) <> FunctionIndexToId(FunctionComboBox.SelectedIndex) OrElse _
+            (TransformerBits(bvFunction) = &H13 AndAlso BitOpToIndex(TransformerBits(bvBitOp)) <> FunctionComboBox.SelectedIndex) Then
+            TransformerBits(bvModule) = SourceModuleComboBox.SelectedIndex
+            TransformerBits(bvPort) = SourcePortComboBox.SelectedIndex
+            TransformerBits(bvFunction) = FunctionIndexToId(FunctionComboBox.SelectedIndex)
             ' Clears bits 26..12 only. Bits 39..32, used by bvBitNumber, are outside this section.
-            v(bvParameters) = 0
-            If FunctionComboBox.SelectedIndex = 8 Then v(bvBitOp) = 3
-            If FunctionComboBox.SelectedIndex = 9 Then v(bvBitOp) = 2
-            If FunctionComboBox.SelectedIndex = 11 Then v(bvBitOp) = 4
+            TransformerBits(bvParameters) = 0
+            If FunctionComboBox.SelectedIndex = 8 Then TransformerBits(bvBitOp) = 3
+            If FunctionComboBox.SelectedIndex = 9 Then TransformerBits(bvBitOp) = 2
+            If FunctionComboBox.SelectedIndex = 11 Then TransformerBits(bvBitOp) = 4
             ' With parameters at zero, the Debounce, Filter and Accumulate A fields fall outside
             ' their valid ranges. The setter then loads its default values for those pages.
-            Value = v.Data
+            Value = TransformerBits.Data
         End If
         Select Case FunctionComboBox.SelectedIndex
             Case 0
@@ -522,42 +522,42 @@ Public Class CTransformerEditorForm
     Private Sub CopyModuleComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyModuleComboBox.SelectedIndexChanged
         ' The previous port index is carried across the list refill. With no earlier choice, the
         ' first port is selected.
-        Dim v As Integer = CopyPortComboBox.SelectedIndex
+        Dim PortIndex As Integer = CopyPortComboBox.SelectedIndex
         CopyPortComboBox.Items.Clear()
-        Dim i As Integer = CopyModuleComboBox.SelectedIndex
-        If i <> -1 Then
-            CopyPortComboBox.Items.AddRange(Configuration.CPortDescription.PortDescription(i))
+        Dim ModuleIndex As Integer = CopyModuleComboBox.SelectedIndex
+        If ModuleIndex <> -1 Then
+            CopyPortComboBox.Items.AddRange(Configuration.CPortDescription.PortDescription(ModuleIndex))
         End If
-        If v >= 0 Then
-            CopyPortComboBox.SelectedIndex = v
+        If PortIndex >= 0 Then
+            CopyPortComboBox.SelectedIndex = PortIndex
         Else
             CopyPortComboBox.SelectedIndex = 0
         End If
     End Sub
 
     Private Sub AndModulComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AndModuleComboBox.SelectedIndexChanged
-        Dim v As Integer = AndPortComboBox.SelectedIndex
+        Dim PortIndex As Integer = AndPortComboBox.SelectedIndex
         AndPortComboBox.Items.Clear()
-        Dim i As Integer = AndModuleComboBox.SelectedIndex
-        If i <> -1 Then
-            AndPortComboBox.Items.AddRange(Configuration.CPortDescription.PortDescription(i))
+        Dim ModuleIndex As Integer = AndModuleComboBox.SelectedIndex
+        If ModuleIndex <> -1 Then
+            AndPortComboBox.Items.AddRange(Configuration.CPortDescription.PortDescription(ModuleIndex))
         End If
-        If v >= 0 Then
-            AndPortComboBox.SelectedIndex = v
+        If PortIndex >= 0 Then
+            AndPortComboBox.SelectedIndex = PortIndex
         Else
             AndPortComboBox.SelectedIndex = 0
         End If
     End Sub
 
     Private Sub ORModuleComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ORModuleComboBox.SelectedIndexChanged
-        Dim v As Integer = ORPortComboBox.SelectedIndex
+        Dim PortIndex As Integer = ORPortComboBox.SelectedIndex
         ORPortComboBox.Items.Clear()
-        Dim i As Integer = ORModuleComboBox.SelectedIndex
-        If i <> -1 Then
-            ORPortComboBox.Items.AddRange(Configuration.CPortDescription.PortDescription(i))
+        Dim ModuleIndex As Integer = ORModuleComboBox.SelectedIndex
+        If ModuleIndex <> -1 Then
+            ORPortComboBox.Items.AddRange(Configuration.CPortDescription.PortDescription(ModuleIndex))
         End If
-        If v >= 0 Then
-            ORPortComboBox.SelectedIndex = v
+        If PortIndex >= 0 Then
+            ORPortComboBox.SelectedIndex = PortIndex
         Else
             ORPortComboBox.SelectedIndex = 0
         End If
