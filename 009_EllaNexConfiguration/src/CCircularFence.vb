@@ -45,30 +45,30 @@ RadiusMeters = CInt(value * 1000.0)
 Public Overrides Function ToVertices() As List(Of CVertex)
         ' formulas are based on lat/lon coordinates expressed in radians but
         ' the rest of the code uses decimal degrees, so convert the inputs
-        Dim CenX As Double = Latitude * Math.PI / 180.0
-        Dim CenY As Double = Longitude * Math.PI / 180.0
+        Dim CenterLatitude As Double = Latitude * Math.PI / 180.0
+        Dim CenterLongitude As Double = Longitude * Math.PI / 180.0
 
         ' the radius is given in km but the maths are based on the earth's
         ' radius being one unit so we must divide by the real earth radius
-        Dim Rad As Double = Radius / EARTH_RADIUS
+        Dim AngularRadius As Double = Radius / EARTH_RADIUS
 
         Dim VPoint As CVertex
         Dim VerticesCount As Integer
         Dim Angle As Double
-        Dim ARY As Double, AX2 As Double
+        Dim VertexLatitude As Double, VertexLongitude As Double
 
         Dim Vertices As New List(Of CVertex)
 
         ' Larger circles get more vertices: 20 at small radii, 40 at 3000 km, 60 at 6000 km.
         VerticesCount = CInt(20.0# + (40.0# * Radius / 6000.0#))
 
-For Step1 As Integer = 0 To VerticesCount - 1
-' Destination-point formula on a sphere. Each vertex lies Rad away from the centre
+For VertexIndex As Integer = 0 To VerticesCount - 1
+' Destination-point formula on a sphere. Each vertex lies AngularRadius away from the centre
 ' along bearing Angle, with bearing 0 pointing north.
-Angle = PIMUL2 * Step1 / VerticesCount
-ARY = Math.Asin(Math.Sin(CenX) * Math.Cos(Rad) + Math.Cos(CenX) * Math.Sin(Rad) * Math.Cos(Angle))
-AX2 = CenY + Math.Atan2(Math.Sin(Angle) * Math.Sin(Rad) * Math.Cos(CenX), Math.Cos(Rad) - Math.Sin(CenX) * Math.Sin(ARY))
-            VPoint = New CVertex(ARY * 180.0 / Math.PI, AX2 * 180.0 / Math.PI)
+Angle = PIMUL2 * VertexIndex / VerticesCount
+VertexLatitude = Math.Asin(Math.Sin(CenterLatitude) * Math.Cos(AngularRadius) + Math.Cos(CenterLatitude) * Math.Sin(AngularRadius) * Math.Cos(Angle))
+VertexLongitude = CenterLongitude + Math.Atan2(Math.Sin(Angle) * Math.Sin(AngularRadius) * Math.Cos(CenterLatitude), Math.Cos(AngularRadius) - Math.Sin(CenterLatitude) * Math.Sin(VertexLatitude))
+            VPoint = New CVertex(VertexLatitude * 180.0 / Math.PI, VertexLongitude * 180.0 / Math.PI)
 
             Vertices.Add(VPoint)
         Next

@@ -403,15 +403,15 @@ Public Class CCustomPoll
 
             If PollMessage.PollNumber >= 32 Then
 
-                Dim PollNumberSize = 0
+                Dim PollMessageSize = 0
 
                 For Each PollField In PollMessage.PollFields
 
-                    PollNumberSize += PollField.Size
+                    PollMessageSize += PollField.Size
 
                 Next
 
-                Writer.WriteLine(String.Format("P{0:X2}={1:d},{2:d}", PollMessage.PollNumber, CInt(PollMessage.DestinationType), PollNumberSize))
+                Writer.WriteLine(String.Format("P{0:X2}={1:d},{2:d}", PollMessage.PollNumber, CInt(PollMessage.DestinationType), PollMessageSize))
 
             End If
 

@@ -48,19 +48,19 @@ Public Class CGeofence
 	End Function
 
 	Private Shared Function Load(ByVal Reader As TextReader, ByVal Filename As String) As CGeofence
-		Dim Obj As CGeofence
+		Dim Geofence As CGeofence
 
 		Try
-			Dim xmlFile As New XmlSerializer(GetType(CGeofence))
-			Obj = CType(xmlFile.Deserialize(Reader), CGeofence)
+			Dim Serializer As New XmlSerializer(GetType(CGeofence))
+			Geofence = CType(Serializer.Deserialize(Reader), CGeofence)
 
 			' Only a newer file version is reported. Older or equal versions load without any
 			' check.
-			If Obj.mFileVersion.IsNewerThan(mCurrentFileVersion) Then
-				CVersion.VersionMismatch(Filename, Obj.mSDKVersion, mCurrentSDKVersion)
+			If Geofence.mFileVersion.IsNewerThan(mCurrentFileVersion) Then
+				CVersion.VersionMismatch(Filename, Geofence.mSDKVersion, mCurrentSDKVersion)
 			End If
 
-			Load = Obj
+			Load = Geofence
 		Finally
 			If Reader Is Nothing = False Then
 				Reader.Close()
@@ -70,7 +70,7 @@ Public Class CGeofence
 
 	Public Sub Save(ByVal Filename As String, Optional ByVal Encrypt As Boolean = False)
 
-		Dim xmlFile As New XmlSerializer(GetType(CGeofence))
+		Dim Serializer As New XmlSerializer(GetType(CGeofence))
 		Dim Writer As TextWriter = Nothing
 
 		Try
@@ -85,7 +85,7 @@ Public Class CGeofence
 			mFileVersion = mCurrentFileVersion
 			mSDKVersion = mCurrentSDKVersion
 
-			xmlFile.Serialize(Writer, Me)
+			Serializer.Serialize(Writer, Me)
 		Catch x As Exception
 			Throw x
 		Finally

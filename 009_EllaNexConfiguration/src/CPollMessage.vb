@@ -399,20 +399,20 @@ Public Class CPollMessage
     ''' value of 300 gives code 2 at the given shift.
     ''' </summary>
     Private Shared Function GetPrescaleFlags(ByVal Value As Integer, ByVal Shift As Integer) As Integer
-        Dim Sum As Integer
+        Dim Flags As Integer
         Dim UnsignedValue As Long
 
-        Sum = 0
+        Flags = 0
         UnsignedValue = Value And &HFFFFFFFFL
         If UnsignedValue < &H100 Then
-            Sum = &H1 << Shift
+            Flags = &H1 << Shift
         ElseIf UnsignedValue < &H10000 Then
-            Sum = &H2 << Shift
+            Flags = &H2 << Shift
         Else
-            Sum = &H3 << Shift
+            Flags = &H3 << Shift
         End If
 
-        Return Sum
+        Return Flags
     End Function
 
     ''' <summary>

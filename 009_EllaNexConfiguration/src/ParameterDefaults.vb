@@ -132,7 +132,7 @@ Public Class CParameterDefaults
         Dim DbConnection As New SqlCeConnection
         Dim DbCommand As SqlCeCommand
         Dim DbReader As SqlCeDataReader
-        Dim File As String
+        Dim DatabaseCopy As String
         Dim VersionID As Integer
         Dim Index As Integer
         Dim Command As SqlCeCommand
@@ -140,7 +140,7 @@ Public Class CParameterDefaults
         mStream = Stream
         mBuild = Build
 
-        File = OpenConnection(DbConnection)
+        DatabaseCopy = OpenConnection(DbConnection)
 
         Command = New SqlCeCommand
 
@@ -187,7 +187,7 @@ Public Class CParameterDefaults
         DbReader.Close()
         DbConnection.Close()
 
-        System.IO.File.Delete(File)
+        System.IO.File.Delete(DatabaseCopy)
 
     End Sub
 
@@ -198,15 +198,15 @@ Public Class CParameterDefaults
     ''' </summary>
     Private Shared Function OpenConnection(ByVal DbConnection As SqlCeConnection) As String
 
-        Dim File As String
+        Dim ShippedDatabase As String
         Dim TempFile As String
         Dim Attributes As FileAttributes
 
-        File = System.IO.Path.Combine(My.Application.Info.DirectoryPath, DATABASENAME)
+        ShippedDatabase = System.IO.Path.Combine(My.Application.Info.DirectoryPath, DATABASENAME)
         ' GetTempFileName already creates an empty file, so the copy below must overwrite.
         TempFile = System.IO.Path.GetTempFileName
 
-        System.IO.File.Copy(File, TempFile, True)
+        System.IO.File.Copy(ShippedDatabase, TempFile, True)
 
         Attributes = System.IO.File.GetAttributes(TempFile)
         ' The copy can carry the read-only attribute of the shipped file. It is cleared so the
@@ -322,7 +322,7 @@ Public Class CParameterDefaults
         Dim DbConnection As SqlCeConnection
         Dim DbCommand As SqlCeCommand
         Dim DbReader As SqlCeDataReader
-        Dim File As String
+        Dim DatabaseCopy As String
         Dim Text As String
         Dim Stream As Integer
         Dim Build As Integer
@@ -337,7 +337,7 @@ Public Class CParameterDefaults
 
             DbConnection = New SqlCeConnection
 
-            File = OpenConnection(DbConnection)
+            DatabaseCopy = OpenConnection(DbConnection)
 
             DbCommand = New SqlCeCommand
 
@@ -366,7 +366,7 @@ Public Class CParameterDefaults
             DbReader.Close()
             DbConnection.Close()
 
-            System.IO.File.Delete(File)
+            System.IO.File.Delete(DatabaseCopy)
 
             mBuildDescriptions = Loaded
 
