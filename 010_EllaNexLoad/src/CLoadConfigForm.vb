@@ -504,18 +504,18 @@ Public Class CLoadConfigForm
     End Sub
 
     ''' <summary>
-    ''' InitialDirectory is really the previous choice. A trailing "\" opens that folder, and a
+    ''' PreviousPath is the previous choice. A trailing "\" opens that folder, and a
     ''' single file path preselects that file. A "|"-joined list cannot be a file name, so it is
     ''' ignored. Returns Nothing on cancel.
     ''' </summary>
-    Private Function GetFilePath(ByVal Filter As String, ByVal InitialDirectory As String, Optional ByVal Multiple As Boolean = False) As String
+    Private Function GetFilePath(ByVal Filter As String, ByVal PreviousPath As String, Optional ByVal Multiple As Boolean = False) As String
         Dim dlg As OpenFileDialog = New OpenFileDialog
         dlg.Multiselect = Multiple
-        If InitialDirectory IsNot Nothing Then
-            If InitialDirectory.EndsWith("\") Then
-                dlg.InitialDirectory = InitialDirectory
-            ElseIf InitialDirectory.IndexOf("|"c) = -1 Then
-                dlg.FileName = InitialDirectory
+        If PreviousPath IsNot Nothing Then
+            If PreviousPath.EndsWith("\") Then
+                dlg.InitialDirectory = PreviousPath
+            ElseIf PreviousPath.IndexOf("|"c) = -1 Then
+                dlg.FileName = PreviousPath
             End If
         End If
         dlg.Filter = Filter
@@ -534,14 +534,14 @@ Public Class CLoadConfigForm
     ''' Builds the filter from its parts. For example, ("Modbus Configuration", "mbc") gives "Modbus
     ''' Configuration files (*.mbc)|*.mbc".
     ''' </summary>
-    Private Function GetFilePath(ByVal Description As String, ByVal Extension As String, ByVal InitialDirectory As String, Optional ByVal Multiple As Boolean = False) As String
+    Private Function GetFilePath(ByVal Description As String, ByVal Extension As String, ByVal PreviousPath As String, Optional ByVal Multiple As Boolean = False) As String
         Dim dlg As OpenFileDialog = New OpenFileDialog
         dlg.Multiselect = Multiple
-        If InitialDirectory IsNot Nothing Then
-            If InitialDirectory.EndsWith("\") Then
-                dlg.InitialDirectory = InitialDirectory
-            ElseIf InitialDirectory.IndexOf("|"c) = -1 Then
-                dlg.FileName = InitialDirectory
+        If PreviousPath IsNot Nothing Then
+            If PreviousPath.EndsWith("\") Then
+                dlg.InitialDirectory = PreviousPath
+            ElseIf PreviousPath.IndexOf("|"c) = -1 Then
+                dlg.FileName = PreviousPath
             End If
         End If
         dlg.Filter = String.Format("{0} files (*.{1})|*.{1}", Description, Extension)
@@ -558,15 +558,15 @@ Public Class CLoadConfigForm
     ''' A previous file path opens at its containing folder. The result always ends in "\", so
     ''' callers can tell a folder from a file.
     ''' </summary>
-    Private Function GetDirPath(ByVal InitialDirectory As String, ByVal Description As String) As String
+    Private Function GetDirPath(ByVal PreviousPath As String, ByVal Description As String) As String
         Dim dialog As FolderBrowserDialog = New FolderBrowserDialog
         dialog.ShowNewFolderButton = False
         dialog.Description = Description
-        If InitialDirectory IsNot Nothing Then
-            If InitialDirectory.EndsWith("\"c) Then
-                dialog.SelectedPath = InitialDirectory
+        If PreviousPath IsNot Nothing Then
+            If PreviousPath.EndsWith("\"c) Then
+                dialog.SelectedPath = PreviousPath
             Else
-                dialog.SelectedPath = Path.GetDirectoryName(InitialDirectory)
+                dialog.SelectedPath = Path.GetDirectoryName(PreviousPath)
             End If
         End If
         If dialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then

@@ -107,7 +107,7 @@ Public Class CLoadHexFile
         Dim blockAddress As UInt32
         Dim blockData As Byte()
         Dim recordIndex As Integer
-        Dim BlockNumber As Integer
+        Dim BlockCount As Integer
         Dim blockIndex As Integer
         Dim versionString As String
         Dim versionIdx As Integer
@@ -119,9 +119,9 @@ Public Class CLoadHexFile
 
         ' Throws when the magic number does not match, so plain binary data is rejected here.
         ' Format version and processor type are read but discarded.
-        Call ReadFileHeader(BinFile, 0, 0, BlockNumber)
+        Call ReadFileHeader(BinFile, 0, 0, BlockCount)
 
-        For blockIndex = 0 To BlockNumber - 1
+        For blockIndex = 0 To BlockCount - 1
 
             Call ReadBlockHeader(BinFile, blockType, blockRecordSize, blockRecordCount, blockAddress)
             If blockRecordSize * blockRecordCount > blockData.Length Then
@@ -194,7 +194,7 @@ Public Class CLoadHexFile
         Dim configIndex As Integer
         Dim index As Integer
         Dim recordIndex As Integer
-        Dim blockNumber As Integer
+        Dim blockCount As Integer
         Dim blockData As Byte()
         Dim configReg As SConfigRegister()
         Dim blockEmpty As Boolean
@@ -286,7 +286,7 @@ Public Class CLoadHexFile
             Call WriteFileHeader(binFile, 0, EProcessorType.Unknown, 0)
             ' The header just written is a placeholder so blocks start at byte 10. It is rewritten
             ' once the block count is known, which needs a seekable stream.
-            blockNumber = 0
+            blockCount = 0
 
             ' Write configuration registers
             For index = 0 To configIndex - 1
@@ -296,7 +296,7 @@ Public Class CLoadHexFile
                 Call CUtilities.ShortToBytes(configReg(index).Value, blockData, 0)
                 binFile.Write(blockData, 0, 2)
 
-                blockNumber += 1
+                blockCount += 1
             Next index
 
             ' Write each non-FF block
@@ -329,7 +329,7 @@ Public Class CLoadHexFile
                     ' 175104 words give at most 1368 blocks.
                     Call WriteBlockHeader(binFile, EBlockType.Program, 3, 64, memAddress)
                     binFile.Write(blockData, 0, index)
-                    blockNumber += 1
+                    blockCount += 1
                 End If
 
             Next memAddress
@@ -338,7 +338,7 @@ Public Class CLoadHexFile
             binFile.Seek(0, IO.SeekOrigin.Begin)
 
             ' Write file header
-            Call WriteFileHeader(binFile, FORMAT_VERSION, EProcessorType.dsPIC33FJ256GP710, blockNumber)
+            Call WriteFileHeader(binFile, FORMAT_VERSION, EProcessorType.dsPIC33FJ256GP710, blockCount)
 
         Finally
             If hexFile IsNot Nothing Then hexFile.Close()
@@ -349,7 +349,7 @@ Public Class CLoadHexFile
     ''' <summary>
     ''' Header layout: magic (4 bytes), format version, processor type, block count (4 bytes).
     ''' </summary>
-    Private Shared Sub WriteFileHeader(ByVal OutFile As System.IO.BinaryWriter, ByVal FormatVersion As Integer, ByVal ProcessorType As EProcessorType, ByVal BlockNumber As Integer)
+    Private Shared Sub WriteFileHeader(ByVal OutFile As System.IO.BinaryWriter, ByVal FormatVersion As Integer, ByVal ProcessorType As EProcessorType, ByVal BlockCount As Integer)
 
         Dim fileHeader As Byte()
 
@@ -357,12 +357,12 @@ Public Class CLoadHexFile
         Call CUtilities.IntToBytes(CUInt(MAGIC_NUMBER), fileHeader, 0)
         fileHeader(4) = FormatVersion
         fileHeader(5) = ProcessorType
-        Call CUtilities.IntToBytes(CUInt(BlockNumber), fileHeader, 6)
+        Call CUtilities.IntToBytes(CUInt(BlockCount), fileHeader, 6)
 
         Call OutFile.Write(fileHeader)
     End Sub
 
-    Private Shared Sub ReadFileHeader(ByVal InFile As System.IO.BinaryReader, ByRef FormatVersion As Byte, ByRef ProcessorType As EProcessorType, ByRef BlockNumber As Integer)
+    Private Shared Sub ReadFileHeader(ByVal InFile As System.IO.BinaryReader, ByRef FormatVersion As Byte, ByRef ProcessorType As EProcessorType, ByRef BlockCount As Integer)
 
         Dim fileHeader As Byte()
 
@@ -373,7 +373,7 @@ Public Class CLoadHexFile
         End If
         FormatVersion = fileHeader(4)
         ProcessorType = fileHeader(5)
-        BlockNumber = CUtilities.BytesToInt(fileHeader, 6)
+        BlockCount = CUtilities.BytesToInt(fileHeader, 6)
 
     End Sub
 

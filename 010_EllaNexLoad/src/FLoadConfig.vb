@@ -276,16 +276,16 @@ Public Class FLoadConfig
     ''' and keeps the previous path.
     ''' </summary>
     Private Sub SetS19FilePath(ByVal FilePath As String)
-        Dim Version As String
+        Dim HighestVersions As String
 
         If (Not (FilePath Is Nothing)) Then
             mS19FilePath = FilePath
 
             If (FilePath.EndsWith("\")) Then                            ' directory path, auto-select files
-                Version = CLoadConfigFiles.GetHighestVersions(FilePath)
-                If (Not Version Is Nothing) Then            ' we found one that matches our hardware configuration
+                HighestVersions = CLoadConfigFiles.GetHighestVersions(FilePath)
+                If (Not HighestVersions Is Nothing) Then            ' we found one that matches our hardware configuration
                     mS19Enabled = True
-                    S19TextBox.Text = "auto select: " + Version
+                    S19TextBox.Text = "auto select: " + HighestVersions
                 Else
                     mS19Enabled = False
                     S19TextBox.Text = String.Empty
@@ -469,7 +469,7 @@ Public Class FLoadConfig
     ''' A "|" list is not preselected because it names no single file. Returns Nothing when the
     ''' dialog is cancelled.
     ''' </summary>
-    Private Function GetFilePath(ByVal Filter As String, ByVal InitialDirectory As String, Optional ByVal Multiple As Boolean = False) As String
+    Private Function GetFilePath(ByVal Filter As String, ByVal PreviousPath As String, Optional ByVal Multiple As Boolean = False) As String
 
         Dim OpenFileDialog As OpenFileDialog
 
@@ -477,11 +477,11 @@ Public Class FLoadConfig
 
         OpenFileDialog.Multiselect = Multiple
 
-        If Not InitialDirectory Is Nothing Then
-            If InitialDirectory.EndsWith("\") Then
-                OpenFileDialog.InitialDirectory = InitialDirectory
-            ElseIf InitialDirectory.IndexOf("|"c) = -1 Then
-                OpenFileDialog.FileName = InitialDirectory
+        If Not PreviousPath Is Nothing Then
+            If PreviousPath.EndsWith("\") Then
+                OpenFileDialog.InitialDirectory = PreviousPath
+            ElseIf PreviousPath.IndexOf("|"c) = -1 Then
+                OpenFileDialog.FileName = PreviousPath
             End If
         End If
 
@@ -501,7 +501,7 @@ Public Class FLoadConfig
 	''' Builds the filter from its parts, so ("Modbus Configuration", "mbc") gives "Modbus
 	''' Configuration files (*.mbc)|*.mbc".
 	''' </summary>
-	Private Function GetFilePath(ByVal Description As String, ByVal Extension As String, ByVal InitialDirectory As String, Optional ByVal Multiple As Boolean = False) As String
+	Private Function GetFilePath(ByVal Description As String, ByVal Extension As String, ByVal PreviousPath As String, Optional ByVal Multiple As Boolean = False) As String
 
 		Dim OpenFileDialog As OpenFileDialog
 
@@ -509,11 +509,11 @@ Public Class FLoadConfig
 
         OpenFileDialog.Multiselect = Multiple
 
-		If Not InitialDirectory Is Nothing Then
-            If InitialDirectory.EndsWith("\") Then
-                OpenFileDialog.InitialDirectory = InitialDirectory
-            ElseIf InitialDirectory.IndexOf("|"c) = -1 Then
-                OpenFileDialog.FileName = InitialDirectory
+		If Not PreviousPath Is Nothing Then
+            If PreviousPath.EndsWith("\") Then
+                OpenFileDialog.InitialDirectory = PreviousPath
+            ElseIf PreviousPath.IndexOf("|"c) = -1 Then
+                OpenFileDialog.FileName = PreviousPath
             End If
 		End If
 
@@ -534,7 +534,7 @@ Public Class FLoadConfig
 	''' "C:\Firmware" becomes "C:\Firmware\", while a drive root such as "C:\" already ends in one.
 	''' Returns Nothing on cancel.
 	''' </summary>
-	Private Function GetDirPath(ByVal InitialDirectory As String, ByVal Description As String) As String
+	Private Function GetDirPath(ByVal PreviousPath As String, ByVal Description As String) As String
 
 		Dim FolderBrowserDialog As FolderBrowserDialog
 
@@ -543,12 +543,12 @@ Public Class FLoadConfig
 		FolderBrowserDialog.ShowNewFolderButton = False
 		FolderBrowserDialog.Description = Description
 
-		If Not InitialDirectory Is Nothing Then
-			If InitialDirectory.EndsWith("\") Then
-				FolderBrowserDialog.SelectedPath = InitialDirectory
+		If Not PreviousPath Is Nothing Then
+			If PreviousPath.EndsWith("\") Then
+				FolderBrowserDialog.SelectedPath = PreviousPath
 			Else
 				' For a file path, start in the folder that holds it.
-				FolderBrowserDialog.SelectedPath = Path.GetDirectoryName(InitialDirectory)
+				FolderBrowserDialog.SelectedPath = Path.GetDirectoryName(PreviousPath)
 			End If
 		End If
 
