@@ -160,7 +160,6 @@ Public Class CSerial
     Private Sub ReadThread()
 
         Dim lByte As Byte
-        Dim lBytes() As Byte = Nothing
 
         ' Which message is being read?
         Dim lFramed As Boolean
@@ -502,7 +501,7 @@ Public Class CSerial
         Dim lNmeaString As String = String.Format("${0:s}*{1:X2}{2:s}", NmeaCommand, lChecksum, vbCrLf)
         Dim lNmeaBytes() As Byte = System.Text.ASCIIEncoding.ASCII.GetBytes(lNmeaString)
 
-        ' Modify lNmeaCommand to send an NMEA message
+        ' Modify lNmeaBytes to send an NMEA message
         Dim lDataRemaining As Int32 = lNmeaString.Length
         Dim lDataOffset As Int32 = 0
         While lDataRemaining > 0
@@ -515,7 +514,7 @@ Public Class CSerial
             Array.Copy(sDefaultTerminalMessage, lTerminalMessage, sDefaultTerminalMessage.Length)
             lTerminalMessage(5) = lTerminalMessageLength * 8
 
-            ' Copy next chunk of lNmeaCommand into terminal message
+            ' Copy next chunk of lNmeaBytes into terminal message
             Array.Copy(lNmeaBytes, lDataOffset, lTerminalMessage, 6, lTerminalMessageLength)
 
             ' Send message

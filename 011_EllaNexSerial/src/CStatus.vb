@@ -970,15 +970,15 @@ Public Class CStatus
         Case EStatus.temperature
 
           'convert to temperature
-          Dim temperature As Integer
+          Dim degrees As Integer
           If Message(4) > 127 Then
-            temperature = -1 - CType(Not Message(4), Integer)
+            degrees = -1 - CType(Not Message(4), Integer)
           Else
-            temperature = CType(Message(4), Integer)
+            degrees = CType(Message(4), Integer)
           End If
 
           'create the temperature message
-          Dim Temperature1 As New CTemperature(temperature, _
+          Dim Temperature1 As New CTemperature(degrees, _
                                                ((Message(3) And 1) <> 0), _
                                                ((Message(3) And 2) <> 0), _
                                                ((Message(3) And 4) <> 0))
@@ -1060,8 +1060,8 @@ Public Class CStatus
           If (Status Is Nothing) OrElse (Transmitter.SlotLength <> Status.mTransmitter.SlotLength) Then
             ' the slot length comes from two bits, so it is always 0 to 3, which stays inside
             ' these four entries; their order must match ESlotLength.
-            Dim Statii As String() = {"2.5 sec", "5 sec", "10 sec", "unknown"}
-            Statuses.Add(String.Format("transmitter slot length {0}", Statii(Transmitter.SlotLength)))
+            Dim SlotLengthTexts As String() = {"2.5 sec", "5 sec", "10 sec", "unknown"}
+            Statuses.Add(String.Format("transmitter slot length {0}", SlotLengthTexts(Transmitter.SlotLength)))
           End If
 
           'check for valid terminal status buffer
@@ -1127,10 +1127,10 @@ Public Class CStatus
                                        ((Message(4) And 8) <> 0), _
                                        CType(Message(5) And 7, CSatellite.EAORSState), _
                                        CType(Message(5) >> 3 And 3, CSatellite.ELineOfSight), _
-                                       CInt(Message(5) >> 5 And 7), _
+                                       Message(5) >> 5 And 7, _
                                        CType(Message(6) And 15, CSatellite.ESignalQuality), _
-                                       CInt(Message(6) >> 4 And 15), _
-                                       CInt(Message(7) And 63), _
+                                       Message(6) >> 4 And 15, _
+                                       Message(7) And 63, _
                                        CType(Message(7) >> 6 And 1, CSatellite.EBeamType))
 
           ElseIf Message.Length >= 7 Then
@@ -1143,9 +1143,9 @@ Public Class CStatus
                                        ((Message(4) And 8) <> 0), _
                                        CType(Message(5) And 7, CSatellite.EAORSState), _
                                        CType(Message(5) >> 3 And 3, CSatellite.ELineOfSight), _
-                                       CInt(Message(5) >> 5 And 7), _
+                                       Message(5) >> 5 And 7, _
                                        CType(Message(6) And 15, CSatellite.ESignalQuality), _
-                                       CInt(Message(6) >> 4 And 15), _
+                                       Message(6) >> 4 And 15, _
                                        0, _
                                        CSatellite.EBeamType.bulletin)
 
@@ -1408,26 +1408,26 @@ Public Class CStatus
 
             'new message with beam information
             AltSatellite = New CAlternateSatellite(CType(Message(3) And 15, CAlternateSatellite.ESatellite), _
-                                                   CType(Message(4) And 63, Integer), _
+                                                   Message(4) And 63, _
                                                    CType(Message(4) >> 6 And 1, CAlternateSatellite.EBeamType), _
                                                    CType(Message(5) And 15, CAlternateSatellite.ESatellite), _
                                                    CType(Message(6), Integer), _
-                                                   CType(Message(9) And 15, Integer), _
-                                                   CType(Message(9) >> 4 And 15, Integer), _
+                                                   Message(9) And 15, _
+                                                   Message(9) >> 4 And 15, _
                                                    CInt(Message(10)) << 8 Or Message(11), _
-                                                   CType(Message(12) And 63, Integer), _
+                                                   Message(12) And 63, _
                                                    CType(Message(12) >> 6 And 1, CAlternateSatellite.EBeamType))
 
           Else
 
             'old message without beam information
             AltSatellite = New CAlternateSatellite(CType(Message(3) And 15, CAlternateSatellite.ESatellite), _
-                                                   CType(Message(4) And 63, Integer), _
+                                                   Message(4) And 63, _
                                                    CType(Message(4) >> 6 And 1, CAlternateSatellite.EBeamType), _
                                                    CType(Message(5) And 15, CAlternateSatellite.ESatellite), _
                                                    CType(Message(6), Integer), _
-                                                   CType(Message(9) And 15, Integer), _
-                                                   CType(Message(9) >> 4 And 15, Integer), _
+                                                   Message(9) And 15, _
+                                                   Message(9) >> 4 And 15, _
                                                    CInt(Message(10)) << 8 Or Message(11), _
                                                    0, _
                                                    CAlternateSatellite.EBeamType.bulletin)
@@ -1526,13 +1526,13 @@ Public Class CStatus
         ' it matches the property grid.
         Case EStatus.D2_return_capacity
           If Message.Length >= 10 Then
-            Dim D2_Return_Size As CD2ReturnCapacity, tc As System.ComponentModel.TypeConverter, CapacityText As String
-            D2_Return_Size = New CD2ReturnCapacity(Message(5), Message(6), (Message(7) And &H7F), ((Message(7) And &H80) <> 0), (Message(8) And &H7F), ((Message(8) And &H80) <> 0), (Message(9) And &H7F), ((Message(9) And &H80) <> 0))
+            Dim ReturnCapacity As CD2ReturnCapacity, tc As System.ComponentModel.TypeConverter, CapacityText As String
+            ReturnCapacity = New CD2ReturnCapacity(Message(5), Message(6), (Message(7) And &H7F), ((Message(7) And &H80) <> 0), (Message(8) And &H7F), ((Message(8) And &H80) <> 0), (Message(9) And &H7F), ((Message(9) And &H80) <> 0))
             tc = System.ComponentModel.TypeDescriptor.GetConverter(GetType(CD2ReturnCapacity))
-            CapacityText = CStr(tc.ConvertTo(D2_Return_Size, GetType(String)))
+            CapacityText = CStr(tc.ConvertTo(ReturnCapacity, GetType(String)))
             Statuses.Add(String.Format("IsatM2M channel capacity {0}", CapacityText))
             'check for valid terminal status buffer
-            If Status IsNot Nothing Then Status.mD2ReturnCapacity = D2_Return_Size
+            If Status IsNot Nothing Then Status.mD2ReturnCapacity = ReturnCapacity
           End If
 
         ' the state is byte 6; bytes 3 to 5 are not read.
