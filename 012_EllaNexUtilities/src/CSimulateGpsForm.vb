@@ -56,7 +56,7 @@ Public Class CSimulateGpsForm
 
     'NMEA RMC String UPDATE RATE - per second
     Private mRMCRate As Integer
-    Private mDelay As Integer
+    Private mCallCount As Integer
     Private mIsScope As Boolean
 
     '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -156,7 +156,7 @@ Public Class CSimulateGpsForm
 
 #Region "Windows Event Handlers"
 
-    Private Sub SimulateGps_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CSimulateGpsForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Index 2 is 3D; index 0 is km/h and meters.
         FixComboBox.SelectedIndex = 2
         SpeedComboBox.SelectedIndex = 0
@@ -302,7 +302,7 @@ Public Class CSimulateGpsForm
 
 #Region "Initialize and Deinitialize enable states"
 
-    Private Sub FSimulateGps_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub CSimulateGpsForm_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Me.Hide()
         ' Closing is cancelled and the form hidden, so the same instance, its mailslots and timer
         ' stay alive to be shown again.
@@ -378,15 +378,15 @@ Public Class CSimulateGpsForm
         ' RMC goes out on every call when RMCRate is 1, on every RMCRate-th call when larger, and
         ' never when 0 or negative. The > 1 test also keeps Mod away from zero. With RMCRate 3,
         ' calls 0 to 5 give RMC at 0 and 3, GGA at 0 and 4, and GSA at 0, 2 and 4.
-        If RMCRate = 1 OrElse RMCRate > 1 AndAlso mDelay Mod RMCRate = 0 Then
+        If RMCRate = 1 OrElse RMCRate > 1 AndAlso mCallCount Mod RMCRate = 0 Then
             strings.Add(GetNmeaRMC(speed, latitude, longitude))
         End If
 
-        If mDelay Mod 4 = 0 Then strings.Add(GetNmeaGGA(adjustedAltitude, latitude, longitude))
-        If mDelay Mod 2 = 0 Then strings.Add(GetNmeaGSA())
+        If mCallCount Mod 4 = 0 Then strings.Add(GetNmeaGGA(adjustedAltitude, latitude, longitude))
+        If mCallCount Mod 2 = 0 Then strings.Add(GetNmeaGSA())
 
-        ' mDelay counts calls and drives all three schedules above.
-        mDelay += 1
+        ' mCallCount counts calls and drives all three schedules above.
+        mCallCount += 1
 
         Return strings
     End Function
@@ -495,7 +495,7 @@ Public Class CSimulateGpsForm
         ' Inverse of LatitudeToY: 1.25 * 180 = 225 = 180 / 0.8, so a click lands where DrawDot
         ' puts the dot. The middle row (e.Y = Height / 2) gives latitude 0.
         mMouseLatitude = 1.25 * Math.Atan(Math.Sinh(0.8 * (0.5 - e.Y / MapPictureBox.Height))) * 180.0
-        mMouseLongitude = ((e.X / MapPictureBox.Width) - 0.5) * 360
+        mMouseLongitude = ((e.X / MapPictureBox.Width) - 0.5) * DegsInCircle
         LatitudeStatusBarPanel.Text = String.Format("Latitude: {0:g4}", mMouseLatitude)
         LongitudeStatusBarPanel.Text = String.Format("Longitude: {0:g5}", mMouseLongitude)
     End Sub
@@ -514,7 +514,7 @@ Public Class CSimulateGpsForm
     End Function
 
     Private Function LongitudeToX(ByVal Longitude As Double, ByVal Width As Integer) As Integer
-        Return CInt(((Longitude / 360) + 0.5) * (Width - 1))
+        Return CInt(((Longitude / DegsInCircle) + 0.5) * (Width - 1))
     End Function
 
     Private Sub DrawDot()
@@ -552,9 +552,9 @@ Public Class CSimulateGpsForm
         End If
     End Sub
 
-    Private Sub FSimulateGps_Resize(ByVal sender As Object, _
-                                    ByVal e As System.EventArgs) _
-                                    Handles MyBase.Resize
+    Private Sub CSimulateGpsForm_Resize(ByVal sender As Object, _
+                                        ByVal e As System.EventArgs) _
+                                        Handles MyBase.Resize
         ' The picture box fills the form and stretches the image, so the dot must be placed again
         ' after a resize.
         DrawDot()
@@ -744,7 +744,7 @@ Public Class CSimulateGpsForm
             lastSentLongitude <> mAdjustedLongitude Then
             If Not mMailSlotMap Is Nothing Then
                 ' The map slot is opened and closed around each message. Only the sim slot is
-                ' created in SimulateGps_Load.
+                ' created in CSimulateGpsForm_Load.
                 mMailSlotMap.Open()
                 mMailSlotMap.SendMessage(String.Format(System.Globalization.CultureInfo.InvariantCulture, "{0:g},{1:g}", mAdjustedLatitude, mAdjustedLongitude))
                 mMailSlotMap.Close()

@@ -251,30 +251,30 @@ Public Class CUtilities
     ''' 2) gives &amp;H0000000100000002.
     ''' </summary>
     Public Shared Function UInt32sToUInt64(ByVal Value1 As UInteger, ByVal Value2 As UInteger) As ULong
-        Dim temp1() As Byte = BitConverter.GetBytes(Value1)
-        Dim temp2() As Byte = BitConverter.GetBytes(Value2)
-        Dim temp(7) As Byte
+        Dim Value1Bytes() As Byte = BitConverter.GetBytes(Value1)
+        Dim Value2Bytes() As Byte = BitConverter.GetBytes(Value2)
+        Dim Combined(7) As Byte
 
         If BitConverter.IsLittleEndian = True Then
-            temp(7) = temp1(3)
-            temp(6) = temp1(2)
-            temp(5) = temp1(1)
-            temp(4) = temp1(0)
-            temp(3) = temp2(3)
-            temp(2) = temp2(2)
-            temp(1) = temp2(1)
-            temp(0) = temp2(0)
-            Return (BitConverter.ToUInt64(temp, 0))
+            Combined(7) = Value1Bytes(3)
+            Combined(6) = Value1Bytes(2)
+            Combined(5) = Value1Bytes(1)
+            Combined(4) = Value1Bytes(0)
+            Combined(3) = Value2Bytes(3)
+            Combined(2) = Value2Bytes(2)
+            Combined(1) = Value2Bytes(1)
+            Combined(0) = Value2Bytes(0)
+            Return (BitConverter.ToUInt64(Combined, 0))
         Else
-            temp(7) = temp2(0)
-            temp(6) = temp2(1)
-            temp(5) = temp2(2)
-            temp(4) = temp2(3)
-            temp(3) = temp1(0)
-            temp(2) = temp1(1)
-            temp(1) = temp1(2)
-            temp(0) = temp1(3)
-            Return (BitConverter.ToUInt64(temp, 0))
+            Combined(7) = Value2Bytes(0)
+            Combined(6) = Value2Bytes(1)
+            Combined(5) = Value2Bytes(2)
+            Combined(4) = Value2Bytes(3)
+            Combined(3) = Value1Bytes(0)
+            Combined(2) = Value1Bytes(1)
+            Combined(1) = Value1Bytes(2)
+            Combined(0) = Value1Bytes(3)
+            Return (BitConverter.ToUInt64(Combined, 0))
         End If
 
     End Function

@@ -394,7 +394,7 @@ Public Class FSimulateGps
         ' LatitudeToY, so the top edge (Y = 0.5) is about 87.7 degrees, not 90. Longitude is
         ' linear, and the full width spans 360 degrees.
         mMouseLatitude = 1.25 * Math.Atan(Math.Sinh(0.8 * Y)) * 180
-        mMouseLongitude = X * 360
+        mMouseLongitude = X * DegsInCircle
         LatitudeStatusBarPanel.Text = String.Format("Latitude: {0:g4}", mMouseLatitude)
         LongitudeStatusBarPanel.Text = String.Format("Longitude: {0:g5}", mMouseLongitude)
     End Sub
@@ -412,7 +412,7 @@ Public Class FSimulateGps
     End Function
 
     Private Function LongitudeToX(ByVal Longitude As Double, ByVal Width As Integer) As Integer
-        Return (Longitude / 360 + 0.5) * (Width - 1)
+        Return (Longitude / DegsInCircle + 0.5) * (Width - 1)
     End Function
 
     Private Sub DrawDot()
