@@ -347,7 +347,7 @@ Partial Public Class CCommandConsoleForm
     End Sub
 
     Private Sub StartLogToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StartLogToolStripMenuItem.Click
-        Dim StartLogForm As New CStartLogForm
+        Using StartLogForm As New CStartLogForm
         StartLogForm.LogFilename = mLogFilename
         If StartLogForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim LogStream As FileStream = Nothing
@@ -382,6 +382,7 @@ Partial Public Class CCommandConsoleForm
             StartLogToolStripMenuItem.Enabled = False
             StopLogToolStripMenuItem.Enabled = True
         End If
+        End Using
 
     End Sub
 

@@ -252,6 +252,7 @@ Public Class CDataLogForm
         ' Clearing a WithEvents field detaches its handlers, so events raised after this point no
         ' longer reach the form.
         mDataLogRetrieve = Nothing
+        mRetrieveProgressForm.Dispose()
         mRetrieveProgressForm = Nothing
 
     End Sub

@@ -1397,7 +1397,7 @@ Public Class CTerminalCommand
         End If
         Select Case Command
             Case "logquery", "logstatus"
-                Dim f As CDataLogQueryForm = New CDataLogQueryForm
+                Using f As New CDataLogQueryForm
                 f.Text = String.Format("{0} Command", Command)
                 If f.ShowDialog(Parent) = System.Windows.Forms.DialogResult.OK Then
                     Dim commandstr As String = String.Format("{0} {1:x} {2:x} {3:x}", Command, f.Attributes, f.StartTimeOrSequence, f.QueryMask)
@@ -1410,8 +1410,9 @@ Public Class CTerminalCommand
 
                     Return commandstr
                 End If
+                End Using
             Case "logpollquery"
-                Dim f As CDataLogPollQueryForm = New CDataLogPollQueryForm
+                Using f As New CDataLogPollQueryForm
                 If f.ShowDialog(Parent) = System.Windows.Forms.DialogResult.OK Then
                     Dim commandstr As String = String.Format("logpollquery {0:x} {1:x} {2:x} {3:x} {4:x} {5:x} {6:x}", f.RequestID, f.Attributes, f.StartTime, f.Interval, f.Skip, f.Limit, f.Mask)
 
@@ -1421,13 +1422,15 @@ Public Class CTerminalCommand
 
                     Return commandstr
                 End If
+                End Using
             Case "logstatquery"
-                Dim f As CDataLogStatusQueryForm = New CDataLogStatusQueryForm
+                Using f As New CDataLogStatusQueryForm
                 If f.ShowDialog(Parent) = System.Windows.Forms.DialogResult.OK Then
                     Return String.Format("logstatquery {0:x} {1:x} {2:x} {3:x} {4:x} {5:x} {6:x}", f.RequestID, f.Attributes, f.StartTime, f.Interval, f.Skip, f.Limit, f.Mask)
                 End If
+                End Using
             Case "loginfoquery"
-                Dim f As CDataLogInfoQueryForm = New CDataLogInfoQueryForm
+                Using f As New CDataLogInfoQueryForm
                 If f.ShowDialog(Parent) = System.Windows.Forms.DialogResult.OK Then
                     Dim commandstr As String = String.Format("loginfoquery {0:x} {1:x} {2:x} {3:x} {4:x} {5:x} {6:x} {7:x}", f.RequestID, f.Attributes, f.StartTime, f.Interval, f.Skip, f.Limit, f.Mask, f.CustomPollMask)
 
@@ -1439,13 +1442,15 @@ Public Class CTerminalCommand
 
                     Return commandstr
                 End If
+                End Using
             Case "logerrquery"
-                Dim f As CDataLogErrorQueryForm = New CDataLogErrorQueryForm
+                Using f As New CDataLogErrorQueryForm
                 If f.ShowDialog(Parent) = System.Windows.Forms.DialogResult.OK Then
                     Return String.Format("logerrquery {0:x} {1:x} {2:x} {3:x} {4:x} {5:x} {6:x}", f.RequestID, f.Attributes, f.StartTime, f.Interval, f.Skip, f.Limit, f.Mask)
                 End If
+                End Using
             Case "setholiday"
-                Dim f As CCurfewSetHolidayForm = New CCurfewSetHolidayForm
+                Using f As New CCurfewSetHolidayForm
                 If f.ShowDialog(Parent) = System.Windows.Forms.DialogResult.OK Then
                     Dim commandstr As String
                     commandstr = String.Format("setholiday {0:s} {1:x}", f.MonthBase, f.Months)
@@ -1457,11 +1462,13 @@ Public Class CTerminalCommand
                     End If
                     Return commandstr
                 End If
+                End Using
             Case "getholiday"
-                Dim f As CCurfewGetHolidayForm = New CCurfewGetHolidayForm
+                Using f As New CCurfewGetHolidayForm
                 If f.ShowDialog(Parent) = System.Windows.Forms.DialogResult.OK Then
                     Return String.Format("getholiday {0:s} {1:x}", f.MonthBase, f.Months)
                 End If
+                End Using
         End Select
         Return Nothing
     End Function
