@@ -220,7 +220,7 @@ Public Class CDataLogDataGrid
         ' datagrid.
 
         ' Group by name of poll
-        If FieldTypes.Count > 0 Or AnyPollNamed Then
+        If AnyPollNamed Then
             ' Added only when some poll was recognised. PollNumber gets no grid style.
             LogDataTable.Columns.Add("PollName", Type.GetType("System.String"))
             LogDataTable.Columns.Add("PollNumber", Type.GetType("System.Int32"))
