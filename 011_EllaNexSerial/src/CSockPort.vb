@@ -8,15 +8,15 @@ Public Class CSockPort
 
     Public Sub Open(ByVal Host As String, ByVal Port As Int32)
 
-        ' Resolve Hostname into IP address
+        ' Resolve Hostname into IP address, an IPv4 one where the host has one
         Dim lHostEntry As IPHostEntry = Dns.GetHostEntry(Host)
-        Dim lIPAddress As IPAddress = lHostEntry.AddressList(0)
+        Dim lIPAddress As IPAddress = If(Array.Find(lHostEntry.AddressList, Function(lAddress) lAddress.AddressFamily = AddressFamily.InterNetwork), lHostEntry.AddressList(0))
 
         ' Make an Address for the socket
         Dim lEndPoint As IPEndPoint = New IPEndPoint(lIPAddress, Port)
 
         ' Make the socket
-        mSocket = New Socket(AddressFamily.InterNetwork, SocketType.Stream, _
+        mSocket = New Socket(lIPAddress.AddressFamily, SocketType.Stream, _
             ProtocolType.Tcp)
 
         ' Connect to the device

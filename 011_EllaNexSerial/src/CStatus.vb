@@ -1581,14 +1581,15 @@ Public Class CStatus
   End Function
 
   ''' <summary>
-  ''' maps True to empty and False to not empty, as the transmitter buffer lines use it.
+  ''' maps True (a message is waiting) to not empty and False to empty, as the transmitter
+  ''' buffer lines use it.
   ''' </summary>
   Private Shared Function ToEmptyNotEmpty(ByVal b As Boolean) As String
 
     If b Then
-      Return "empty"
-    Else
       Return "not empty"
+    Else
+      Return "empty"
     End If
 
   End Function

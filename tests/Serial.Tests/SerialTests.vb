@@ -18,10 +18,10 @@ Public Class SerialTests
     Private mListener As TcpListener
     Private mPeer As Socket
 
-    Private Sub OpenLoopback()
-        mListener = New TcpListener(IPAddress.Loopback, 0)
+    Private Sub OpenLoopback(Optional ByVal Host As String = "127.0.0.1")
+        mListener = New TcpListener(IPAddress.Parse(Host), 0)
         mListener.Start()
-        mSerial.OpenSocket("127.0.0.1", CType(mListener.LocalEndpoint, IPEndPoint).Port)
+        mSerial.OpenSocket(Host, CType(mListener.LocalEndpoint, IPEndPoint).Port)
         mPeer = mListener.AcceptSocket()
         mPeer.ReceiveTimeout = 5000
     End Sub
@@ -111,9 +111,11 @@ Public Class SerialTests
         Return lBody.ToArray()
     End Function
 
-    <Fact>
-    Public Sub SocketCarriesFramedMessagesBothWays()
-        OpenLoopback()
+    <Theory>
+    <InlineData("127.0.0.1")>
+    <InlineData("::1")>
+    Public Sub SocketCarriesFramedMessagesBothWays(ByVal Host As String)
+        OpenLoopback(Host)
         mSerial.SendTerminalMessage(New Byte() {&H6, &H42, &HFF, &H5})
         ' Byte 2 carries the send count (0); the length 04 is escaped; 03+04+06+42+05 = 54, FFAB.
         Assert.Equal("01-03-00-10-24-06-42-00-05-FF-AB-04", Hex(ReadFrame()))

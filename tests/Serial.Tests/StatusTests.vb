@@ -15,6 +15,8 @@ Public Class StatusTests
         Assert.Equal("receiver wide band acquired|receiver waiting for header|receiver on traffic channel", Describe(&H13, 16, 0, 2, 1, 1))
         ' The summary comes from the converter nested in CD2ReturnCapacity.
         Assert.Equal("IsatM2M channel capacity 2.5s, 10s", Describe(&H13, 61, 0, 0, 0, 5, 9, &H83, 2, &H81))
+        ' Flag bit 1 says an unreserved message is waiting, so that buffer is not empty.
+        Assert.Equal("transmitter idle|transmitter ack buffer empty|transmitter message buffer not empty|transmitter preallocated buffer empty|transmitter not waiting for LES ack|transmitter alarm message buffer empty|transmitter slot length 2.5 sec", Describe(&H13, 17, 0, 0, 2))
         Assert.Equal("5", Describe(&H13, 5, 0))
         Assert.Equal("", Describe(&H3, 10, 0))
     End Sub
