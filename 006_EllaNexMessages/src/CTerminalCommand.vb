@@ -1357,7 +1357,11 @@ Public Class CTerminalCommand
             ' layout. CommandToBytes turns that line back into the same bytes except byte 2, which
             ' is never shown and is re-sent as zero. Example: 04 86 00 is too short for getprm and
             ' comes out as "sendmsg g cfg 06".
-            If CountBefore = CommandList.Count Then
+            If CountBefore = CommandList.Count AndAlso Msg.Length < 2 Then
+                ' Too short for sendmsg, so the bytes are shown as "# hex", which CommandToBytes
+                ' sends as they are: 00FF comes back as "# hex" and 0103FB as "# hex 03".
+                CommandList.Add(If(Msg.Length = 0, "# hex", "# hex " & Msg(0).ToString("x2")))
+            ElseIf CountBefore = CommandList.Count Then
                 ' Index 0 is printed as "0" because no word can be empty; the encoder parses it
                 ' back as hex 0.
                 Dim ModeAliases() As String = {"0", "s", "g", "sg"}

@@ -296,8 +296,8 @@ Partial Public Class CSendMessageForm
 
             End If
 
-            ' A phrase with no resolvable symbol and no text field leaves Next disabled and the
-            ' buttons unchanged.
+            ' A phrase with no resolvable symbol and no text field leaves Next and Send disabled,
+            ' with the buttons otherwise unchanged.
             If (TextSymbol IsNot Nothing) OrElse IsPhraseLibraryTextPhraseField Then
                 'valid phrase found
 
@@ -305,8 +305,9 @@ Partial Public Class CSendMessageForm
                 PhraseUpdateButtons()
 
             Else
-                'invalid phrase, disable NextButton
+                'invalid phrase, disable NextButton and SendTextButton
                 NextButton.Enabled = False
+                SendTextButton.Enabled = False
 
             End If
         End If

@@ -138,11 +138,23 @@ Public Class SendMessageFormTests
             Phrase.PhraseFields.Add(New CTextPhraseField With {.Text = Text})
             Poll.TextDictionary.ForwardPhrases.Add(Phrase)
         Next
+        ' A phrase whose symbol is not in the dictionary cannot be sent.
+        Dim Unresolved As New CForwardPhrase
+        Unresolved.PhraseFields.Add(New CSymbolPhraseField With {.Prompt = "Mode", .SymbolUID = Guid.NewGuid()})
+        Poll.TextDictionary.ForwardPhrases.Add(Unresolved)
         Poll = CCustomPoll.LoadString(Poll.SaveString())
+        Dim SendAfterUnresolved As Boolean = True
         Dim Submit As CDapSubmit = Send("TextTabPage", "SendTextButton", Sub(f)
                                                                             f.CustomPoll = Poll
-                                                                            AddHandler f.Load, Sub() DialogTests.C(Of ListBox)(f, "PhraseListBox").SelectedIndex = 3
+                                                                            AddHandler f.Load, Sub()
+                                                                                                   Dim Phrases As ListBox = DialogTests.C(Of ListBox)(f, "PhraseListBox")
+                                                                                                   Phrases.SelectedIndex = 0
+                                                                                                   Phrases.SelectedIndex = 4
+                                                                                                   SendAfterUnresolved = DialogTests.C(Of Button)(f, "SendTextButton").Enabled
+                                                                                                   Phrases.SelectedIndex = 3
+                                                                                               End Sub
                                                                         End Sub)
+        Assert.False(SendAfterUnresolved)
         Assert.Equal(EMessageCategory.SATELLITE_TEXT, Submit.MessageCategory)
         ' Phrase 4 of 4 in three bits.
         Assert.Equal("80", Submit.Payload)
