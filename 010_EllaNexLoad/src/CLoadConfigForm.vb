@@ -339,7 +339,8 @@ Public Class CLoadConfigForm
     End Sub
 
     ''' <summary>
-    ''' Yes picks a folder for automatic selection, No picks one file, and Cancel changes nothing.
+    ''' Yes picks a folder for automatic selection, No picks one file, and Cancel, here or in the
+    ''' dialog that follows, changes nothing.
     ''' </summary>
     Private Sub S19BrowseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S19BrowseButton.Click
 
@@ -354,11 +355,11 @@ Public Class CLoadConfigForm
                 ' SetS19FilePath checks.
                 Dim dirPath As String = GetDirPath(mS19FilePath, "Select the folder containing firmware files (*.S19)." & vbCr & _
                     "The firmware file with the highest version appropriate for the terminal hardware revision will be used.")
-                SetS19FilePath(dirPath)
+                If dirPath IsNot Nothing Then SetS19FilePath(dirPath)
 
             Case System.Windows.Forms.DialogResult.No
                 Dim filePath As String = GetFilePath("DMR/SureLinx Firmware files (*.s19)|*.s19", mS19FilePath)
-                SetS19FilePath(filePath)
+                If filePath IsNot Nothing Then SetS19FilePath(filePath)
 
         End Select
 
@@ -562,7 +563,7 @@ Public Class CLoadConfigForm
         Dim dialog As FolderBrowserDialog = New FolderBrowserDialog
         dialog.ShowNewFolderButton = False
         dialog.Description = Description
-        If PreviousPath IsNot Nothing Then
+        If Not String.IsNullOrEmpty(PreviousPath) Then
             If PreviousPath.EndsWith("\"c) Then
                 dialog.SelectedPath = PreviousPath
             Else

@@ -4,7 +4,7 @@ Imports EllaNex.Utilities
 
 ''' <summary>
 ''' Converts Intel hex records into a binary image. The image is a 10-byte file header, then one
-''' configuration block per config record, then one program block per 128-word region that holds
+''' configuration block per config register, then one program block per 128-word region that holds
 ''' anything other than FFFF.
 ''' </summary>
 Public Class CLoadHexFile
@@ -220,9 +220,9 @@ Public Class CLoadHexFile
             hexLine = hexFile.ReadLine
             While hexLine IsNot Nothing
 
-                ' Lines that fail parsing (no colon, wrong length, bad checksum) are skipped
-                ' without error. Reading runs to the end of the stream, even after the end-of-file
-                ' record.
+                ' Lines with no colon are skipped; a damaged record (bad hex, wrong length, bad
+                ' checksum) throws. Reading runs to the end of the stream, even after the
+                ' end-of-file record.
                 If RecordParse(hexLine, recordType, memAddress, programData, dataLength) Then
 
                     Select Case recordType
@@ -246,14 +246,17 @@ Public Class CLoadHexFile
                                     programMemory(memAddressOffset + (memAddress \ 2) + (index \ 2) + 1) = programData(index + 0) Or CInt(programData(index + 1)) << 8
                                 Next index
                             Else
-                                ' At most 20 configuration records fit.
-                                If configIndex >= configReg.Length Then
-                                    Throw New System.Exception("Too many configuration records")
-                                End If
-                                configReg(configIndex).Address = memAddressOffset + (memAddress \ 2)
-                                ' Only the first two data bytes are kept, low byte first.
-                                configReg(configIndex).Value = (CInt(programData(1)) << 8) + programData(0)
-                                configIndex += 1
+                                ' Each 4 data bytes hold the next register (word addresses step by
+                                ' 2), its value in the first two bytes, low byte first. At most 20
+                                ' registers fit.
+                                For index = 0 To dataLength - 1 Step 4
+                                    If configIndex >= configReg.Length Then
+                                        Throw New System.Exception("Too many configuration records")
+                                    End If
+                                    configReg(configIndex).Address = memAddressOffset + ((memAddress + index) \ 2)
+                                    configReg(configIndex).Value = (CInt(programData(index + 1)) << 8) + programData(index)
+                                    configIndex += 1
+                                Next index
                             End If
 
                         Case ERecordType.EndOfFile
@@ -407,8 +410,9 @@ Public Class CLoadHexFile
     End Sub
 
     ''' <summary>
-    ''' Returns False for lines to skip and throws when the data would overflow Data. AddressLow is
-    ''' the 16-bit address field, which the caller combines with the current extended offset.
+    ''' Returns False for a line with no colon, and throws for a damaged record or when the data
+    ''' would overflow Data. AddressLow is the 16-bit address field, which the caller combines
+    ''' with the current extended offset.
     ''' </summary>
     Private Shared Function RecordParse(ByVal Record As String, ByRef RecordType As ERecordType, ByRef AddressLow As Integer, ByRef Data As Byte(), ByRef DataLength As Integer) As Boolean
 
@@ -424,7 +428,7 @@ Public Class CLoadHexFile
 
         recordData = CUtilities.HexToBytes(Record.Substring(1))
         If recordData Is Nothing Then
-            Return (False)
+            Throw New System.Exception("Record not valid: " & Record)
         End If
 
         ' Colon, count, address, type and checksum take 11 characters, so 16 data bytes make a
@@ -433,7 +437,7 @@ Public Class CLoadHexFile
 
         ' Verify length
         If Record.Length <> ((DataLength * 2) + 11) Then
-            Return (False)
+            Throw New System.Exception("Record not valid: " & Record)
         End If
 
         ' Calculate checksum
@@ -446,7 +450,7 @@ Public Class CLoadHexFile
         cksumExp = ((Not cksum) + 1) And &HFF
 
         If cksumExp <> 0 Then
-            Return (False)
+            Throw New System.Exception("Record not valid: " & Record)
         End If
 
         ' Rounded up to whole 4-byte instructions because the caller copies 4 bytes at a time.

@@ -318,12 +318,11 @@ Public Class FLoadConfig
                 DirPath = GetDirPath(mS19FilePath, _
                 "Select the folder containing DMR firmware files (*.S19)." + vbCr + _
                 "The firmware file with the highest version appropriate for the terminal hardware revision will be used.")
-                ' Cancelling the folder dialog passes Nothing and so turns the firmware selection
-                ' off.
-                SetS19FilePath(DirPath)
+                ' Cancelling the folder dialog leaves the current choice unchanged.
+                If DirPath IsNot Nothing Then SetS19FilePath(DirPath)
             Case DialogResult.No
                 FilePath = GetFilePath("DMR/SureLinx Firmware files (*.s19)|*.s19", mS19FilePath)
-                SetS19FilePath(FilePath)
+                If FilePath IsNot Nothing Then SetS19FilePath(FilePath)
         End Select
     End Sub
 
@@ -543,7 +542,7 @@ Public Class FLoadConfig
 		FolderBrowserDialog.ShowNewFolderButton = False
 		FolderBrowserDialog.Description = Description
 
-		If Not PreviousPath Is Nothing Then
+		If Not String.IsNullOrEmpty(PreviousPath) Then
 			If PreviousPath.EndsWith("\") Then
 				FolderBrowserDialog.SelectedPath = PreviousPath
 			Else

@@ -101,6 +101,54 @@ Public Class LoadTests
         key.Close()
     End Sub
 
+    ''' <summary>Clicks the firmware Browse button while a timer answers each dialog it opens with the next button.</summary>
+    Private Shared Sub BrowseFirmware(ByVal Dialog As CLoadConfigForm, ByVal ParamArray Answers As String())
+        Dim pending As New Queue(Of String)(Answers)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot Dialog AndAlso x.Visible).ToArray()
+                                           For Each b As Button In f.Controls.OfType(Of Button)().Concat(f.Controls.OfType(Of Control).SelectMany(Function(c) c.Controls.OfType(Of Button)())).ToArray()
+                                               If pending.Count > 0 AndAlso b.Text.Replace("&", "") = pending.Peek() Then
+                                                   pending.Dequeue()
+                                                   b.PerformClick()
+                                                   Exit For
+                                               End If
+                                           Next
+                                       Next
+                                   End Sub
+            timer.Start()
+            CType(Dialog.Controls.Find("S19BrowseButton", True)(0), Button).PerformClick()
+        End Using
+        Assert.Empty(pending)
+    End Sub
+
+    <Fact>
+    Public Sub FirmwareBrowseCancelledKeepsTheChoice()
+        Dim folder As String = NewFolder()
+        NewFile(folder, "Main-H1-v1.2.s19")
+        Registry.CurrentUser.DeleteSubKeyTree(KeyName, False)
+        ' First run: nothing saved and no firmware folder, so the folder dialog opens at no path.
+        Using dialog As New CLoadConfigForm
+            dialog.RegistryKeyName = KeyName
+            dialog.Initialize()
+            dialog.Show()
+            BrowseFirmware(dialog, "Yes", "Cancel")
+            Assert.Null(dialog.S19FilePath)
+        End Using
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(KeyName)
+            key.SetValue("ConfigS19Enable", True)
+            key.SetValue("ConfigS19File", folder & "\")
+        End Using
+        Using dialog As New CLoadConfigForm
+            dialog.RegistryKeyName = KeyName
+            dialog.Initialize()
+            dialog.Show()
+            BrowseFirmware(dialog, "Yes", "Cancel")
+            Assert.Equal(folder & "\", dialog.S19FilePath)
+            Assert.Equal("auto select: Main-H1-v1.2.s19", dialog.Controls.Find("S19TextBox", True)(0).Text)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FirmwareFolderShowsHighestVersionOfEach()
         Dim folder As String = NewFolder()
@@ -129,9 +177,15 @@ Public Class LoadTests
         ' Segment 2000 is byte 20000, word 10000; linear 0001 is byte 10000, word 8000.
         Assert.Equal(New Byte() {0, 1, 0, 0}, Convert(HexRecord(2, 0, &H20, 0) & vbCrLf & data).Skip(13).Take(4).ToArray)
         Assert.Equal(New Byte() {0, 0, &H80, 0}, Convert(HexRecord(4, 0, 0, 1) & vbCrLf & data).Skip(13).Take(4).ToArray)
-        ' Lines with bad hex, a bad checksum or a wrong length are skipped, as is an empty file.
-        Dim image As Byte() = Convert(":0G" & vbCrLf & ":0400000001020300F7" & vbCrLf & ":0100000000" & vbCrLf & HexRecord(1, 0))
-        Assert.Equal(10, image.Length)
+        ' Lines with no colon are skipped, as is an empty file; bad hex, a bad checksum or a wrong
+        ' length stops the conversion.
+        Assert.Equal(10, Convert("" & vbCrLf & "; comment" & vbCrLf & HexRecord(1, 0)).Length)
+        For Each damaged As String In {":0G", ":0400000001020300F7", ":0100000000"}
+            Assert.Equal("Record not valid: " & damaged, Assert.Throws(Of Exception)(Sub() Convert(damaged)).Message)
+        Next
+        ' A configuration record of 8 bytes holds two registers, F80000 and F80002.
+        Dim image As Byte() = Convert(HexRecord(4, 0, 1, &HF0) & vbCrLf & HexRecord(0, 0, &HCF, 0, 0, 0, 7, 0, 0, 0))
+        Assert.Equal(New Byte() {1, 2, 1, 0, &HF8, 0, 2, 0, 7}, image.Skip(19).ToArray)
         Assert.Equal(New Byte() {3, 2, 1}, Convert(data).Skip(17).Take(3).ToArray)
         Assert.Null(CLoadHexFile.GetBinFileVersion(Convert(data)))
 
