@@ -224,14 +224,14 @@ Public Class CParameterDefaults
     End Function
 
     ''' <summary>
-    ''' False for streams 0 and below, and for stream 1 up to and including build 607. True for
-    ''' stream 1 above 607 and for stream 2 and higher.
+    ''' False for streams 0 and below, and for stream 1 before build 607. True for stream 1 from
+    ''' build 607, as its build description says, and for stream 2 and higher.
     ''' </summary>
     Public ReadOnly Property Extended() As Boolean
         Get
 
             If mStream <= 1 Then
-                If mStream <> 1 OrElse mBuild <= 607 Then
+                If mStream <> 1 OrElse mBuild < 607 Then
                     Return False
                 End If
             End If

@@ -33,6 +33,8 @@ Public Class ParameterTests
         Assert.Equal(2006, Highest.BuildNumber)
         ' No build of stream 0 is shipped, so nothing is in use there.
         Assert.False(New CParameters().IsUsed(0))
+        ' Stream 1 has extended indices from build 607 on.
+        Assert.True(New CParameters(1, 607).IsExtended)
     End Sub
 
     <Fact>
