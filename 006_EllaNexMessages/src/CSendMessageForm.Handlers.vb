@@ -643,7 +643,8 @@ Partial Public Class CSendMessageForm
         If LineBreakBefore < 0 Then
             ' Not in a terminal dialog, insert at start of next line or end to text
             If NextLineBreak < 0 Then
-                ' No complete lines after cursor
+                ' No complete lines after cursor; a last line typed without a line break gets one
+                If CommandText.Length > 0 AndAlso Not CommandText.EndsWith(vbCrLf) Then CommandText &= vbCrLf
                 InsertPoint = CommandText.Length
             Else
                 ' At start of next line after cursor

@@ -1241,8 +1241,7 @@ Public Class CTerminalCommand
                             Case &H46 'setkeyvalue
                                 ' Everything from byte 4 to the end is the text, so a four-byte
                                 ' message gives an empty value.
-                                Dim ValueBytes(Msg.Length - 5) As Byte
-                                Array.Copy(Msg, 4, ValueBytes, 0, Msg.Length - 4)
+                                Dim ValueBytes() As Byte = Msg.Skip(4).ToArray
                                 CommandList.Add(String.Format("setkeyvalue {0:x} {1:s}", Msg(3), BytesToString(ValueBytes)))
                             Case &H47 'setholiday
                                 Dim [alias]() As String = {"jan", "apr", "jul", "oct"}
@@ -1264,8 +1263,7 @@ Public Class CTerminalCommand
                             Case &H83 'getgeoinit
                                 CommandList.Add("getgeoinit")
                             Case &H86 'getkeyvalue
-                                Dim KeyBytes(Msg.Length - 5) As Byte
-                                Array.Copy(Msg, 4, KeyBytes, 0, Msg.Length - 4)
+                                Dim KeyBytes() As Byte = Msg.Skip(4).ToArray
                                 CommandList.Add(String.Format("getkeyvalue {0:x} {1:s}", Msg(3), BytesToString(KeyBytes)))
                             Case &H87 'getholiday
                                 Dim [alias]() As String = {"jan", "apr", "jul", "oct"}

@@ -671,13 +671,14 @@ Partial Public Class SendMessageForm
         p2 = -1
         ' A line break within the three characters before the caret means the caret is at the
         ' start of a line, and the command is inserted right there. Otherwise it goes after the
-        ' end of the current line, or at the end of the text if no later line break exists. With
-        ' the caret in the first three characters this check is skipped.
+        ' end of the current line, or at the end of the text if no later line break exists, on a
+        ' line of its own. With the caret in the first three characters this check is skipped.
         If idx >= 3 Then
             p2 = Text.LastIndexOf(vbCrLf, idx, 3)
         End If
         If p2 < 0 Then
             If p1 < 0 Then
+                If Text.Length > 0 AndAlso Not Text.EndsWith(vbCrLf) Then Text &= vbCrLf
                 idx = Text.Length
             Else
                 idx = p1 + 2

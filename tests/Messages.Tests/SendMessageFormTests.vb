@@ -74,6 +74,11 @@ Public Class SendMessageFormTests
             Assert.Equal("lognext" & vbCrLf, Box.Text)
             Items.First(Function(i) i.Text = "logerrstatus").PerformClick()
             Assert.Equal("lognext" & vbCrLf & "logerrstatus" & vbCrLf, Box.Text)
+            ' A last line typed without Enter is ended before the command goes in.
+            Box.AppendText("getprm 5")
+            Box.SelectionStart = Box.TextLength
+            Items.First(Function(i) i.Text = "lognext").PerformClick()
+            Assert.Equal("lognext" & vbCrLf & "logerrstatus" & vbCrLf & "getprm 5" & vbCrLf & "lognext" & vbCrLf, Box.Text)
         End Using
     End Sub
 

@@ -46,6 +46,8 @@ Public Class TerminalCommandTests
         Assert.Equal(New String() {"getstat 5"}, CTerminalCommand.HexToCommand(CTerminalCommand.CommandToHex(New String() {"getstat 85"})(0)))
         ' A message too short for its layout comes back as sendmsg.
         Assert.Equal(New String() {"sendmsg g cfg 06"}, CTerminalCommand.HexToCommand("0304860072"))
+        ' So does a key value message with no key or value.
+        Assert.Equal(New String() {"sendmsg s advcfg 06"}, CTerminalCommand.HexToCommand(CTerminalCommand.CommandToHex(New String() {"sendmsg s advcfg 6"})(0)))
         ' One too short even for that, such as the empty message "# hex" gives, comes back as "# hex".
         Assert.Equal(New String() {"# hex", "# hex 03"}, CTerminalCommand.HexToCommand(String.Concat(CTerminalCommand.CommandToHex(New String() {"# hex", "# hex 03"}))))
     End Sub
