@@ -875,9 +875,9 @@ Public Class CStatus
           'did a reset
           Statuses.Add("power-on reset")
 
-        ' bytes 5 and 6 form a 16 bit error mask, high byte first. Bit i selects entry i of
-        ' SelfTestErrors, so 0x0005 reports both RAM error and flash memory error. A zero mask
-        ' means the test passed.
+        ' bytes 4 to 6 form the error mask, high byte first. Bit i selects entry i of
+        ' SelfTestErrors, so 0x000005 reports both RAM error and flash memory error, and 0x020000
+        ' application controller missing. A zero mask means the test passed.
         Case EStatus.self_test
 
           'get the result
@@ -886,7 +886,7 @@ Public Class CStatus
           Dim i As Integer
 
           'get the result
-          Results = CInt(Message(5)) << 8 Or Message(6)
+          Results = CInt(Message(4)) << 16 Or CInt(Message(5)) << 8 Or Message(6)
 
           'is it good?
           If Results = 0 Then

@@ -12,6 +12,7 @@ Public Class StatusTests
         Assert.Equal("battery 12.345 volts", Describe(&H13, 10, 0, 0, &H30, &H39))
         Assert.Equal("temperature -2°C", Describe(&H13, 11, 0, 0, &HFE))
         Assert.Equal("Self test failed: RAM error|Self test failed: flash memory error", Describe(&H13, 8, 0, 0, 0, 0, 5))
+        Assert.Equal("Self test failed: application controller missing", Describe(&H13, 8, 0, 0, 2, 0, 0))
         Assert.Equal("receiver wide band acquired|receiver waiting for header|receiver on traffic channel", Describe(&H13, 16, 0, 2, 1, 1))
         ' The summary comes from the converter nested in CD2ReturnCapacity.
         Assert.Equal("IsatM2M channel capacity 2.5s, 10s", Describe(&H13, 61, 0, 0, 0, 5, 9, &H83, 2, &H81))
